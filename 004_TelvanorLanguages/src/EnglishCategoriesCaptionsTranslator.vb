@@ -1,0 +1,38 @@
+Option Explicit On
+Option Strict On
+Option Infer Off
+
+Public Class EnglishCategoriesCaptionsTranslator
+
+  ''' <summary>
+  ''' Returns the English caption for toType.
+  ''' </summary>
+  Public Shared Function Translate(ByVal toType As CategoriesCaptions) As String
+
+    Dim categoryCaption As String
+    Select Case toType
+
+      Case CategoriesCaptions.DocumentCategories
+        categoryCaption = C_CLASSIFICATIONS_OF_DOCUMENTS
+
+      Case CategoriesCaptions.Basic
+        categoryCaption = C_BASIC
+
+      Case CategoriesCaptions.Contract
+        categoryCaption = C_CONTRACT
+
+      Case CategoriesCaptions.Invoice
+        categoryCaption = C_INVOICE
+
+      ' Unlisted values, Cache included, throw a plain Exception; each new CategoriesCaptions
+      ' member needs a case here.
+      Case Else
+        Throw New Exception(C_CATEGORY_CAPTION_NOT_IMPLEMENTED)
+
+    End Select
+
+    Return categoryCaption
+
+  End Function
+
+End Class

@@ -1,0 +1,41 @@
+Option Explicit On
+Option Strict On
+Option Infer Off
+
+Public Class GermanCategoriesCaptionsTranslator
+
+  ''' <summary>
+  ''' Returns the German caption for toType. Unlike the English translator, Cache has a case here,
+  ''' so the two accept different value sets.
+  ''' </summary>
+  Public Shared Function Translate(ByVal toType As CategoriesCaptions) As String
+
+    Dim categoryCaption As String
+    Select Case toType
+
+      Case CategoriesCaptions.DocumentCategories
+        categoryCaption = C_CLASSES_OF_DOCUMENTS
+
+      Case CategoriesCaptions.Basic
+        categoryCaption = C_BASIC
+
+      Case CategoriesCaptions.Contract
+        categoryCaption = C_AGREEMENTS
+
+      Case CategoriesCaptions.Invoice
+        categoryCaption = C_INVOICES
+
+      Case CategoriesCaptions.Cache
+        categoryCaption = C_POOL
+
+      ' Unlisted values throw a plain Exception.
+      Case Else
+        Throw New Exception(C_CATEGORY_CAPTION_NOT_IMPLEMENTED)
+
+    End Select
+
+    Return categoryCaption
+
+  End Function
+
+End Class

@@ -1,0 +1,14 @@
+Friend NotInheritable Class FnvHasher
+
+    Friend Shared Function ComputeHash(line As String) As UInt32
+        Dim hash As UInt32 = 2166136261UI
+        ' Null returns the start value, same as an empty string.
+        If line Is Nothing Then Return hash
+        For i As Integer = 0 To line.Length - 1
+            ' FNV-1a: xor each UTF-16 unit, then multiply.
+            hash = (CUInt(AscW(line(i))) Xor hash) * 16777619UI
+        Next
+        Return hash
+    End Function
+
+End Class
