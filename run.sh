@@ -1,0 +1,47 @@
+#!/usr/bin/env bash
+# One entry point: `bash run.sh test` installs what is missing, builds and runs the tests;
+# `bash run.sh Client|Server|WebServer|Screenshot` starts the program in that role.
+set -euo pipefail
+cd "$(dirname "$0")"
+ROLE="${1:-Client}"
+
+need=()
+command -v mono >/dev/null || need+=(mono-devel)
+command -v Xvfb >/dev/null || need+=(xvfb)
+[ -e /usr/lib/libgdiplus.so ] || [ -n "$(ls /usr/lib/*/libgdiplus.so* 2>/dev/null)" ] || need+=(libgdiplus)
+command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need+=(mariadb-server)
+[ -d /usr/share/fonts/truetype/dejavu ] || need+=(fonts-dejavu-core)
+[ -n "$(ls /usr/lib/*/libtesseract.so.5* 2>/dev/null)" ] || need+=(libtesseract5)
+for l in eng deu rus; do dpkg -s tesseract-ocr-$l >/dev/null 2>&1 || need+=(tesseract-ocr-$l); done
+if [ ${#need[@]} -gt 0 ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
+fi
+
+# Database: MariaDB on this machine, schema loaded once.
+if [ -f db/schema.sql ]; then
+  if ! mysqladmin ping --silent 2>/dev/null; then
+    mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld 2>/dev/null || true
+    (mysqld_safe --user=mysql >/dev/null 2>&1 &)
+    for i in $(seq 1 60); do mysqladmin ping --silent 2>/dev/null && break; sleep 1; done
+  fi
+  if ! mysql -e "USE telvanor" 2>/dev/null; then mysql < db/schema.sql; fi
+fi
+
+# A display for WinForms.
+if [ -z "${DISPLAY:-}" ]; then
+  export DISPLAY=:99
+  if ! xdpyinfo >/dev/null 2>&1 && ! pgrep -x Xvfb >/dev/null; then
+    (Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &)
+    sleep 2
+  fi
+fi
+export MONO_IOMAP=all
+
+if [ "$ROLE" = "test" ]; then
+  dotnet test tests/Telvanor.Tests.vbproj
+else
+  exe=008_AppLayout/src/bin/Debug/net48/Telvanor.exe
+  [ -f "$exe" ] || dotnet build 008_AppLayout/src/AppLayout.vbproj
+  exec mono "$exe" "$ROLE"
+fi

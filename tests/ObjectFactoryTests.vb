@@ -1,0 +1,12 @@
+Imports Xunit
+
+Public Class ObjectFactoryTests
+
+    <Fact>
+    Public Sub CreateObjectBuildsALoadedClassByNameWithConstructorArguments()
+        Dim loObject As Object = Global.Telvanor.ObjectFactory.ObjectFactory.CreateObject("mscorlib.dll", "System.Text.StringBuilder", New Object() {"abc", 10})
+        Assert.IsType(Of System.Text.StringBuilder)(loObject)
+        Assert.Equal("abc", loObject.ToString())
+    End Sub
+
+End Class
