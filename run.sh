@@ -12,6 +12,7 @@ command -v Xvfb >/dev/null || need+=(xvfb)
 command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need+=(mariadb-server)
 [ -d /usr/share/fonts/truetype/dejavu ] || need+=(fonts-dejavu-core)
 [ -n "$(ls /usr/lib/*/libtesseract.so.5* 2>/dev/null)" ] || need+=(libtesseract5)
+command -v dovecot >/dev/null || need+=(dovecot-imapd)
 for l in eng deu rus; do dpkg -s tesseract-ocr-$l >/dev/null 2>&1 || need+=(tesseract-ocr-$l); done
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
@@ -39,7 +40,11 @@ fi
 export MONO_IOMAP=all
 
 if [ "$ROLE" = "test" ]; then
-  dotnet test tests/Telvanor.Tests.vbproj
+  set +e
+  dotnet test tests/Telvanor.Tests.vbproj --logger "console;verbosity=normal" | tee /tmp/telvanor-test.log
+  rc=${PIPESTATUS[0]}
+  grep -E "^(Passed|Failed)!" /tmp/telvanor-test.log | tail -1 | sed -E 's/.*Failed: +([0-9]+), Passed: +([0-9]+), Skipped: +([0-9]+).*/\2 passed, \1 failed, \3 skipped/'
+  exit $rc
 else
   exe=008_AppLayout/src/bin/Debug/net48/Telvanor.exe
   [ -f "$exe" ] || dotnet build 008_AppLayout/src/AppLayout.vbproj

@@ -78,7 +78,7 @@ Public Class CacheViewer
                                                            ' Percentage of cached documents, e.g. 3 of 12 gives
                                                            ' 25; 1 of 8 gives 12.5, which CType rounds to even,
                                                            ' 12.
-                                                           _createdCharts(_categoryId).Segment = CType((_categoriesForCache(_categoryId) * 100) / _categoriesForTotal(_categoryId), Integer)
+                                                           _createdCharts(_categoryId).Segment = If(_categoriesForTotal(_categoryId) = 0, 0, CType((_categoriesForCache(_categoryId) * 100) / _categoriesForTotal(_categoryId), Integer))
                                                            _createdCharts(_categoryId).Total = _categoriesForTotal(_categoryId)
                                                            _createdCharts(_categoryId).InCache = _categoriesForCache(_categoryId)
                                                        End Sub)
@@ -111,7 +111,7 @@ Public Class CacheViewer
                     pnlCharts.Invoke(Sub() pnlCharts.Controls.Add(ctrl))
 
                     ctrl.Invoke(Sub()
-                                    ctrl.Segment = CType((_categoriesForCache(_categoryId) * 100) / _categoriesForTotal(_categoryId), Integer)
+                                    ctrl.Segment = If(_categoriesForTotal(_categoryId) = 0, 0, CType((_categoriesForCache(_categoryId) * 100) / _categoriesForTotal(_categoryId), Integer))
                                     _createdCharts(_categoryId).Total = _categoriesForTotal(_categoryId)
                                     _createdCharts(_categoryId).InCache = _categoriesForCache(_categoryId)
                                 End Sub)
@@ -133,7 +133,7 @@ Public Class CacheViewer
 #Region "Gestione pulsanti"
 
     Private Sub btnClearCache_Click(sender As Object, e As EventArgs) Handles btnClearCache.Click
-        Dim result As DialogResult = Kernel.MsgBox.Show("CONFERMI LO SVUOTAMENTO DELLA CACHE?", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.YesNo, Kernel.SysPaths.Instance.GetPath(Types.Path.ResourcesPath) & "images\32x32\Warning.png", 30)
+        Dim result As DialogResult = Kernel.MsgBox.Show("CONFERMI LO SVUOTAMENTO DELLA CACHE?", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.YesNo, Kernel.SysPaths.Instance.GetPath(Kernel.SysPath.ResourcesPath) & "images\32x32\Warning.png", 30)
         If result = DialogResult.Yes Then
             ' Disabled so a second click cannot call RunWorkerAsync while the cleaner is still
             ' busy.

@@ -123,7 +123,7 @@ Public Class ConditionEditor : Inherits TelvanorControl
 
                 If Not String.IsNullOrWhiteSpace(laConditions(i)) Then
 
-                    Dim laParts As String() = Split(laConditions(i), "*")
+                    Dim laParts As String() = Split(laConditions(i), vbTab)
 
                     ' Six parts marks a logical-operand line and anything else a condition line.
                     ' laParts(1) must hold an integer parent index, or CType throws.

@@ -44,7 +44,7 @@ Public Class DocumentEditor
 
 
     cmbAccess.Init()
-    ' Access is a comma-separated list; top-level nodes match on Name, child nodes on act.
+    ' Access is a comma-separated list; top-level and child nodes match on Name.
     For Each s As String In toDocument.Access.Split(","c)
       For Each node As TreeNode In cmbAccess.Nodes
         If node.Name = s Then
@@ -52,7 +52,7 @@ Public Class DocumentEditor
         End If
         If node.Nodes.Count > 0 Then
           For Each subnode In node.nodes
-            If subnode.act = s Then
+            If subnode.Name = s Then
               subnode.Checked = True
             End If
           Next

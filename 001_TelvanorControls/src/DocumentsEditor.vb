@@ -519,7 +519,7 @@ Public Class DocumentsEditor
             If (loDialog.ShowDialog() = DialogResult.OK) Then
                 ' The wizard type is created by name from its assembly and must implement
                 ' __scanningwizardform as well as being a Form.
-                Dim loForm = CType(ObjectFactory.ObjectFactory.CreateObject(Captions.ScanningWizardFormFullName, Captions.ScanningWizardFormDllName, Nothing), __scanningwizardform)
+                Dim loForm = CType(ObjectFactory.ObjectFactory.CreateObject(Captions.ScanningWizardFormDllName, Captions.ScanningWizardFormFullName, Nothing), __scanningwizardform)
                 loForm.__InitDocumentAddingWizard(Me._CategoryId, True, loDialog.FileName)
                 CType(loForm, Form).ShowDialog()
                 CType(loForm, Form).Dispose()
@@ -532,7 +532,7 @@ Public Class DocumentsEditor
         ' The button stays disabled while the wizard is shown and is enabled again after the
         ' reload.
         Me.btnScanNewDocument.Enabled = False
-        Dim loForm = CType(ObjectFactory.ObjectFactory.CreateObject(Captions.ScanningWizardFormFullName, Captions.ScanningWizardFormDllName, Nothing), __scanningwizardform)
+        Dim loForm = CType(ObjectFactory.ObjectFactory.CreateObject(Captions.ScanningWizardFormDllName, Captions.ScanningWizardFormFullName, Nothing), __scanningwizardform)
         loForm.__Init(Me._CategoryId)
         CType(loForm, Form).ShowDialog()
         CType(loForm, Form).Dispose()

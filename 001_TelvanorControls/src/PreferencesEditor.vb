@@ -16,6 +16,7 @@ Public Class PreferencesEditor
     Private _imlBranchImageList As New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = New Size(16, 16), .TransparentColor = Color.Transparent}
 
     Public Event Changed()
+    Private Shared ReadOnly maLanguages As Languages.Languages() = {Languages.Languages.English, Languages.Languages.Spanish, Languages.Languages.French, Languages.Languages.Italian, Languages.Languages.German, Languages.Languages.Russian}
 
     ''' <summary>
     ''' Must be paired with EndUpdate; suspends all three layout panels.
@@ -43,10 +44,10 @@ Public Class PreferencesEditor
         _imlBranchImageList.Images.Clear()
         _imlBranchImageList.Images.Add(My.Resources.Branch_EN)
         _imlBranchImageList.Images.Add(My.Resources.Branch_ES)
-        _imlBranchImageList.Images.Add(My.Resources.Branch_IT)
         _imlBranchImageList.Images.Add(My.Resources.Branch_FR)
-        _imlBranchImageList.Images.Add(My.Resources.Branch_RU)
+        _imlBranchImageList.Images.Add(My.Resources.Branch_IT)
         _imlBranchImageList.Images.Add(My.Resources.Branch_DE)
+        _imlBranchImageList.Images.Add(My.Resources.Branch_RU)
         cmbLanguage.Images = _imlBranchImageList
 
         cmbSkin.Init()
@@ -88,12 +89,11 @@ Public Class PreferencesEditor
         tvnRU.SelectedImageIndex = 5
         Countries.Add(tvnRU)
 
-        ' The Language setting is a position in this list, so reordering the nodes changes which
-        ' language a stored value selects.
+        ' maLanguages holds the Languages value of each node by position.
         cmbLanguage.Nodes = Countries
         For Each newNode As TreeNode In cmbLanguage.Nodes
             ' If no node has the stored index, nothing is selected.
-            If newNode.Index = toConfigurator.Language Then cmbLanguage.SelectedNode = newNode : Exit For
+            If maLanguages(newNode.Index) = toConfigurator.Language Then cmbLanguage.SelectedNode = newNode : Exit For
         Next
         cmbLanguage.RefreshCaption()
 
@@ -108,8 +108,8 @@ Public Class PreferencesEditor
 
     Private Sub cmbLanguage_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles cmbLanguage.AfterSelect
         ' Action Unknown means the selection was set from code, not by the user.
-        If e.Action <> TreeViewAction.Unknown AndAlso _startup AndAlso _configurator.Language <> cmbLanguage.SelectedNode.Index Then
-            _configurator.Language = cmbLanguage.SelectedNode.Index
+        If e.Action <> TreeViewAction.Unknown AndAlso _startup AndAlso _configurator.Language <> maLanguages(cmbLanguage.SelectedNode.Index) Then
+            _configurator.Language = maLanguages(cmbLanguage.SelectedNode.Index)
             MsgBox.Show(My.Resources.LanguageChange, MessageboxStyle.Confirmation, MessageboxButtonsStyle.Ok, My.Resources.LanguageChangeTitle, 0)
             IsDirty = True
             RaiseEvent Changed()
@@ -142,10 +142,10 @@ Public Class PreferencesEditor
                     _configurator.PaletteCustomName = cmbSkin.SelectedNode.Name.ToString
 
                     Dim kp As New KryptonPalette
-                    Dim tp As ThemePalettes
+                    Dim tp As ThemePalettes.ThemePalettes
                     ' Custom skin node names must match a ThemePalettes member, or Enum.Parse
                     ' throws.
-                    tp = System.Enum.Parse(GetType(ThemePalettes), _configurator.PaletteCustomName)
+                    tp = System.Enum.Parse(GetType(ThemePalettes.ThemePalettes), _configurator.PaletteCustomName)
                     kp.Import(ThemePalettesLibrary.GetThemePalette(tp))
                     GlobalInstances.KryptonManager.GlobalPalette = kp
                 Else

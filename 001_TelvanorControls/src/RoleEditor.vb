@@ -31,7 +31,7 @@ Public Class RoleEditor
         grdItems.AlternatingRowsDefaultCellStyle.BackColor = colEven
         grdItems.AlternatingRowsDefaultCellStyle.ForeColor = colEvenFront
 
-        Me.grdItems.CreateColumns(User.GetColumns)
+        GridHelper.CreateColumns(Me.grdItems, User.GetColumns)
 
         For Each column As DataGridViewColumn In Me.grdItems.Columns
             column.HeaderText = New Translator().GetCaption(column.HeaderText, GlobalInstances.Language)

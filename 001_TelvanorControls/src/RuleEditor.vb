@@ -69,8 +69,8 @@ Public Class RuleEditor
         chkUseOutputDirectory.Checked = moRule.Use_Output_Directory
         chkUseEmail.Checked = moRule.Use_Email
 
-        ' Access is a comma-separated list. Top-level nodes are matched by Name and child nodes by
-        ' Text. An empty Access splits into one empty entry.
+        ' Access is a comma-separated list. Top-level nodes and child nodes are matched by Name.
+        ' An empty Access splits into one empty entry.
         For Each lcAccessName As String In moRule.Access.Split(CChar(","))
             For Each loTreeNode As TreeNode In cmbAccess.Nodes
                 If loTreeNode.Name = lcAccessName Then
@@ -78,7 +78,7 @@ Public Class RuleEditor
                 End If
                 If loTreeNode.Nodes.Count > 0 Then
                     For Each loSubTreeNode In loTreeNode.Nodes
-                        If loSubTreeNode.Text = lcAccessName Then
+                        If loSubTreeNode.Name = lcAccessName Then
                             loSubTreeNode.Checked = True
                         End If
                     Next
@@ -97,7 +97,7 @@ Public Class RuleEditor
             If loUsers.Count > 0 Then
                 For Each loTreeNode As TreeNode In cmbAccess.Nodes
                     For Each loSubTreeNode In loTreeNode.Nodes
-                        If loSubTreeNode.Text = loUsers.Items(0).Pk_id.ToString Then
+                        If loSubTreeNode.Name = loUsers.Items(0).Pk_id.ToString Then
                             loSubTreeNode.Checked = True
                             moRule.Access = loUsers.Items(0).Pk_id.ToString
                         End If

@@ -95,6 +95,7 @@ Public Class SettingsEditor
         Me.vp_TempConfig.Language = ToConfigurator.Language
 
         Me.vp_TempConfig.Palette = ToConfigurator.Palette
+        Me.vp_TempConfig.PaletteCustomName = ToConfigurator.PaletteCustomName
         Me.vp_TempConfig.SmtpPort = ToConfigurator.SmtpPort
         Me.vp_TempConfig.SmtpServer = ToConfigurator.SmtpServer
 

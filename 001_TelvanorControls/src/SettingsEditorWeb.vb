@@ -53,6 +53,7 @@ Public Class SettingsEditorWeb
         configWorker.OutputDirectory = toConfigurator.OutputDirectory
         configWorker.Language = toConfigurator.Language
         configWorker.Palette = toConfigurator.Palette
+        configWorker.PaletteCustomName = toConfigurator.PaletteCustomName
         configWorker.SmtpPort = toConfigurator.SmtpPort
         configWorker.SmtpServer = toConfigurator.SmtpServer
         configWorker.IP = toConfigurator.IP

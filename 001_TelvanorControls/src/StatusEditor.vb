@@ -71,7 +71,7 @@ Public Class StatusEditor
 
         For Each oNode As TreeNode In Me.cmbAccess.CheckedNodes
             If oNode.Checked = True Then
-                result &= oNode.Name & ", "
+                result &= oNode.Name & ","
             End If
         Next
         result = result.Trim(New Char() {","c})
@@ -128,9 +128,9 @@ Public Class StatusEditor
             For Each oNode As TreeNode In Me.cmbAccess.Nodes
                 If oNode.Name = lcUser Then oNode.Checked = True
                 If oNode.Nodes.Count > 0 Then
-                    ' Top-level nodes match on Name, sub-nodes on Text.
+                    ' Top-level nodes and sub-nodes match on Name.
                     For Each oSubNode In oNode.Nodes
-                        If oSubNode.Text = lcUser Then oSubNode.Checked = True
+                        If oSubNode.Name = lcUser Then oSubNode.Checked = True
                     Next
                 End If
             Next
@@ -150,7 +150,7 @@ Public Class StatusEditor
                     ' replaced by that single user's id rather than appended to.
                     If oNode.Checked = True Then
                         For Each oSubNode In oNode.Nodes
-                            If oSubNode.Text = oUser.Item(0).Pk_id.ToString Then
+                            If oSubNode.Name = oUser.Item(0).Pk_id.ToString Then
                                 oSubNode.Checked = True
                                 Me.mcStatus.Access = oUser.Item(0).Pk_id.ToString
                             End If

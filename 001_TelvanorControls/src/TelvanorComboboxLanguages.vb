@@ -45,38 +45,38 @@ Public Class TelvanorComboboxLanguages : Inherits TelvanorComboboxTreeView
             ' italiano
             Dim nodeItaliano As New TreeNode(StringTable.ItalianCaption())
             nodeItaliano.Name = StringTable.ItalianId()
-            nodeItaliano.ImageIndex = 1
-            nodeItaliano.SelectedImageIndex = 1
+            nodeItaliano.ImageIndex = 0
+            nodeItaliano.SelectedImageIndex = 0
             _Result.Add(nodeItaliano)
             ' inglese
             Dim nodeInglese As New TreeNode(StringTable.EnglishCaption())
             nodeInglese.Name = StringTable.EnglishId()
-            nodeInglese.ImageIndex = 2
-            nodeInglese.SelectedImageIndex = 2
+            nodeInglese.ImageIndex = 1
+            nodeInglese.SelectedImageIndex = 1
             _Result.Add(nodeInglese)
             ' spagnolo
             Dim nodeSpagnolo As New TreeNode(StringTable.SpanishCaption())
             nodeSpagnolo.Name = StringTable.SpanishId()
-            nodeSpagnolo.ImageIndex = 3
-            nodeSpagnolo.SelectedImageIndex = 3
+            nodeSpagnolo.ImageIndex = 2
+            nodeSpagnolo.SelectedImageIndex = 2
             _Result.Add(nodeSpagnolo)
             ' france
             Dim nodeFrancese As New TreeNode(StringTable.FrenchCaption())
             nodeFrancese.Name = StringTable.FrenchId()
-            nodeFrancese.ImageIndex = 4
-            nodeFrancese.SelectedImageIndex = 4
+            nodeFrancese.ImageIndex = 3
+            nodeFrancese.SelectedImageIndex = 3
             _Result.Add(nodeFrancese)
             ' polacco
             Dim nodePolacco As New TreeNode(StringTable.PolishCaption())
             nodePolacco.Name = StringTable.PolishId()
-            nodePolacco.ImageIndex = 5
-            nodePolacco.SelectedImageIndex = 5
+            nodePolacco.ImageIndex = 4
+            nodePolacco.SelectedImageIndex = 4
             _Result.Add(nodePolacco)
             ' tedesco
             Dim nodeTedesco As New TreeNode(StringTable.GermanCaption())
             nodeTedesco.Name = StringTable.GermanId()
-            nodeTedesco.ImageIndex = 6
-            nodeTedesco.SelectedImageIndex = 6
+            nodeTedesco.ImageIndex = 5
+            nodeTedesco.SelectedImageIndex = 5
             _Result.Add(nodeTedesco)
 
             ' Nodes must be assigned before the loop below, which searches Me.Nodes.

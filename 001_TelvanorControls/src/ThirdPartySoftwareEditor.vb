@@ -77,7 +77,7 @@ Public Class ThirdPartySoftwareEditor
 
                 End If
             Catch ex As Exception
-                GlobalInstances.Logger.Write("Init libre office", MessageType.Failure)
+                GlobalInstances.Logger.__Write("Init libre office", MessageType.Failure)
             End Try
         End If
 
@@ -90,7 +90,7 @@ Public Class ThirdPartySoftwareEditor
 
                 End If
             Catch ex As Exception
-                GlobalInstances.Logger.Write("Init ImageMagick", MessageType.Failure)
+                GlobalInstances.Logger.__Write("Init ImageMagick", MessageType.Failure)
             End Try
         End If
     End Sub
@@ -102,7 +102,7 @@ Public Class ThirdPartySoftwareEditor
 
         If String.IsNullOrEmpty(txtLibreOffice.Text) Then
             If Not tlIsSilen Then
-                MsgBox.Show("É necessario inserire un valore in libreOffice")
+                MsgBox.Show("É necessario inserire un valore in libreOffice", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
 
             End If
             Return False
@@ -110,7 +110,7 @@ Public Class ThirdPartySoftwareEditor
         End If
         If String.IsNullOrEmpty(txtImageMagick.Text) Then
             If Not tlIsSilen Then
-                MsgBox.Show("É necessario inserire un valore in ImageMagick")
+                MsgBox.Show("É necessario inserire un valore in ImageMagick", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
             End If
             Return False
         End If
@@ -118,14 +118,14 @@ Public Class ThirdPartySoftwareEditor
         ' Either way of building the path is accepted if the file exists.
         If Not IO.File.Exists(IO.Path.Combine(txtLibreOffice.Text, "program\python.exe")) And Not IO.File.Exists(txtLibreOffice.Text & "\program\python.exe") Then
             If Not tlIsSilen Then
-                MsgBox.Show("É necessario inserire un valore in libreOffice")
+                MsgBox.Show("É necessario inserire un valore in libreOffice", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
 
             End If
             Return False
         End If
-        If Not IO.File.Exists(IO.Path.Combine(txtImageMagick.Text, "convert.exe")) And Not IO.File.Exists(txtImageMagick.Text & "\program\python.exe") Then
+        If Not IO.File.Exists(IO.Path.Combine(txtImageMagick.Text, "convert.exe")) And Not IO.File.Exists(txtImageMagick.Text & "\convert.exe") Then
             If Not tlIsSilen Then
-                MsgBox.Show("É necessario inserire un valore in ImageMagick")
+                MsgBox.Show("É necessario inserire un valore in ImageMagick", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
             End If
             Return False
         End If
@@ -141,12 +141,6 @@ Public Class ThirdPartySoftwareEditor
     Private Sub txtImageMagick_Changed(sender As Object, e As EventArgs) Handles txtImageMagick.Changed
         If _isEnabled Then
 
-            ' Case-sensitive test: "C:\IM" becomes "C:\IM\Images". If setting Text raises Changed
-            ' again, the new value already ends in "Images", so nothing is appended twice.
-            If Not txtImageMagick.text.EndsWith("Images") Then
-                txtImageMagick.text = IO.Path.Combine(txtImageMagick.Text, "Images")
-
-            End If
             ' The configuration is written before the Changed event is raised, so listeners read
             ' the new value.
             _Configuration.ImageMagick = txtImageMagick.Text

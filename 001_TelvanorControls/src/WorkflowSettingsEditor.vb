@@ -86,11 +86,11 @@ Public Class WorkflowSettingsEditor
     Public Function IsValid() As Boolean
         ' In client mode both directories may be left empty.
         If String.IsNullOrEmpty(txtInputDirectory.Text) And Not ClientMode Then
-            Kernel.MsgBox.Show("", , , "")
+            Kernel.MsgBox.Show("", MessageboxStyle.Warning, MessageboxButtonsStyle.OK, "")
             Return False
         End If
         If String.IsNullOrEmpty(txtOutputDirectory.Text) And Not ClientMode Then
-            Kernel.MsgBox.Show("", , , "")
+            Kernel.MsgBox.Show("", MessageboxStyle.Warning, MessageboxButtonsStyle.OK, "")
             Return False
         End If
         Return True

@@ -38,7 +38,7 @@ Public Class frmMySQLClientWizard
 
         ' The test connects to the mysql schema, so it succeeds only if this login may open that
         ' schema.
-        Dim CONNECT_STRING = "Database=mysql;" & "Data Source=" & Me.ServerBox.Text & ";User Id=" & Me.LoginBox.Text & ";Password=" & Me.PasswordBox.Text & ";charset=utf8; Max Pool Size=0;convertzerodatetime=True;Allow Zero Datetime=True;"
+        Dim CONNECT_STRING = "Database=mysql;" & "Data Source=" & Me.ServerBox.Text & ";User Id=" & Me.LoginBox.Text & ";Password=" & Me.PasswordBox.Text & ";charset=utf8;convertzerodatetime=True;Allow Zero Datetime=True;"
 
         Try
 
@@ -60,7 +60,7 @@ Public Class frmMySQLClientWizard
         End Try
 
         Me.StatusLabel.StateCommon.TextColor = Color.Green
-        Me.StatusLabel.Text = New Translator().GetCaption("Проверка не пройдена. Текст ошибки: ", GlobalInstances.Language) & New Translator().GetCaption("Проверка пройдена. Сохраните изменения.", GlobalInstances.Language)
+        Me.StatusLabel.Text = New Translator().GetCaption("Проверка пройдена. Сохраните изменения.", GlobalInstances.Language)
         Me.SaveButton.Enabled = True
 
     End Sub
@@ -70,7 +70,7 @@ Public Class frmMySQLClientWizard
     ''' </summary>
     ''' <returns>Тип данных: ТекстоваяСтрока</returns>
     ''' <remarks></remarks>
-    Public Function __GetLogin() As String Implements __mysqlclientwizardform.GetLogin
+    Public Function __GetLogin() As String Implements __mysqlclientwizardform.__GetLogin
         ' Returns the box text as it is when called.
         Return Me.LoginBox.Text
     End Function
@@ -80,7 +80,7 @@ Public Class frmMySQLClientWizard
     ''' </summary>
     ''' <returns>Тип данных: ТекстоваяСтрока</returns>
     ''' <remarks></remarks>
-    Public Function __GetPassword() As String Implements __mysqlclientwizardform.GetPassword
+    Public Function __GetPassword() As String Implements __mysqlclientwizardform.__GetPassword
         Return Me.PasswordBox.Text
     End Function
 
@@ -89,7 +89,7 @@ Public Class frmMySQLClientWizard
     ''' </summary>
     ''' <returns>Тип данных: ТекстоваяСтрока</returns>
     ''' <remarks></remarks>
-    Public Function __GetServer() As String Implements __mysqlclientwizardform.GetServer
+    Public Function __GetServer() As String Implements __mysqlclientwizardform.__GetServer
         Return Me.ServerBox.Text
     End Function
 

@@ -73,7 +73,7 @@ Partial Public Class frmMySQLWebServerWizard
         'меняем экраны
         StatusLabel.StateCommon.TextColor = Color.Green
 
-        StatusLabel.Text = New Languages.Translator().GetCaption(My.labels.wbi_fail_database_connection, GlobalInstances.Language) & New Languages.Translator().GetCaption(My.labels.wbi_database_connection_success, GlobalInstances.Language)
+        StatusLabel.Text = New Languages.Translator().GetCaption(My.labels.wbi_database_connection_success, GlobalInstances.Language)
 
         ' Main panel is hidden from here on, so the login getters return the values that just
         ' connected.

@@ -62,7 +62,7 @@ Public Class frmScanningWizard
         ' A categoryId of 0, or the id of the documents root category, collects languages from all
         ' categories. Any other id uses only that category. The name lookup must return at least
         ' one item.
-        If (categoryId = 0) Or (categoryId = categories.__Items.Item(0).__Pk_id) Then
+        If (categoryId = 0) OrElse (categoryId = categories.__Items.Item(0).__Pk_id) Then
             categoryItems.__GetAll()
         Else
             categoryItems.__GetById(categoryId)
@@ -463,7 +463,7 @@ Public Class frmScanningWizard
     End Sub
 
     Public Sub __InitDocumentAddingWizard(ByVal tnCategoryId As Integer, Optional ByVal tlSmallSize As Boolean = False, _
-        Optional ByVal tcFileName As String = "")
+        Optional ByVal tcFileName As String = "") Implements __scanningwizardform.__InitDocumentAddingWizard
         cmbLanguages.Init(GetCategoriesImport(tnCategoryId))
 
         btnSave.Tag = "DocumentAddingWizard"

@@ -1,6 +1,6 @@
 Imports Telvanor.Types
-Imports IniFileParser
-Imports IniFileParser.Model
+Imports IniParser
+Imports IniParser.Model
 Imports Microsoft.Win32
 Imports Telvanor.Security
 Imports Telvanor.Languages
@@ -50,7 +50,7 @@ Partial Public Class Configurator
     End Function
 
     Private Sub LoadConfiguration()
-        Dim parser As New IniFileParser.IniFileParser()
+        Dim parser As New IniParser.FileIniDataParser()
         Dim IniPath As String = Path.Combine(GetCurrentDirectory(), a.t.cx())
         ' A missing file is created empty, so it parses to zero sections and the setup wizard for
         ' this role runs below.
@@ -246,7 +246,7 @@ Partial Public Class Configurator
         ' The tick is skipped while a check is running, because RunWorkerAsync throws when the
         ' worker is busy.
         If _LicenseValidator.IsBusy Then Exit Sub
-        If Now.Subtract(_LastLicenseSuccessfulValidation).Hours < 1 Then Exit Sub
+        If Now.Subtract(_LastLicenseSuccessfulValidation).TotalHours < 1 Then Exit Sub
         _LicenseValidator.RunWorkerAsync()
     End Sub
 
@@ -352,7 +352,7 @@ Partial Public Class Configurator
     ''' Sections absent from the file are skipped, so only the role's own sections are rewritten.
     ''' </summary>
     Public Sub Save()
-        Dim parser As New IniFileParser.IniFileParser()
+        Dim parser As New IniParser.FileIniDataParser()
         Dim IniPath As String = Path.Combine(GetCurrentDirectory(), a.t.cx())
         Dim data As IniData = parser.ReadFile(IniPath)
         Dim k As New KeyData(a.t.cz()) With {
@@ -369,9 +369,10 @@ Partial Public Class Configurator
         data.Sections(a.t.cy).SetKeyData(k)
         If Not String.IsNullOrEmpty(ConnectionString) Then
             k = New KeyData(a.t.dc)
-            ' Passwords are encrypted again on every save, so plain text never reaches the file.
+            ' Passwords are encrypted again on every save, so plain text never reaches the file. The
+            ' a.t.ec suffix that loading appends is left out, so it is not stored twice.
             Using encr As New Encryptor
-                k.Value = encr.Encrypt(ConnectionString)
+                k.Value = encr.Encrypt(If(ConnectionString.EndsWith(a.t.ec), ConnectionString.Substring(0, ConnectionString.Length - a.t.ec.Length), ConnectionString))
             End Using
             data.Sections(a.t.db).SetKeyData(k)
         End If

@@ -52,9 +52,9 @@ Public Class FileExecutor
 	''' uses that category alone. The System category must exist, because __Items(0) is read.
 	''' </summary>
 	Private Function GetLanguagesList(Optional tnCategoryId As Integer = 0) As List(Of String)
-		Dim loCategories As __categories = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__categories", Nothing), __categories)
+		Dim loCategories As __categories = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_CATEGORIES, Nothing), __categories)
 		loCategories.__GetByName(New Translator().GetCaption(CategoriesCaptions.System, GlobalInstances.Language))
-		Dim oCategories As __categories = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__categories", Nothing), __categories)
+		Dim oCategories As __categories = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_CATEGORIES, Nothing), __categories)
 
 		If tnCategoryId = 0 Or tnCategoryId = loCategories.__Items(0).__Pk_id Then
 			oCategories.__GetAll()
@@ -103,7 +103,7 @@ Public Class FileExecutor
 			tcGroupId = Guid.NewGuid.ToString
 		End If
 
-		Dim loschemaDocument As __document = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__document", loParameters), __document)
+		Dim loschemaDocument As __document = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_DOCUMENT, loParameters), __document)
 
 		' Blocks with no timeout until the file can be opened exclusively.
 		Do While IsFileLocked(tcFileName)
@@ -116,9 +116,9 @@ Public Class FileExecutor
 			.__Edited_Date = loDate
 			.__Group_id = tcGroupId
 			If tlFromMail Then
-				.__Source = MainCaptions.MailFile & tcFileName
+				.__Source = MainCaptions.MailFile & "|" & tcFileName
 			Else
-				.__Source = MainCaptions.LocalFile & tcFileName
+				.__Source = MainCaptions.LocalFile & "|" & tcFileName
 			End If
 
 			.__Name = Path.GetFileNameWithoutExtension(tcFileName)
@@ -128,11 +128,11 @@ Public Class FileExecutor
 			.__Comment = tcComment
 		End With
 
-		Dim schemaCategory As __categories = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__categories", Nothing), __categories)
+		Dim schemaCategory As __categories = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_CATEGORIES, Nothing), __categories)
 		schemaCategory.__GetByName(New Translator().GetCaption(CategoriesCaptions.System, GlobalInstances.Language))
 		loschemaDocument.__Fk_Category = schemaCategory.__Items(0).__Pk_id
 
-		Dim oDocuments As __documents = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__documents", Nothing), __documents)
+		Dim oDocuments As __documents = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_DOCUMENTS, Nothing), __documents)
 		oDocuments.__Items.Add(loschemaDocument)
 		' The save runs before the delete, so if the save throws, the source file stays on
 		' disk.
@@ -148,12 +148,12 @@ Public Class FileExecutor
 			GlobalInstances.Logger.__Write(ex.Message & vbCrLf & ex.StackTrace, MessageType.Critical)
 		End Try
 
-		Dim loTasks As __tasks = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__tasks", Nothing), __tasks)
+		Dim loTasks As __tasks = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_TASKS, Nothing), __tasks)
 		' The saved document is the only item in this collection, so its key is taken from
 		' index 0.
 		loParameters = New Object() {0, oDocuments.__Items(0).__Pk_id}
 
-		Dim loTask As __task = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", "__task", loParameters), __task)
+		Dim loTask As __task = DirectCast(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", CLASSES_BUSINESS_OBJECTS.CLASS_TASK, loParameters), __task)
 
 		loTasks.__Items.Add(loTask)
 		loTasks.__Save()
@@ -291,8 +291,8 @@ Public Class FileExecutor
 		Dim lcText As String = String.Empty
 
 		Using lcontent As New MemoryStream(toDocument.__Content)
-			' The type must equal ".docx" exactly in lower case, including the dot.
-			If toDocument.__Type.ToLower = ".docx" Then
+			' The stored type is upper case without the dot (see AddDocumentToQueue).
+			If toDocument.__Type.ToLower = "docx" Then
 				Dim doc As XWPFDocument = New XWPFDocument(lcontent)
 				' Reads paragraph text first and table cells after it, with one line per
 				' paragraph or cell.
@@ -310,7 +310,7 @@ Public Class FileExecutor
 
 				lcText = OcrLanguage.LanguageResultPlain & lcText & OcrLanguage.LanguageResultEnd
 			End If
-			If toDocument.__Type.ToLower = ".xlsx" Then
+			If toDocument.__Type.ToLower = "xlsx" Then
 				Dim book As XSSFWorkbook = New XSSFWorkbook(lcontent)
 				For i As Integer = 0 To book.NumberOfSheets - 1
 					Dim sheet As ISheet = book.GetSheetAt(i)
@@ -389,9 +389,9 @@ Public Class FileExecutor
 
 		' With no text layer, confidence is the sum divided by the number of images, capped at
 		' 100. For example, 2 images in 2 languages scoring 80, 70, 60 and 90 give 300 / 2 =
-		' 150, which becomes 100. Any text layer gives 100.
+		' 150, which becomes 100. Any text layer gives 100; no text and no image gives 0.
 		If String.IsNullOrWhiteSpace(lcResult) Then
-			Dim lnRc As Double = rc / lnImagesCount
+			Dim lnRc As Double = If(lnImagesCount = 0, 0, rc / lnImagesCount)
 
 			If lnRc > 100 Then
 				lnRc = 100

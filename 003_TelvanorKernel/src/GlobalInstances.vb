@@ -13,7 +13,7 @@ Imports Krypton.Toolkit
 Imports NTwain
 
 Public Module GlobalInstances
-    Public User As String = vfpTilde
+    Public User As String = String.Empty
     Public UserId As Integer
     Public Configurator As Configurator
     Public Language As Languages.Languages = Languages.Languages.English
@@ -51,7 +51,7 @@ Public Module GlobalInstances
             Return
         End If
 
-        Dim toTasks As __tasks = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+        Dim toTasks As __tasks = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_BUSINESS_OBJECTS, CLASSES_BUSINESS_OBJECTS.CLASS_TASKS, Nothing)
 
         toTasks.__GetAll()
 
@@ -68,7 +68,7 @@ Public Module GlobalInstances
             Next
 
             If llAux = False And Queue.Count < 3 Then
-                Dim toDocument As __documents = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+                Dim toDocument As __documents = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_BUSINESS_OBJECTS, CLASSES_BUSINESS_OBJECTS.CLASS_DOCUMENTS, Nothing)
 
                 toDocument.__GetById(toTasks.__Items(lnCountTasks).__Fk_Document)
 
@@ -83,12 +83,12 @@ Public Module GlobalInstances
     End Sub
 
     Public Sub Init()
-        Logger = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+        Logger = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_LOGS, CLASSES_LOGS.CLASS_LOGGER, Nothing)
         ' A default palette is applied before Configurator is built, so anything shown while it
         ' loads uses this theme.
         KryptonManager.GlobalPaletteMode = PaletteModeManager.Office2010Black
         Configurator = New Configurator(False)
-        If Configurator.Palette = PaletteModeManager.ProfessionalCustom And Not String.IsNullOrEmpty(Configurator.PaletteCustomName) Then
+        If Configurator.Palette = PaletteModeManager.Custom And Not String.IsNullOrEmpty(Configurator.PaletteCustomName) Then
             Dim loPalette = New KryptonPalette()
             ' Enum.Parse throws if PaletteCustomName is not a ThemePalettes member, and nothing
             ' here catches it.
@@ -102,7 +102,7 @@ Public Module GlobalInstances
         ' the service setup.
         If Not StopApp = True AndAlso Not App.GetAppType = AppType.Screenshot Then
             If String.IsNullOrEmpty(Configurator.ConnectionString) Then
-                MsgBox.Show(vfpTilde, MessageboxStyle.Error, MessageboxButtonsStyle.Ok, vfpTilde, 0)
+                MsgBox.Show("No database connection is configured.", MessageboxStyle.Error, MessageboxButtonsStyle.Ok, "Error", 0)
                 ' StopApp tells callers to shut down. Queue, Tasks and MailClient stay Nothing in
                 ' this case.
                 StopApp = True
@@ -110,14 +110,14 @@ Public Module GlobalInstances
             End If
 
             If App.GetAppType = AppType.Client Then
-                Logger.__Write(vfpTilde & User & ".", MessageType.Info)
+                Logger.__Write("User logged in: " & User & ".", MessageType.Info)
             End If
 
             If App.GetAppType = AppType.Service Then
-                MailClient = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+                MailClient = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_MAIL, CLASSES_MAIL.CLASS_MAILER, Nothing)
                 Queue = New List(Of __document)
                 Tasks = New List(Of __taskforgrid)
-                Logger.__Write(vfpTilde, MessageType.Info)
+                Logger.__Write("Service started.", MessageType.Info)
 
                 ' TasksTimer is created only for the service and fires every 30 s. Assigning the
                 ' WithEvents field hooks up TasksTimerHandler.

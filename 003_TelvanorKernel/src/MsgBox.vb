@@ -24,10 +24,10 @@ Public Class MsgBox
         tcMessage = loTranslator.GetCaption(tcMessage, GlobalInstances.Language)
         tcTitle = loTranslator.GetCaption(tcTitle, GlobalInstances.Language)
 
-        Dim loMessageboxForm As __messageboxform = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+        Dim loMessageboxForm As __messageboxform = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_FORMS, CLASSES_FORMS.CLASS_MESSAGEBOX_FORM, Nothing)
         loMessageboxForm.__Init(tcMessage, toMessageboxStyle, toMessageboxButtonsStyle, tcTitle)
 
-        With loMessageboxForm
+        With CType(loMessageboxForm, Form)
             .Height += tnExtraHeight
             ' TopMost keeps the dialog above other windows, such as stacked notifications.
             .TopMost = True

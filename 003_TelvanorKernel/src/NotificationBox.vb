@@ -38,7 +38,7 @@ Public Class NotificationBox
         ' The loop below then disposes and drops every form that is disposed or not visible.
         For Each loFormToRemove In opennedForms
             If Not loFormToRemove.IsDisposed Then
-                CType(loFormToRemove, __na3488b9631c662a0d7630664).__HideImmediately()
+                CType(loFormToRemove, __notificationform).__HideImmediately()
             End If
         Next
 
@@ -52,9 +52,9 @@ Public Class NotificationBox
                                             tcMessage = loTranslator.GetCaption(tcMessage, GlobalInstances.Language)
                                             tcTitle = loTranslator.GetCaption(tcTitle, GlobalInstances.Language)
 
-                                            Dim loNotification As __na3488b9631c662a0d7630664 = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+                                            Dim loNotification As __notificationform = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_FORMS, CLASSES_FORMS.CLASS_NOTIFICATION_FORM, Nothing)
 
-                                            With loNotification
+                                            With CType(loNotification, Form)
                                                 ' The extra height is added before positioning, so
                                                 ' the bottom edge still lands on the working area.
                                                 .Height += tnExtraHeight
@@ -90,7 +90,7 @@ Public Class NotificationBox
                                                     Dim llRepeatedNotification As Boolean = False
                                                     For Each loFormToRemove In opennedForms
                                                         If Not loFormToRemove.IsDisposed Then
-                                                            If loFormToRemove.Location = loNotification.Location Then
+                                                            If loFormToRemove.Location = .Location Then
                                                                 llRepeatedNotification = True
                                                                 Exit For
                                                             End If
@@ -105,7 +105,7 @@ Public Class NotificationBox
                                                         .Top = .Top - lnTotalMultipleNotificationHeight
                                                     End If
                                                 End If
-                                                .__Init(tcMessage, toMessageboxStyle, tcTitle)
+                                                loNotification.__Init(tcMessage, toMessageboxStyle, tcTitle)
 
                                                 ' It is registered before Show so the next call
                                                 ' counts its height.

@@ -15,7 +15,7 @@ Public Class OcrEngine
     ''' Снять задачу и блокировку с документа
     ''' </summary>
     ''' <param name="toDocument">Документ</param>
-    Private Sub UnlockDocument(toDocument As Reflection.Telvanor.BusinessObjects.__document)
+    Private Sub UnlockDocument(toDocument As Reflection.Reflection.Telvanor.BusinessObjects.__document)
         ' Busy-waits without sleeping until the shared lock is taken, so the task list is
         ' never changed by two threads at once.
         Dim llLocked As Boolean = False
@@ -34,7 +34,7 @@ Public Class OcrEngine
                             ' The database lock is released only when a matching in-memory
                             ' task was found.
                             CType(ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectDocuments, Nothing),
-                                  Reflection.Telvanor.BusinessObjects.__documents).__TryUnlock(toDocument.__Pk_id, GlobalInstances.UserId)
+                                  Reflection.Reflection.Telvanor.BusinessObjects.__documents).__TryUnlock(toDocument.__Pk_id, GlobalInstances.UserId)
                             Exit For
                         End If
                     Next
@@ -48,7 +48,7 @@ Public Class OcrEngine
     ''' Выполнить обработку файла
     ''' </summary>
     ''' <param name="toDocument">Документ для обработки</param>
-    Public Sub ExecuteFile(toDocument As Reflection.Telvanor.BusinessObjects.__document)
+    Public Sub ExecuteFile(toDocument As Reflection.Reflection.Telvanor.BusinessObjects.__document)
         Dim lcSourceFilePath As String = String.Empty
         ' Определяем файл для распознавания
         Select Case toDocument.__Source.Split("|")(0)
@@ -62,37 +62,37 @@ Public Class OcrEngine
                 lcSourceFilePath = Constants.Unknown
         End Select
 
-        GlobalInstances.Logger.__Write($"{Constants.MessageFileSentToExecute}{lcSourceFilePath}", Types.MessageType.Debug)
+        GlobalInstances.Logger.__Write($"{Constants.MessageFileSentToExecute}{lcSourceFilePath}", MessageType.Debug)
 
         Dim fExecutor As New FileExecutor()
 
         ' Bitmap, PDF and office files fall through to categorising, saving and routing;
         ' archives and unknown files return early.
         Select Case FileTypeChecker.GetFileType(lcSourceFilePath)
-            Case Types.FileType.Bitmap
+            Case FileType.Bitmap
                 Dim lcOCRResult As DocumentResult = fExecutor.ExecuteBitmapFile(toDocument)
                 toDocument.__Ocr_Data = lcOCRResult.Data
                 toDocument.__Confidence = lcOCRResult.Confidence
                 lcOCRResult = Nothing
-            Case Types.FileType.Pdf
+            Case FileType.Pdf
                 Dim lcOCRResult As DocumentResult = fExecutor.ExecutePdfFile(toDocument)
                 toDocument.__Ocr_Data = lcOCRResult.Data
                 toDocument.__Confidence = lcOCRResult.Confidence
                 lcOCRResult = Nothing
-            Case Types.FileType.Office
+            Case FileType.Office
                 Dim lcOCRResult As DocumentResult = fExecutor.ExecuteOfficeFile(toDocument)
                 toDocument.__Ocr_Data = lcOCRResult.Data
                 toDocument.__Confidence = lcOCRResult.Confidence
                 lcOCRResult = Nothing
-            Case Types.FileType.Archive
+            Case FileType.Archive
                 ' The archive itself is not saved or routed; only its lock and task are
                 ' released.
                 fExecutor.ExecuteArchiveFile(toDocument)
                 UnlockDocument(toDocument)
                 Exit Sub
-            Case Types.FileType.Unknown
+            Case FileType.Unknown
                 ' An unknown file is not saved and its source file stays in place.
-                GlobalInstances.Logger.__Write($"{Constants.UnknownFileType}{lcSourceFilePath}{Constants.Point}", Types.MessageType.Info)
+                GlobalInstances.Logger.__Write($"{Constants.UnknownFileType}{lcSourceFilePath}{Constants.Point}", MessageType.Info)
                 UnlockDocument(toDocument)
                 Exit Sub
         End Select
@@ -102,7 +102,7 @@ Public Class OcrEngine
         If toDocument.__Source.Split("|")(0) = Constants.SourceFileMonitor Or
            toDocument.__Source.Split("|")(0) = Constants.SourceHotFolder Then
 
-            Dim lcCategoriesList As Reflection.Telvanor.BusinessObjects.__categories =
+            Dim lcCategoriesList As Reflection.Reflection.Telvanor.BusinessObjects.__categories =
                 ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectCategories, Nothing)
             lcCategoriesList.__GetAll()
 
@@ -119,36 +119,36 @@ Public Class OcrEngine
                 If Validator.IsValid(toDocument.__Ocr_Data, category.__Condition) Then
                     toDocument.__Fk_Category = category.__Pk_id
                     GlobalInstances.Logger.__Write($"{Constants.AssigningOfDefaultCategory}{lcSourceFilePath}{Constants.Point}",
-                                                   Types.MessageType.Debug)
+                                                   MessageType.Debug)
                     Exit For
                 End If
             Next
         End If
 
         ' Сохраняем документ в л/б
-        Dim lcDocuments As Reflection.Telvanor.BusinessObjects.__documents =
+        Dim lcDocuments As Reflection.Reflection.Telvanor.BusinessObjects.__documents =
             ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectDocuments, Nothing)
         lcDocuments.__Items.Add(toDocument)
         ' The source is deleted only after this save, so a failed save leaves the file to be
         ' picked up again.
         lcDocuments.__Save()
 
-        GlobalInstances.Logger.__Write($"{Constants.SavingToDbInfo}{lcSourceFilePath}{Constants.SavingToDbStartToDb}", Types.MessageType.Debug)
+        GlobalInstances.Logger.__Write($"{Constants.SavingToDbInfo}{lcSourceFilePath}{Constants.SavingToDbStartToDb}", MessageType.Debug)
 
         ' Удаляем из папки файл, т.к. он заведен в л/б
         Try
             If File.Exists(lcSourceFilePath) Then
                 File.Delete(lcSourceFilePath)
                 GlobalInstances.Logger.__Write($"{Constants.FileDeletingDebug1}{lcSourceFilePath}{Constants.FileDeletingDebug2}",
-                                               Types.MessageType.Debug)
+                                               MessageType.Debug)
             End If
         Catch ex As Exception
             ' A failed delete is only logged; routing still runs.
             GlobalInstances.Logger.__Write($"{ex.Message}{Constants.ExceptionStackTrace}{ex.StackTrace}",
-                                           Types.MessageType.Critical)
+                                           MessageType.Critical)
         End Try
 
-        Dim lcRules As Reflection.Telvanor.BusinessObjects.__rules =
+        Dim lcRules As Reflection.Reflection.Telvanor.BusinessObjects.__rules =
             ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectRules, Nothing)
         lcRules.__GetAll()
 
@@ -163,18 +163,18 @@ Public Class OcrEngine
                 Validator.IsValid(toDocument.__Ocr_Data, rule.__Condition) Then
 
                 GlobalInstances.Logger.__Write($"Execute file - Rule matches document",
-                                               Types.MessageType.Debug)
+                                               MessageType.Debug)
 
                 ' Пишем в папку
                 If rule.__Use_Output_Directory And Not String.IsNullOrEmpty(rule.__Output_Directory) Then
                     GlobalInstances.Logger.__Write($"Execute file - Rule writes file to output_directory {lcSourceFilePath}",
-                                                   Types.MessageType.Debug)
+                                                   MessageType.Debug)
                     If Not Directory.Exists(rule.__Output_Directory) Then
                         Try
                             Directory.CreateDirectory(rule.__Output_Directory)
                         Catch ex As Exception
                             GlobalInstances.Logger.__Write($"{ex.Message}{Constants.ExceptionStackTrace}{ex.StackTrace}",
-                                Types.MessageType.Critical)
+                                MessageType.Critical)
                         End Try
                         Directory.CreateDirectory(rule.__Output_Directory)
                     End If
@@ -201,10 +201,10 @@ Public Class OcrEngine
 
                         File.WriteAllBytes(lcFullPathToFileWithoutNumber, toDocument.__Content)
                         GlobalInstances.Logger.__Write($"{Constants.SavingToDbInfo}{lcFullPathToFileWithoutNumber}{Constants.FileSavedToFolder}",
-                                                       Types.MessageType.Debug)
+                                                       MessageType.Debug)
                     Catch ex As Exception
                         GlobalInstances.Logger.__Write($"{ex.Message}{Constants.ExceptionStackTrace}{ex.StackTrace}",
-                                                       Types.MessageType.Critical)
+                                                       MessageType.Critical)
                     End Try
                 End If
 
@@ -220,10 +220,10 @@ Public Class OcrEngine
                     Dim lcFullPathToFile As String = Path.Combine(lcTempDir, toDocument.__Name & Constants.Point & toDocument.__Type.ToLower)
                     File.WriteAllBytes(lcFullPathToFile, toDocument.__Content)
 
-                    GlobalInstances.Logger.__Write($"{Constants.SavingToDbInfo}{lcFullPathToFile}{Constants.FileSentToMail}", Types.MessageType.Debug)
+                    GlobalInstances.Logger.__Write($"{Constants.SavingToDbInfo}{lcFullPathToFile}{Constants.FileSentToMail}", MessageType.Debug)
 
                     GlobalInstances.Logger.__Write($"{Constants.MessageStartSessionDebug}",
-                                                   Types.MessageType.Debug)
+                                                   MessageType.Debug)
                     Dim lcTranslator As New Telvanor.Languages.Translator()
                     GlobalInstances.MailClient.__SendMail(rule.__Email,
                                                           String.Concat(lcTranslator.GetCaption("KERNEL", GlobalInstances.Language),
@@ -236,7 +236,7 @@ Public Class OcrEngine
 
         ' Удаляем задачи документа
         CType(ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectTasks, Nothing),
-              Reflection.Telvanor.BusinessObjects.__tasks).__DeleteByDocumentId(toDocument.__Pk_id)
+              Reflection.Reflection.Telvanor.BusinessObjects.__tasks).__DeleteByDocumentId(toDocument.__Pk_id)
         ' Tasks are removed from the database before the in-memory task and lock are released.
         UnlockDocument(toDocument)
     End Sub

@@ -17,7 +17,7 @@ Public Class Progress
         ' handle yet.
         Application.OpenForms(0).Invoke(Sub()
                                             If (sgForm) IsNot Nothing Then
-                                                sgForm.Hide()
+                                                CType(sgForm, Form).Hide()
                                                 Application.OpenForms(0).Controls.Remove(fakeform)
                                             End If
                                         End Sub)
@@ -32,13 +32,13 @@ Public Class Progress
 
                                             ' The form is created once and reused by later calls.
                                             If (sgForm Is Nothing) Then
-                                                sgForm = ObjectFactory.ObjectFactory.CreateObject(vfpTilde, vfpTilde, Nothing)
+                                                sgForm = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_FORMS, CLASSES_FORMS.CLASS_PROGRESS_FORM, Nothing)
                                             End If
 
                                             If tlCenterScreen Then
-                                                sgForm.StartPosition = FormStartPosition.CenterScreen
+                                                CType(sgForm, Form).StartPosition = FormStartPosition.CenterScreen
                                             Else
-                                                sgForm.StartPosition = FormStartPosition.CenterParent
+                                                CType(sgForm, Form).StartPosition = FormStartPosition.CenterParent
                                             End If
                                             sgForm.__Init(tcMessage)
 
@@ -71,23 +71,23 @@ Public Class Progress
 
                                             ' Owning the progress form by the first open form
                                             ' keeps it above that form.
-                                            sgForm.Show(Application.OpenForms(0))
+                                            CType(sgForm, Form).Show(Application.OpenForms(0))
                                         End Sub)
     End Sub
 
     Public Shared Sub ShowGettingData(Optional tlCenterScreen As Boolean = False)
-        Show(vfpTilde, False)
+        Show("Getting data...", False)
     End Sub
 
     Public Shared Sub ShowRecognitionScreenshot(Optional tlCenterScreen As Boolean = False)
-        Show(vfpTilde, False)
+        Show("Recognizing screenshot...", False)
     End Sub
 
     Public Shared Sub ShowSavingData(Optional tlCenterScreen As Boolean = False)
-        Show(vfpTilde, False)
+        Show("Saving data...", False)
     End Sub
 
     Public Shared Sub ShowTranslatingText(Optional tlCenterScreen As Boolean = False)
-        Show(vfpTilde, False)
+        Show("Translating text...", False)
     End Sub
 End Class

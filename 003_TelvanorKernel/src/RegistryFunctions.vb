@@ -11,10 +11,10 @@ Public Class RegistryFunctions
         Dim lcKey As String
 
         Try
-            If lcExtension.StartsWith(vfpTilde) Then
+            If lcExtension.StartsWith(".") Then
                 lcKey = lcExtension
             Else
-                lcKey = vfpTilde & lcExtension
+                lcKey = "." & lcExtension
             End If
 
             Dim hRegistry As RegistryKey
@@ -37,7 +37,7 @@ Public Class RegistryFunctions
             End Try
 
             Try
-                hKey = hRegistry.OpenSubKey(lcFile & vfpTilde)
+                hKey = hRegistry.OpenSubKey(lcFile & "\shell\open\command")
                 If hKey Is Nothing Then Return False
                 ' A missing default value throws here, which the Catch turns into False.
                 lcParamName = hKey.GetValue(Nothing).ToString()
@@ -46,18 +46,18 @@ Public Class RegistryFunctions
                 Return False
             End Try
 
-            Dim lnIndex As Integer = lcParamName.IndexOf(vfpTilde)
+            Dim lnIndex As Integer = lcParamName.IndexOf("%1")
             ' When the separator is found past position 0, the command is cut there. An index of 0
             ' or -1 keeps the whole value.
             If lnIndex > 0 Then
                 lcParamName = lcParamName.Substring(0, lnIndex)
                 tcAppName = lcParamName
                 ' Character 34 is a double quote, so a file path with spaces stays one argument.
-                lcParamName += vfpTilde & System.Convert.ToChar(34) & tcParamFileName & System.Convert.ToChar(34)
+                lcParamName += " " & System.Convert.ToChar(34) & tcParamFileName & System.Convert.ToChar(34)
                 tcShellAppName = lcParamName
             Else
                 tcAppName = lcParamName
-                tcShellAppName = lcParamName & vfpTilde & System.Convert.ToChar(34) & tcParamFileName & System.Convert.ToChar(34)
+                tcShellAppName = lcParamName & " " & System.Convert.ToChar(34) & tcParamFileName & System.Convert.ToChar(34)
             End If
 
             Return True

@@ -154,7 +154,7 @@ Public Class Validator
             Return New LLAnalyzer(Of Element)(loAnalyzer, New Finder).Analyze().
                         TestValidity(New Element)
         Catch ex As Exception
-            GlobalInstances.Logger.__Write("Validator, IsValid: " & ex.Message & Constants.ExceptionStackTrace & ex.StackTrace, Types.MessageType.Critical)
+            GlobalInstances.Logger.__Write("Validator, IsValid: " & ex.Message & Constants.ExceptionStackTrace & ex.StackTrace, MessageType.Critical)
             Return False
         End Try
 

@@ -7,4 +7,8 @@ Basic
 Contract
 Invoice
 Cache
+System
+Archive
+Software
+DocumentsCategory = DocumentCategories
 End Enum

@@ -24,6 +24,15 @@ Public Class EnglishCategoriesCaptionsTranslator
       Case CategoriesCaptions.Invoice
         categoryCaption = C_INVOICE
 
+      Case CategoriesCaptions.System
+        categoryCaption = C_SYSTEM
+
+      Case CategoriesCaptions.Archive
+        categoryCaption = C_ARCHIVE
+
+      Case CategoriesCaptions.Software
+        categoryCaption = C_SOFTWARE
+
       ' Unlisted values, Cache included, throw a plain Exception; each new CategoriesCaptions
       ' member needs a case here.
       Case Else

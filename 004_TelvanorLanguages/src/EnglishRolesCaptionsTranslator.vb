@@ -6,7 +6,7 @@ Public Class EnglishRolesCaptionsTranslator
 
   ''' <summary>
   ''' Returns the English caption for toType. Undefined has its own caption, so only values
-  ''' outside the six listed members throw.
+  ''' outside the listed members throw.
   ''' </summary>
   Public Shared Function Translate(ByVal toType As RolesCaptions) As String
 
@@ -30,6 +30,9 @@ Public Class EnglishRolesCaptionsTranslator
 
       Case RolesCaptions.Undefined
         roleCaption = C_UNDEFINED
+
+      Case RolesCaptions.All
+        roleCaption = C_ALL
 
       ' Each new RolesCaptions member needs a case here.
       Case Else

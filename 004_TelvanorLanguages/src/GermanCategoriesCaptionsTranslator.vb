@@ -28,6 +28,15 @@ Public Class GermanCategoriesCaptionsTranslator
       Case CategoriesCaptions.Cache
         categoryCaption = C_POOL
 
+      Case CategoriesCaptions.System
+        categoryCaption = C_SYSTEM
+
+      Case CategoriesCaptions.Archive
+        categoryCaption = C_LITERAL_ARCHIVE
+
+      Case CategoriesCaptions.Software
+        categoryCaption = C_SOFTWARE
+
       ' Unlisted values throw a plain Exception.
       Case Else
         Throw New Exception(C_CATEGORY_CAPTION_NOT_IMPLEMENTED)

@@ -31,7 +31,10 @@ Public Class GermanRolesCaptionsTranslator
       Case RolesCaptions.Undefined
         roleCaption = C_LITERAL_UNDEFINED
 
-      ' Values outside the six listed members throw a plain Exception with the same message as
+      Case RolesCaptions.All
+        roleCaption = C_LITERAL_ALL
+
+      ' Values outside the listed members throw a plain Exception with the same message as
       ' the English translator.
       Case Else
         Throw New Exception(C_ROLES_CAPTION_NOT_IMPLEMENTED)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Members are numbered 0 to 5 in listed order, so reordering changes values.
+''' Members are numbered from 0 in listed order, so reordering changes values.
 ''' </summary>
 Public Enum Languages
 Russian
@@ -8,4 +8,9 @@ German
 Belorussian
 Ukranian
 Spanish
+French
+Italian
+Portuguese
+Romanian
+BrazilianPortuguese
 End Enum

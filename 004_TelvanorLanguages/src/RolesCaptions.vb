@@ -8,4 +8,5 @@ Supervisor
 Manager
 User
 Undefined
+All
 End Enum

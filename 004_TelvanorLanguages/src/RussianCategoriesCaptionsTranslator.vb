@@ -12,6 +12,12 @@ Public Class RussianCategoriesCaptionsTranslator
         Return Texts.Instance.InvoiceCaption()
       Case CategoriesCaptions.Cache
         Return Texts.Instance.CacheCaption()
+      Case CategoriesCaptions.System
+        Return Texts.Instance.SystemCaption()
+      Case CategoriesCaptions.Archive
+        Return Texts.Instance.ArchiveCaption()
+      Case CategoriesCaptions.Software
+        Return Texts.Instance.SoftwareCaption()
       ' Any value without a case throws, so a new category member needs a case here.
       Case Else
         Throw New Exception(Texts.Instance.UnknownValueMessage())

@@ -14,6 +14,8 @@ Public Class RussianRolesCaptionsTranslator
         Return Texts.Instance.UserCaption()
       Case RolesCaptions.Undefined
         Return Texts.Instance.UndefinedCaption()
+      Case RolesCaptions.All
+        Return Texts.Instance.AllCaption()
       ' Unlisted values, including integers cast to the enum, throw with the localized message.
       Case Else
         Throw New Exception(Texts.Instance.UnknownValueMessage())

@@ -7,7 +7,10 @@ Public Class SpanishCategoriesCaptionsTranslator
 			Case CategoriesCaptions.Contract : Return My.Spanish.ContractCategory
 			Case CategoriesCaptions.Invoice : Return My.Spanish.InvoiceCategory
 			Case CategoriesCaptions.Cache : Return My.Spanish.CacheCategory
-			' Any value outside the five listed members, such as an integer cast to the enum,
+			Case CategoriesCaptions.System : Return My.Spanish.SystemCategory
+			Case CategoriesCaptions.Archive : Return My.Spanish.ArchiveCategory
+			Case CategoriesCaptions.Software : Return My.Spanish.SoftwareCategory
+			' Any value outside the listed members, such as an integer cast to the enum,
 			' throws with a localized message.
 			Case Else : Throw New Exception(My.Spanish.EnumTypeError)
 		End Select

@@ -15,6 +15,12 @@ Public Class UkranianCategoriesCaptionsTranslator
                 Return My.Resources.invoiceCategory
             Case CategoriesCaptions.Cache
                 Return My.Resources.cacheCaption
+            Case CategoriesCaptions.System
+                Return My.Resources.systemCategory
+            Case CategoriesCaptions.Archive
+                Return My.Resources.archiveCategory
+            Case CategoriesCaptions.Software
+                Return My.Resources.softwareCategory
             Case Else
                 ' Unlisted values, including integers cast to the enum, throw instead of returning
                 ' an empty caption.

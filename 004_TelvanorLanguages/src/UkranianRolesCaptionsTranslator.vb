@@ -27,6 +27,9 @@ Public Class UkranianRolesCaptionsTranslator
             Case RolesCaptions.Undefined
                 Return My.Resources.undefinedRole
 
+            Case RolesCaptions.All
+                Return My.Resources.allRoles
+
             Case Else
                 Throw New Exception(My.Resources.unrecognizedType)
 

@@ -42,7 +42,7 @@ Public Class MouseGlobalHook
     Private Shared mHook As Integer = 0
 
     <Runtime.InteropServices.DllImportAttribute("user32.dll", EntryPoint:="CallNextHookEx")> _
-    Private Shared Function CallNextHookEx(ByVal int32HookID As IntPtr, ByVal code As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
+    Private Shared Function CallNextHookEx(ByVal int32HookID As IntPtr, ByVal code As Integer, ByVal wParam As IntPtr, ByVal lParam As MsllHookStruct) As IntPtr
     End Function
 
     <Runtime.InteropServices.DllImportAttribute("kernel32.dll")>
@@ -104,7 +104,7 @@ Public Class MouseGlobalHook
         End If
         ' Runs on every path, including when tracking is off, so later hooks in the chain still
         ' receive the message.
-        Return CallNextHookEx(mHook, nCode, wParam, IntPtr.Zero)
+        Return CallNextHookEx(mHook, nCode, wParam, lParam)
     End Function
 
     Enum Wheel_Direction

@@ -164,6 +164,8 @@ Namespace Controls
 End Namespace
 
 Namespace Forms
+    Public Interface __activationwizardform
+    End Interface
     Public Interface __messageboxform
         Sub __Init(ByVal tcMessage As String, ByVal toMessageboxStyle As MessageboxStyle, ByVal toMessageboxButtonsStyle As MessageboxButtonsStyle, ByVal tcTitle As String)
     End Interface

@@ -1,0 +1,24 @@
+Partial Class DocumentSearcher
+
+    ''' <summary>
+    ''' The category picker, shown only when the editor has no category.
+    ''' </summary>
+    Public ReadOnly Property SearchAdditionally As Control
+        Get
+            Return cmbCategory
+        End Get
+    End Property
+
+    Public ReadOnly Property SelectStatusText As Control
+        Get
+            Return KryptonLabel1
+        End Get
+    End Property
+
+    Public ReadOnly Property GetStatuses As Control
+        Get
+            Return cmbStatus
+        End Get
+    End Property
+
+End Class

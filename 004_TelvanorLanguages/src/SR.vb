@@ -1,0 +1,3 @@
+Friend Class SR
+    Friend Const ThisValueOfLanguageIsNotSupported As String = "This value of language is not supported."
+End Class

@@ -1,0 +1,8 @@
+''' <summary>
+''' Maps one exact phrase to its Spanish text; any other text comes back unchanged.
+''' </summary>
+Public Class SpanishTranslation
+    Public Shared Function Translate(toString As String) As String
+        Return Phrases.Find(toString, 4)
+    End Function
+End Class
