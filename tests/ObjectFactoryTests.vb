@@ -1,4 +1,6 @@
 Imports Xunit
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 
 Public Class ObjectFactoryTests
 
