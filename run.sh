@@ -13,7 +13,7 @@ command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need+=(mariadb
 [ -d /usr/share/fonts/truetype/dejavu ] || need+=(fonts-dejavu-core)
 [ -n "$(ls /usr/lib/*/libtesseract.so.5* 2>/dev/null)" ] || need+=(libtesseract5)
 command -v dovecot >/dev/null || need+=(dovecot-imapd)
-for l in eng deu rus; do dpkg -s tesseract-ocr-$l >/dev/null 2>&1 || need+=(tesseract-ocr-$l); done
+for l in eng deu rus fra ita por spa ron; do dpkg -s tesseract-ocr-$l >/dev/null 2>&1 || need+=(tesseract-ocr-$l); done
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
@@ -38,6 +38,8 @@ if [ -z "${DISPLAY:-}" ]; then
   fi
 fi
 export MONO_IOMAP=all
+# No sound card: message-box sounds go to a silent ALSA device.
+[ -e /dev/snd ] || [ -n "${ALSA_CONFIG_PATH:-}" ] || { printf 'pcm.!default { type null }\n' > /tmp/alsa-null.conf; export ALSA_CONFIG_PATH=/tmp/alsa-null.conf; }
 
 if [ "$ROLE" = "test" ]; then
   set +e
@@ -48,5 +50,10 @@ if [ "$ROLE" = "test" ]; then
 else
   exe=008_AppLayout/src/bin/Debug/net48/Telvanor.exe
   [ -f "$exe" ] || dotnet build 008_AppLayout/src/AppLayout.vbproj
+  if [ "$ROLE" = "Screenshot" ] && ! (exec 3<>/dev/tcp/127.0.0.1/18080) 2>/dev/null; then
+    ts=stubs/TranslationService/bin/Debug/net48/TranslationService.exe
+    [ -f "$ts" ] || dotnet build stubs/TranslationService/TranslationService.vbproj
+    (mono "$ts" 18080 >/dev/null 2>&1 &)
+  fi
   exec mono "$exe" "$ROLE"
 fi

@@ -5,6 +5,9 @@ CREATE USER IF NOT EXISTS 'telvanor'@'localhost' IDENTIFIED BY 'telvanor';
 CREATE USER IF NOT EXISTS 'telvanor'@'127.0.0.1' IDENTIFIED BY 'telvanor';
 GRANT ALL PRIVILEGES ON telvanor.* TO 'telvanor'@'localhost';
 GRANT ALL PRIVILEGES ON telvanor.* TO 'telvanor'@'127.0.0.1';
+-- The setup wizards check the login against the mysql schema.
+GRANT SELECT ON mysql.help_topic TO 'telvanor'@'localhost';
+GRANT SELECT ON mysql.help_topic TO 'telvanor'@'127.0.0.1';
 FLUSH PRIVILEGES;
 USE telvanor;
 

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Threading
 Imports NPOI.XSSF.UserModel
 Imports NPOI.XWPF.UserModel
 Imports Telvanor.Kernel
@@ -42,41 +41,19 @@ Public Class KernelTests
 
     Private Shared ReadOnly IniPath As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(Configurator).Assembly.CodeBase).LocalPath), "settings.ini")
 
-    Private Shared ReadOnly UiHost As Form = StartUiHost()
-
     ''' <summary>
-    ''' One UI thread with a message loop, as the program has: the licence check answers on it, and
-    ''' its refusal message box is closed (or its failure ignored) once StopApp is set.
+    ''' Loads the role's settings on the UI thread, where the licence check answers; its refusal
+    ''' sets StopApp.
     ''' </summary>
-    Private Shared Function StartUiHost() As Form
-        Dim loHost As Form = Nothing
-        Dim loReady As New ManualResetEvent(False)
-        Dim loThread As New Thread(Sub()
-                                       AddHandler Application.ThreadException, Sub(s, e) Debug.WriteLine(e.Exception.Message)
-                                       loHost = New Form With {.ShowInTaskbar = False}
-                                       Dim lnHandle = loHost.Handle
-                                       Dim loTimer As New Windows.Forms.Timer With {.Interval = 100}
-                                       AddHandler loTimer.Tick, Sub()
-                                                                    If Not GlobalInstances.StopApp Then Return
-                                                                    For Each loForm In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot loHost).ToList()
-                                                                        loForm.Close()
-                                                                    Next
-                                                                End Sub
-                                       loTimer.Start()
-                                       loReady.Set()
-                                       Application.Run()
-                                   End Sub) With {.IsBackground = True}
-        loThread.SetApartmentState(ApartmentState.STA)
-        loThread.Start()
-        loReady.WaitOne()
-        Return loHost
-    End Function
-
     Private Shared Function Load(tcRole As String) As Configurator
         Global.Telvanor.Kernel.App.AppTypeName = tcRole
         GlobalInstances.StopApp = False
-        Dim loConfigurator = CType(UiHost.Invoke(New Func(Of Configurator)(Function() New Configurator(False))), Configurator)
-        SpinWait.SpinUntil(Function() GlobalInstances.StopApp, 30000)
+        Dim loConfigurator As Configurator = Nothing
+        FormsPump.OnUiThread(Sub()
+                                 loConfigurator = New Configurator(False)
+                                 FormsPump.Until(Function() GlobalInstances.StopApp, 30000)
+                                 FormsPump.StopTimers(loConfigurator)
+                             End Sub)
         Return loConfigurator
     End Function
 

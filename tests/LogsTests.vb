@@ -27,10 +27,14 @@ Public Class LogsTests
     <Fact>
     Public Sub BugreportHoldsTheTextAndTheLastScreenshotWithItsFilteredStackTrace()
         Dim loLogger As __logger = Global.Telvanor.ObjectFactory.ObjectFactory.CreateObject("Telvanor.Logs.dll", "Telvanor.Logs.Logger")
-        Using loForm As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(10, 10), .Size = New Size(200, 150)}
-            loForm.Show()
-            Global.Telvanor.Logs.Logger.Screenshots.Take(MouseButtons.Left)
-        End Using
+        Dim loForm As Form = Nothing
+        FormsPump.OnUiThread(Sub()
+                                 loForm = New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(10, 10), .Size = New Size(200, 150)}
+                                 loForm.Show()
+                             End Sub)
+        ' Taken here, so that its stack trace names this test.
+        Global.Telvanor.Logs.Logger.Screenshots.Take(MouseButtons.Left)
+        FormsPump.OnUiThread(Sub() loForm.Dispose())
         Dim lcRoot As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Bugreports")
 
         loLogger.__CreateBugreport("Message: boom")

@@ -23,6 +23,7 @@ Public Class MailTests
         Private ReadOnly mProcess As Process
 
         Public Sub New()
+            TestDb.Reset()
             mProcess = Process.Start(New ProcessStartInfo("python3", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "mail_servers.py")}"" ""{Directory}""") With {
                 .UseShellExecute = False, .RedirectStandardInput = True})
             For Each lnPort As Integer In {10143, 10025}
@@ -31,11 +32,12 @@ Public Class MailTests
                         Using loClient As New TcpClient("127.0.0.1", lnPort)
                         End Using
                         Exit For
-                    Catch ex As SocketException
+                    Catch ex As SocketException When lnTry < 100
                         Threading.Thread.Sleep(100)
                     End Try
                 Next
             Next
+            If mProcess.WaitForExit(500) Then Throw New InvalidOperationException("mail_servers.py ended (ports 10143/10025 taken?)")
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

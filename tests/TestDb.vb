@@ -15,7 +15,7 @@ End Class
 ''' The local MariaDB database `telvanor` (db/schema.sql, started by run.sh) for tests.
 ''' </summary>
 Public Module TestDb
-    Public Const ConnectionString As String = "Server=127.0.0.1;Port=3306;Database=telvanor;User ID=telvanor;Password=telvanor"
+    Public ReadOnly ConnectionString As String = "Server=127.0.0.1;Port=3306;Database=" & If(Environment.GetEnvironmentVariable("TELVANOR_TEST_DB"), "telvanor") & ";User ID=telvanor;Password=telvanor"
 
     ''' <summary>
     ''' Gives GlobalInstances a Configurator built without reading its INI file (no wizard, no

@@ -341,11 +341,11 @@ Public Class DocumentsEditor
                                  loProcess.StartInfo.RedirectStandardOutput = False
                                  loProcess.StartInfo.LoadUserProfile = True
 
-                                 ' Run the process
-                                 loProcess.Start()
-
+                                 ' Run the process (a start that fails, as with no program
+                                 ' for the type, is handled like a wait that fails)
                                  ' Wait until it closes
                                  Try
+                                     loProcess.Start()
                                      Progress.Hide()
                                      Dim ldSignatures As New DocumentSignatures()
                                      ldSignatures.GetByDocumentId(pnId)
@@ -551,6 +551,7 @@ Public Class DocumentsEditor
         ' Resetting the searcher clears the filters kept by the popup, so the next popup starts
         ' from scratch.
         Me._DocumentSearcher.Initialized = False
+        Me._DocumentSearcher.CategoryId = Me._CategoryId
         Me._DocumentSearcher.Init(Captions.Empty)
         InitDocuments(Captions.Empty, -1, #1/1/1800#, #1/1/1800#, #1/1/1800#, #1/1/1800#, Captions.Empty, Me._CategoryId)
     End Sub

@@ -160,6 +160,8 @@ Public Class RoleEditor
         Dim _User As User = CType(_Users.Add(), User)
         _User.Fk_Role = _Role.Pk_id
         EditItem(_User)
+        ' A cancelled dialog leaves it unsaved: the next Save would store it empty.
+        If _User.Pk_id = 0 Then _Users.Items.Remove(_User)
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click

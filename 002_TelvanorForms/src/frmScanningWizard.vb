@@ -253,10 +253,12 @@ Public Class frmScanningWizard
             Next
 
         Else
-            Me.Hide()
+            btnSave.Enabled = False
 
-            ' Saving runs on a pool thread with the form hidden. Close is sent back through
-            ' Application.OpenForms(0).Invoke because this delegate is not on the UI thread.
+            ' Saving runs on a pool thread while the dialog stays open (hiding it would end the
+            ' modal dialog, and the caller would dispose it before its controls are read). Close is
+            ' sent back through Application.OpenForms(0).Invoke because this delegate is not on the
+            ' UI thread.
             System.Threading.Tasks.Task.Run(Sub()
                          Progress.ShowSavingData(False)
                          _CategoryId = cmbCategories.GetCategoryId()

@@ -85,14 +85,16 @@ Public Class OcrEngine
                 toDocument.__Confidence = lcOCRResult.Confidence
                 lcOCRResult = Nothing
             Case FileType.Archive
-                ' The archive itself is not saved or routed; only its lock and task are
+                ' The archive itself is not saved or routed; only its lock and tasks are
                 ' released.
                 fExecutor.ExecuteArchiveFile(toDocument)
+                DeleteTasks(toDocument)
                 UnlockDocument(toDocument)
                 Exit Sub
             Case FileType.Unknown
                 ' An unknown file is not saved and its source file stays in place.
                 GlobalInstances.Logger.__Write($"{Constants.UnknownFileType}{lcSourceFilePath}{Constants.Point}", MessageType.Info)
+                DeleteTasks(toDocument)
                 UnlockDocument(toDocument)
                 Exit Sub
         End Select
@@ -234,11 +236,15 @@ Public Class OcrEngine
             End If
         Next
 
-        ' Удаляем задачи документа
+        ' Tasks are removed from the database before the in-memory task and lock are released.
+        DeleteTasks(toDocument)
+        UnlockDocument(toDocument)
+    End Sub
+
+    ' Удаляем задачи документа
+    Private Sub DeleteTasks(toDocument As Reflection.Reflection.Telvanor.BusinessObjects.__document)
         CType(ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectTasks, Nothing),
               Reflection.Reflection.Telvanor.BusinessObjects.__tasks).__DeleteByDocumentId(toDocument.__Pk_id)
-        ' Tasks are removed from the database before the in-memory task and lock are released.
-        UnlockDocument(toDocument)
     End Sub
 
 End Class

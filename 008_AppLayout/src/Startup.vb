@@ -37,8 +37,8 @@ Friend Module Startup
         If ex.InnerException IsNot Nothing Then
             report &= StringTable.GetString186() & ex.InnerException.Message & StringTable.GetString16()
         End If
-        GlobalInstances.Logger.Write(report, MessageType.Exception)
-        GlobalInstances.Logger.CreateBugreport(report)
+        GlobalInstances.Logger.__Write(report, MessageType.Exception)
+        GlobalInstances.Logger.__CreateBugreport(report)
     End Sub
 
     ''' <summary>

@@ -106,6 +106,10 @@ Public Class WindowSelector
     Public Sub HandleMouseDown(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.MouseHookEventArgs) Handles _MouseHook.MouseDown
         If e.Button = MouseButtons.Left Then
             If Me.ctrlIsPressed = False Then
+                ' A click before any move takes the window under the cursor; over no window it is
+                ' ignored, so no empty bitmap is made.
+                Me.Hook_MouseMove(sender, e)
+                If Me.AreaRect.Right <= Me.AreaRect.Left Or Me.AreaRect.Bottom <= Me.AreaRect.Top Then Exit Sub
                 e.Block = True
                 Me.rc.Hide()
 

@@ -1,0 +1,125 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports App.Layout
+
+''' <summary>
+''' Region and window capture as a user does it: a form with known text on the screen, the mouse
+''' and keys reaching the selectors' hooks as window messages.
+''' </summary>
+<Collection("UI")>
+Public Class ScreenshotTests
+    Private Const Port As Integer = 18081
+
+    Shared Sub New()
+        ' The program reaches the translation stand-in through its .config; here, the same proxy.
+        Try
+            Global.TranslationService.Service.Start(Port)
+        Catch ex As Net.Sockets.SocketException
+        End Try
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & Port, False)
+    End Sub
+
+    Private Shared Function ShowKnownText() As Form
+        Dim loBitmap As New Bitmap(520, 110)
+        Using g = Graphics.FromImage(loBitmap)
+            g.Clear(Color.White)
+            g.DrawString("HELLO WORLD", New Font(FontFamily.GenericSansSerif, 40), Brushes.Black, 10, 20)
+        End Using
+        Dim loForm As New Form With {.FormBorderStyle = FormBorderStyle.None, .StartPosition = FormStartPosition.Manual,
+                                     .Bounds = New Rectangle(200, 200, 520, 110), .BackgroundImage = loBitmap, .TopMost = True}
+        loForm.Show()
+        FormsPump.Until(Function() False, 300)
+        Return loForm
+    End Function
+
+    Private Shared Sub Send(toSelector As Object, tcHook As String, toWindow As Control, tnMessage As Integer, Optional toScreenPoint As Point = Nothing, Optional toKey As Keys = Keys.None)
+        Dim loHook = CType(toSelector.GetType().GetProperty(tcHook, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(toSelector), IMessageFilter)
+        Dim loPoint = toWindow.PointToClient(toScreenPoint)
+        Dim loMessage = Message.Create(toWindow.Handle, tnMessage, New IntPtr(CInt(toKey)), New IntPtr((loPoint.Y << 16) Or (loPoint.X And &HFFFF)))
+        loHook.PreFilterMessage(loMessage)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Overlay(toSelector As ScreenRegionSelector) As Form
+        Return CType(GetType(ScreenRegionSelector).GetField("screenBlackForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(toSelector), Form)
+    End Function
+
+    ''' <summary>
+    ''' Drags from toFrom to toTo over the overlay; returns "Captured" or "Cancelled".
+    ''' </summary>
+    Private Shared Function SelectRegion(toSelector As ScreenRegionSelector, toFrom As Point, toTo As Point) As String
+        Dim lcEnd As String = Nothing
+        AddHandler toSelector.Captured, Sub() lcEnd = "Captured"
+        AddHandler toSelector.Cancelled, Sub() lcEnd = "Cancelled"
+        toSelector.Start()
+        Dim loOverlay = Overlay(toSelector)
+        Send(toSelector, "_MouseHook", loOverlay, &H200, toFrom)
+        Send(toSelector, "_MouseHook", loOverlay, &H201, toFrom)
+        Send(toSelector, "_MouseHook", loOverlay, &H200, toTo)
+        Send(toSelector, "_MouseHook", loOverlay, &H202, toTo)
+        Return lcEnd
+    End Function
+
+    <Fact>
+    Public Sub RegionSelection_RecognizesAndTranslates_ZeroSizeCancels()
+        FormsPump.OnUiThread(Sub()
+                                 Using loKnown = ShowKnownText()
+                                     Dim loSelector As New ScreenRegionSelector With {.SourceLanguage = Global.Telvanor.Types.TranslatorLanguages.en, .TargetLanguage = Global.Telvanor.Types.TranslatorLanguages.de}
+                                     Assert.Equal("Captured", SelectRegion(loSelector, New Point(205, 205), New Point(714, 304)))
+                                     Assert.Equal(New Size(510, 100), loSelector.Image.Size)
+                                     Assert.Contains("HELLO WORLD", loSelector.RecognizedText)
+                                     Assert.False(Overlay(loSelector).Visible)
+                                     ' The stand-in cannot answer the secure address, so Translate returns its error message.
+                                     Assert.False(String.IsNullOrEmpty(loSelector.TranslatedText))
+
+                                     Dim loEmpty As New ScreenRegionSelector
+                                     Assert.Equal("Cancelled", SelectRegion(loEmpty, New Point(300, 250), New Point(300, 250)))
+                                     Assert.Null(loEmpty.Image)
+                                 End Using
+                             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Escape_CancelsBothSelectors()
+        FormsPump.OnUiThread(Sub()
+                                 Dim loRegion As New ScreenRegionSelector
+                                 Dim llRegion As Boolean = False
+                                 AddHandler loRegion.Cancelled, Sub() llRegion = True
+                                 loRegion.Start()
+                                 Send(loRegion, "_KeyboardHook", Overlay(loRegion), &H101, toKey:=Keys.Escape)
+                                 Assert.True(llRegion)
+                                 Assert.False(Overlay(loRegion).Visible)
+
+                                 Dim loWindow As New WindowSelector
+                                 Dim llWindow As Boolean = False
+                                 AddHandler loWindow.Cancelled, Sub() llWindow = True
+                                 loWindow.Start()
+                                 Using loKnown = ShowKnownText()
+                                     Send(loWindow, "_KeyboardHook", loKnown, &H101, toKey:=Keys.Escape)
+                                 End Using
+                                 Assert.True(llWindow)
+                             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A click with no move before it captures the window under the cursor.
+    ''' </summary>
+    <Fact>
+    Public Sub WindowCapture_OfAKnownForm()
+        FormsPump.OnUiThread(Sub()
+                                 Using loKnown = ShowKnownText()
+                                     Dim loSelector As New WindowSelector With {.SourceLanguage = Global.Telvanor.Types.TranslatorLanguages.en, .TargetLanguage = Global.Telvanor.Types.TranslatorLanguages.de}
+                                     Dim llCaptured As Boolean = False
+                                     AddHandler loSelector.Captured, Sub() llCaptured = True
+                                     Cursor.Position = New Point(400, 250)
+                                     loSelector.Start()
+                                     Send(loSelector, "_MouseHook", loKnown, &H201, New Point(400, 250))
+                                     Assert.True(llCaptured)
+                                     Assert.Equal(loKnown.Size, loSelector.Image.Size)
+                                     Assert.Contains("HELLO WORLD", loSelector.RecognizedText)
+                                 End Using
+                             End Sub)
+    End Sub
+End Class
