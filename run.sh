@@ -43,9 +43,11 @@ export MONO_IOMAP=all
 
 if [ "$ROLE" = "test" ]; then
   set +e
-  dotnet test tests/Telvanor.Tests.vbproj --logger "console;verbosity=normal" | tee /tmp/telvanor-test.log
+  dotnet test tests/Telvanor.Tests.vbproj --blame-hang-timeout 10m --logger "console;verbosity=normal" | tee /tmp/telvanor-test.log
   rc=${PIPESTATUS[0]}
-  grep -E "^(Passed|Failed)!" /tmp/telvanor-test.log | tail -1 | sed -E 's/.*Failed: +([0-9]+), Passed: +([0-9]+), Skipped: +([0-9]+).*/\2 passed, \1 failed, \3 skipped/'
+  p=$(grep -E "^ +Passed: +[0-9]+" /tmp/telvanor-test.log | tail -1 | grep -oE "[0-9]+" || true)
+  f=$(grep -E "^ +Failed: +[0-9]+" /tmp/telvanor-test.log | tail -1 | grep -oE "[0-9]+" || true)
+  echo "${p:-0} passed, ${f:-0} failed"
   exit $rc
 else
   exe=008_AppLayout/src/bin/Debug/net48/Telvanor.exe
