@@ -41,7 +41,7 @@ Public Class StartTests
     <Theory>
     <InlineData("Client", "Documents|Settings|Logs|Cache|About")>
     <InlineData("Server", "Tasks|Logs|Roles and users|Rules|Statuses|Documents|Settings|Cache|About")>
-    <InlineData("WebServer", "Settings|Logs|About")>
+    <InlineData("WebServer", "Settings|About")>
     Public Sub EachRoleHasItsScreens(tcRole As String, tcItems As String)
         Global.Telvanor.Kernel.App.AppTypeName = tcRole
         Try

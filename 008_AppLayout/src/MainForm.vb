@@ -54,7 +54,6 @@ Public Class MainForm
                 AddItem("Cache", AddressOf ShowCache)
             Case AppType.WebServer
                 AddItem("Settings", AddressOf ShowSettingsWeb)
-                AddItem("Logs", AddressOf ShowLogs)
             Case AppType.Screenshot
                 AddItem("Capture region", Sub() StartCapture(Me._Region))
                 AddItem("Capture window", Sub() StartCapture(Me._Window))
