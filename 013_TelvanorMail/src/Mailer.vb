@@ -32,9 +32,12 @@ Public Class Mailer
         Return loClient
     End Function
 
-    Public Function __CheckImapServerSettings() As Boolean Implements __mailer.__CheckImapServerSettings
+    ''' <summary>
+    ''' True when the client connects and logs in; a failure is logged.
+    ''' </summary>
+    Private Function CanConnect(toConnect As Func(Of MailService)) As Boolean
         Try
-            Using loClient As ImapClient = ConnectImap()
+            Using loClient As MailService = toConnect()
                 loClient.Disconnect(True)
             End Using
             Return True
@@ -44,16 +47,12 @@ Public Class Mailer
         End Try
     End Function
 
+    Public Function __CheckImapServerSettings() As Boolean Implements __mailer.__CheckImapServerSettings
+        Return CanConnect(AddressOf ConnectImap)
+    End Function
+
     Public Function __CheckSmtpServerSettings() As Boolean Implements __mailer.__CheckSmtpServerSettings
-        Try
-            Using loClient As SmtpClient = ConnectSmtp()
-                loClient.Disconnect(True)
-            End Using
-            Return True
-        Catch ex As Exception
-            GlobalInstances.Logger.__Write(ex.Message, MessageType.Debug)
-            Return False
-        End Try
+        Return CanConnect(AddressOf ConnectSmtp)
     End Function
 
     ''' <summary>
