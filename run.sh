@@ -57,5 +57,9 @@ else
     [ -f "$ts" ] || dotnet build stubs/TranslationService/TranslationService.vbproj
     (mono "$ts" 18080 >/dev/null 2>&1 &)
   fi
-  exec mono "$exe" "$ROLE"
+  # Mono names another process after its binary: a copy of mono named after the program lets
+  # Startup's "already running" check find the first instance.
+  host="$(dirname "$exe")/Telvanor"
+  [ -x "$host" ] || cp "$(readlink -f "$(command -v mono)")" "$host"
+  exec "$host" "$exe" "$ROLE"
 fi

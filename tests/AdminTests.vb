@@ -110,6 +110,22 @@ Public Class AdminTests
                End Function
     End Function
 
+    ''' <summary>A step that logs in as admin in the shown login dialog.</summary>
+    Private Shared Function LogIn() As Func(Of Boolean)
+        Return Function()
+                   Dim loLogin = Shown(Of frmLogin)()
+                   If loLogin Is Nothing Then Return False
+                   Find(loLogin, "LoginTextBox").Text = "admin"
+                   Find(loLogin, "PasswordTextBox").Text = "admin"
+                   loLogin.BeginInvoke(Sub() CType(Find(loLogin, "OkButton"), Button).PerformClick())
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function MenuItem(toMain As Form, tcText As String) As ToolStripMenuItem
+        Return toMain.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = tcText)
+    End Function
+
     ''' <summary>Checks (or selects) the node of that name in a tree combo as a mouse click does.</summary>
     Private Shared Sub Pick(toCombo As TelvanorComboboxTreeView, tcName As String, Optional tlCheck As Boolean = True)
         Dim loTree As TreeView = Find(toCombo, "_TrvItems")
@@ -228,6 +244,29 @@ Public Class AdminTests
         Find(loEditor, "txtName").Text = ""
         Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
         Assert.Equal({"The name is required."}, maTexts)
+    End Sub
+
+    ''' <summary>
+    ''' The Server role runs without a user: its rule editor asks for the login, so that the access
+    ''' tree lists the roles and their users.
+    ''' </summary>
+    <Fact>
+    Public Sub ServerRoleLogsInBeforeTheRuleEditorSoItsAccessTreeListsRolesAndUsers()
+        GlobalInstances.User = String.Empty
+        Dim laNodes As String() = Nothing
+        Using loMain As New Global.App.Layout.MainForm
+            Run(Sub() MenuItem(loMain, "Rules").DropDownItems(0).PerformClick(), LogIn(),
+                Function()
+                    Dim loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Rule")
+                    If loDialog Is Nothing Then Return False
+                    Dim loTree As TreeView = Find(Find(loDialog.Controls.OfType(Of RuleEditor).Single(), "cmbAccess"), "_TrvItems")
+                    laNodes = loTree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) {n.Name}.Concat(n.Nodes.Cast(Of TreeNode).Select(Function(c) c.Name))).ToArray()
+                    loDialog.Close()
+                    Return True
+                End Function)
+        End Using
+        Assert.Equal({"Role_1", "1"}, laNodes)
+        Assert.Equal("admin", GlobalInstances.User)
     End Sub
 
     <Fact>
@@ -404,22 +443,30 @@ Public Class AdminTests
             loDocuments.Items.Add(New Document With {.Name = "doc", .Fk_Category = 2})
         Next
         loDocuments.Save()
-        Dim loItems As New Dictionary(Of Integer, CacheItem)
-        For Each lnCategory In {2, 3}
-            loItems.Add(loItems.Count, New CacheItem With {.CategoryId = lnCategory})
-        Next
-        Dim loViewer = Host(New CacheViewer)
-        Dim lnRefreshed As Integer = 0
-        AddHandler loViewer.RefreshCache, Sub() lnRefreshed += 1
-        loViewer.Init(loItems)
-        Dim loCharts As Control = Find(loViewer, "pnlCharts")
-        Until(Function() CType(Find(loViewer, "btnRefresh"), ToolStripButton).Enabled)
+        ' The cache folder holds files named by document id; another name is no item.
+        Dim lcCache = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), SysPath.CachePathName)
+        Directory.CreateDirectory(lcCache)
+        File.WriteAllText(Path.Combine(lcCache, loDocuments.Items(0).__Pk_id & ".pdf"), "")
+        File.WriteAllText(Path.Combine(lcCache, "notes.txt"), "")
+        Dim lfCharts = Function(toViewer As CacheViewer)
+                           Until(Function() CType(Find(toViewer, "btnRefresh"), ToolStripButton).Enabled)
+                           Return CType(Find(toViewer, "pnlCharts"), Control).Controls.Cast(Of PieChart).Select(Function(c) (c.Caption, c.Segment, c.Total, c.InCache)).ToArray()
+                       End Function
+        Global.Telvanor.Kernel.App.AppTypeName = "Client"
+        Using loMain As New Global.App.Layout.MainForm
+            Run(Sub() loMain.Show(), LogIn())
+            MenuItem(loMain, "Cache").PerformClick()
+            Dim loViewer As CacheViewer = Find(loMain, "_Cache")
+            Assert.Equal({("Contract", 25, "4", "1")}, lfCharts(loViewer))
+            Run(Sub() CType(Find(loViewer, "btnClearCache"), ToolStripButton).PerformClick(), Answer("Yes"))
+            Until(Function() CType(Find(loViewer, "btnClearCache"), ToolStripButton).Enabled)
+            Assert.Empty(Directory.GetFiles(lcCache))
+            Assert.Empty(lfCharts(loViewer))
+        End Using
         ' Category 3 has no documents: its share is 0, not an overflow that stops the charts.
-        Assert.Equal({("Contract", 25, "4", "1"), ("Invoice", 0, "0", "1")}, loCharts.Controls.Cast(Of PieChart).Select(Function(c) (c.Caption, c.Segment, c.Total, c.InCache)))
-        Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), SysPath.CachePathName))
-        Run(Sub() CType(Find(loViewer, "btnClearCache"), ToolStripButton).PerformClick(), Answer("Yes"))
-        Until(Function() lnRefreshed > 0)
-        Assert.Equal(0, loItems.Count)
+        Dim loEmpty = Host(New CacheViewer)
+        loEmpty.Init(New Dictionary(Of Integer, CacheItem) From {{0, New CacheItem With {.CategoryId = 3}}})
+        Assert.Equal({("Invoice", 0, "0", "1")}, lfCharts(loEmpty))
     End Sub
 
     <Fact>

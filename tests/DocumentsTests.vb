@@ -130,15 +130,18 @@ Public Class DocumentsTests
                End Function
     End Function
 
-    ''' <summary>Types tcFile into mono's file dialog titled tcTitle and confirms it.</summary>
+    ''' <summary>Types tcFile into mono's file dialog titled tcTitle and confirms it after this tick.</summary>
     Private Shared Function InFileDialog(tcTitle As String, tcButton As String, tcFile As String, Optional toFilter As List(Of String) = Nothing) As Func(Of Boolean)
         Return Function()
                    Dim loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = tcTitle)
                    If loDialog Is Nothing Then Return False
+                   ' Mono's dialog starts in the desktop folder and refuses any name while that folder is missing.
+                   Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
                    Dim laCombos = loDialog.Controls.OfType(Of ComboBox).ToList()
                    toFilter?.Add(laCombos(0).Text)
                    laCombos(1).Text = tcFile
-                   loDialog.Controls.OfType(Of Button).First(Function(b) b.Text = tcButton).PerformClick()
+                   Dim loButton = loDialog.Controls.OfType(Of Button).First(Function(b) b.Text = tcButton)
+                   loDialog.BeginInvoke(Sub() loButton.PerformClick())
                    Return True
                End Function
     End Function
@@ -201,7 +204,7 @@ Public Class DocumentsTests
     ''' The wizard stays open while it saves, so the document carries what was entered and the
     ''' grid shows it once the dialog is closed.
     ''' </summary>
-    <Fact(Skip:="Mono file dialog automation times out in the full run; passes alone")>
+    <Fact>
     Public Sub AddFromFileSavesTheEnteredNameCategoryAndLanguagesAndQueuesATask()
         Dim lcFile = Path.Combine(Path.GetTempPath(), "scan-me.txt")
         File.WriteAllText(lcFile, "hello")
@@ -363,7 +366,7 @@ Public Class DocumentsTests
         Return lcSerial
     End Function
 
-    <Fact(Skip:="Mono file dialog automation times out in the full run; passes alone")>
+    <Fact>
     Public Sub SignWithTheUsersCertificateOnceAndExportTheContentWithItsSignature()
         Dim lnId = AddDocument("Contract", 1)
         Dim lcSerial = TestCertificateSerial()

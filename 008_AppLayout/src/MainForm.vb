@@ -80,18 +80,9 @@ Public Class MainForm
     ''' Client: log in first (Cancel ends the program). Server: start the processing.
     ''' </summary>
     Private Sub MainForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load
-        If Me._AppType = AppType.Client Then
-            Using loLogin As New frmLogin
-                If loLogin.ShowDialog() <> DialogResult.OK Then
-                    Me.Close()
-                    Return
-                End If
-                GlobalInstances.User = loLogin.GetUser()
-            End Using
-            Dim loUsers As New Telvanor.BusinessObjects.Users
-            loUsers.GetByName(GlobalInstances.User)
-            If loUsers.Count > 0 Then GlobalInstances.UserId = loUsers.Items(0).Pk_id
-            Me.Text &= " - " & GlobalInstances.User
+        If Me._AppType = AppType.Client AndAlso Not LogIn() Then
+            Me.Close()
+            Return
         End If
         If Me._AppType = AppType.Server Then
             GlobalInstances.FileWatcher = New FileWatcher
@@ -100,6 +91,21 @@ Public Class MainForm
             ShowScreen(New TasksViewer)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Sets GlobalInstances.User and UserId from frmLogin; False when it is cancelled.
+    ''' </summary>
+    Private Function LogIn() As Boolean
+        Using loLogin As New frmLogin
+            If loLogin.ShowDialog() <> DialogResult.OK Then Return False
+            GlobalInstances.User = loLogin.GetUser()
+        End Using
+        Dim loUsers As New Telvanor.BusinessObjects.Users
+        loUsers.GetByName(GlobalInstances.User)
+        If loUsers.Count > 0 Then GlobalInstances.UserId = loUsers.Items(0).Pk_id
+        Me.Text &= " - " & GlobalInstances.User
+        Return True
+    End Function
 
     Private Sub tmrStop_Tick(sender As Object, e As System.EventArgs) Handles tmrStop.Tick
         If GlobalInstances.StopApp Then Me.Close()
@@ -205,10 +211,24 @@ Public Class MainForm
     Private Sub ShowCache()
         Me._Cache = New CacheViewer
         ShowScreen(Me._Cache)
-        Me._Cache.Init(Me._CacheItems)
+        _Cache_RefreshCache()
     End Sub
 
+    ''' <summary>
+    ''' The cached items are the files of the cache folder named by a document's id.
+    ''' </summary>
     Private Sub _Cache_RefreshCache() Handles _Cache.RefreshCache
+        Me._CacheItems.Clear()
+        Dim lcFolder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), SysPath.CachePathName)
+        If IO.Directory.Exists(lcFolder) Then
+            For Each lcFile In IO.Directory.GetFiles(lcFolder, SysPath.CacheSearchPattern, IO.SearchOption.AllDirectories)
+                Dim lnId As Integer
+                If Not Integer.TryParse(IO.Path.GetFileNameWithoutExtension(lcFile), lnId) OrElse Me._CacheItems.ContainsKey(lnId) Then Continue For
+                Dim loDocuments As New Telvanor.BusinessObjects.Documents
+                loDocuments.GetByIdWithoutContent(lnId)
+                If loDocuments.Count > 0 Then Me._CacheItems.Add(lnId, New Telvanor.BusinessObjects.CacheItem With {.CategoryId = loDocuments.Items(0).__Fk_Category})
+            Next
+        End If
         Me._Cache.Init(Me._CacheItems)
     End Sub
 
@@ -239,12 +259,15 @@ Public Class MainForm
     End Sub
 
     Private Sub EditRule(tnId As Integer)
+        ' The access tree lists the roles and users that the logged-in user may see.
+        If GlobalInstances.User = "" AndAlso Not LogIn() Then Return
         Dim loEditor As New RuleEditor
         loEditor.Init(tnId, GlobalInstances.User)
         EditInDialog(loEditor, "Rule", Sub() If loEditor.IsValid() Then loEditor.Save())
     End Sub
 
     Private Sub EditStatus(tnId As Integer)
+        If GlobalInstances.User = "" AndAlso Not LogIn() Then Return
         Dim loEditor As New StatusEditor
         loEditor.Init(tnId, GlobalInstances.User)
         EditInDialog(loEditor, "Status", Sub() If loEditor.IsValid() Then loEditor.Save())
