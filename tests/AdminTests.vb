@@ -370,6 +370,7 @@ Public Class AdminTests
                 Find(loTools, "txtImageMagick").Text = lcTools
                 Find(loWeb, "txtPort").Text = "8080"
                 Find(loWeb, "txtIP").Text = "300.1.2.3"
+                Assert.All({Find(loTools, "txtImageMagick"), Find(loWeb, "txtPort")}, Sub(c) Assert.True(FormsPump.OnScreen(c)))
                 Assert.False(loEditor.IsValid())
                 Find(loWeb, "txtIP").Text = "127.0.0.1"
                 Assert.True(loEditor.IsValid())

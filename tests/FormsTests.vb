@@ -159,6 +159,7 @@ Public Class FormsTests
                          Function()
                              For Each lcField In {"txtInputDirectory", "txtOutputDirectory", "txtEmailAddress", "txtSmtpPort"}
                                  Find(loEditor, lcField).Text = lcField
+                                 If Not FormsPump.OnScreen(Find(loEditor, lcField)) Then laTexts.Add("hidden " & lcField)
                              Next
                              Return True
                          End Function,
@@ -166,6 +167,7 @@ Public Class FormsTests
 
                 Assert.Equal(DialogResult.OK, loWizard.ShowDialog())
                 Assert.Single(laTexts.Where(Function(t) t = "OK"))
+                Assert.DoesNotContain(laTexts, Function(t) t.StartsWith("hidden"))
                 Assert.Equal({"127.0.0.1", "telvanor", "txtInputDirectory", "txtOutputDirectory", "txtEmailAddress", "txtSmtpPort"},
                              {loWizard.__GetServer(), loWizard.__GetLogin(), loWizard.__GetInputDirectory(), loWizard.__GetOutputDirectory(), loWizard.__GetEmailAddress(), loWizard.__GetSmtpPort()})
             End Using

@@ -151,6 +151,17 @@ Friend Module FormsPump
         Loop
     End Sub
 
+    ''' <summary>True when no parent cuts the control off, so a user sees and reaches it.</summary>
+    Friend Function OnScreen(toControl As Control) As Boolean
+        Dim loBounds = toControl.RectangleToScreen(toControl.ClientRectangle)
+        Dim loParent = toControl.Parent
+        Do While loParent IsNot Nothing
+            If Not loParent.RectangleToScreen(loParent.ClientRectangle).Contains(loBounds) Then Return False
+            loParent = loParent.Parent
+        Loop
+        Return True
+    End Function
+
     ''' <summary>
     ''' Stops the timers the object holds, also those of its Configurators (the licence check that
     ''' has answered would otherwise answer again each minute, during later tests).

@@ -65,7 +65,7 @@ Partial Class WebSettingsEditor
         Me.TableLayoutPanel1.RowStyles.Add(New RowStyle())
         Me.TableLayoutPanel1.RowStyles.Add(New RowStyle())
         Me.TableLayoutPanel1.RowStyles.Add(New RowStyle())
-        Me.TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Absolute, 20.0!))
+        Me.TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Percent, 100.0!))
         Me.TableLayoutPanel1.Size = New Drawing.Size(402, 90)
         Me.TableLayoutPanel1.TabIndex = 0
         '
