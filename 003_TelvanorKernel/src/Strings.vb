@@ -107,7 +107,7 @@ Public Class MainCaptions
     Public Const FileRecognizedAsPDF As String = "File recognized as PDF."
     Public Const FileRecognizedAsOffice As String = "File recognized as Office document."
     Public Const FileTypeIsNotDefined As String = "File type is not defined."
-    Public Const SavedSymbols As String = "Only 512 characters are recognized with this licence."
+    Public Const SavedSymbols As String = " (only the first 512 characters are saved)"
 End Class
 
 Public Class OcrLanguage
