@@ -347,12 +347,13 @@ Public Class DocumentsTests
         Const SUBJECT As String = "CN=Telvanor test signer"
         Dim lcDirectory = Path.Combine(Path.GetTempPath(), "telvanor-cert")
         Dim lcSerial As String = Nothing
-        For lnTry As Integer = 0 To 1
+        ' Made at most twice; the store is read once more after the last making.
+        For lnTry As Integer = 0 To 2
             Using loStore As New X509Store(StoreName.My, StoreLocation.CurrentUser)
                 loStore.Open(OpenFlags.ReadOnly)
                 lcSerial = loStore.Certificates.Cast(Of X509Certificate2).Where(Function(c) c.Subject = SUBJECT AndAlso c.HasPrivateKey).Select(Function(c) c.SerialNumber).FirstOrDefault()
             End Using
-            If lcSerial IsNot Nothing Then Exit For
+            If lcSerial IsNot Nothing OrElse lnTry = 2 Then Exit For
             Directory.CreateDirectory(lcDirectory)
             For Each lcCommand In {"openssl req -x509 -newkey rsa:2048 -nodes -keyout k.pem -out c.pem -days 3650 -subj '/" & SUBJECT & "'",
                                    "openssl pkcs12 -export -inkey k.pem -in c.pem -out c.pfx -passout pass:t -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1",

@@ -13,12 +13,13 @@ Public Class ScreenshotTests
     Private Const Port As Integer = 18081
 
     Shared Sub New()
-        ' The program reaches the translation stand-in through its .config; here, the same proxy.
+        ' The program reaches the translation stand-in through its .config; here, the same module and proxy.
         Try
             Global.TranslationService.Service.Start(Port)
         Catch ex As Net.Sockets.SocketException
         End Try
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & Port, False)
+        Assert.True(Net.WebRequest.RegisterPrefix("https:", New Global.TranslationService.PlainRequestCreator))
     End Sub
 
     Private Shared Function ShowKnownText() As Form
@@ -71,8 +72,8 @@ Public Class ScreenshotTests
                                      Assert.Equal(New Size(510, 100), loSelector.Image.Size)
                                      Assert.Contains("HELLO WORLD", loSelector.RecognizedText)
                                      Assert.False(Overlay(loSelector).Visible)
-                                     ' The stand-in cannot answer the secure address, so Translate returns its error message.
-                                     Assert.False(String.IsNullOrEmpty(loSelector.TranslatedText))
+                                     Assert.Contains("[de]", loSelector.TranslatedText)
+                                     Assert.Contains("HELLO WORLD", loSelector.TranslatedText)
 
                                      Dim loEmpty As New ScreenRegionSelector
                                      Assert.Equal("Cancelled", SelectRegion(loEmpty, New Point(300, 250), New Point(300, 250)))

@@ -52,10 +52,7 @@ Public Module Service
             Dim lnStatus As Integer = 404
             Dim lcBody As String = String.Empty
             Dim lcText As String = Nothing, lcTarget As String = Nothing
-            ' A CONNECT (secure tunnel) cannot be answered: status 501.
-            If lsRequest(0) = "CONNECT" Then
-                lnStatus = 501
-            ElseIf ReadRequest(lsRequest(1), lcText, lcTarget) Then
+            If ReadRequest(lsRequest(1), lcText, lcTarget) Then
                 lnStatus = 200
                 lcBody = Reply($"[{lcTarget}] {lcText}")
             End If
@@ -69,12 +66,14 @@ Public Module Service
 
     ''' <summary>
     ''' Splits the address the translator builds (segments 0-2 around the text and the two
-    ''' languages), compared in the form System.Uri gives it.
+    ''' languages), compared in the form System.Uri gives it, without its scheme.
     ''' </summary>
     Private Function ReadRequest(tcUrl As String, ByRef tcText As String, ByRef tcTarget As String) As Boolean
         Try
             Dim lcProbe As String = New Uri(Segment(0) & "Q1Q" & Segment(1) & "Q2Q" & Segment(2) & "Q3Q").AbsoluteUri
             Dim lcUrl As String = New Uri(tcUrl).AbsoluteUri
+            lcProbe = lcProbe.Substring(lcProbe.IndexOf("://"))
+            lcUrl = lcUrl.Substring(lcUrl.IndexOf("://"))
             Dim lcHead As String = lcProbe.Substring(0, lcProbe.IndexOf("Q1Q"))
             Dim lcSep1 As String = Split(Split(lcProbe, "Q1Q")(1), "Q2Q")(0)
             Dim lcSep2 As String = Split(Split(lcProbe, "Q2Q")(1), "Q3Q")(0)
