@@ -57,9 +57,16 @@ else
     [ -f "$ts" ] || dotnet build stubs/TranslationService/TranslationService.vbproj
     (mono "$ts" 18080 >/dev/null 2>&1 &)
   fi
-  # Mono names another process after its binary: a copy of mono named after the program lets
-  # Startup's "already running" check find the first instance.
-  host="$(dirname "$exe")/Telvanor"
-  [ -x "$host" ] || cp "$(readlink -f "$(command -v mono)")" "$host"
-  exec "$host" "$exe" "$ROLE"
+  # Each role is installed apart: it runs from its own copy of the build output (refreshed after
+  # a build), which holds its own settings.ini.
+  dir="$(dirname "$exe")/../roles/$ROLE"
+  mkdir -p "$dir"
+  cp -ru "$(dirname "$exe")"/. "$dir"/
+  # Startup's "already running" check compares process names. Under mono the program's own is
+  # its file's name, and another instance is named after its binary: the program file and a
+  # copy of mono both carry the role, so a second start of a role is refused, another role not.
+  cp -u "$exe" "$dir/Telvanor$ROLE.exe"
+  cp -u "$exe.config" "$dir/Telvanor$ROLE.exe.config"
+  [ -x "$dir/Telvanor$ROLE" ] || cp "$(readlink -f "$(command -v mono)")" "$dir/Telvanor$ROLE"
+  exec "$dir/Telvanor$ROLE" "$dir/Telvanor$ROLE.exe" "$ROLE"
 fi

@@ -269,6 +269,34 @@ Public Class AdminTests
         Assert.Equal("admin", GlobalInstances.User)
     End Sub
 
+    ''' <summary>
+    ''' Save in an editor's dialog checks the entry first: a refused entry keeps the dialog open,
+    ''' so the name can be typed in and saved.
+    ''' </summary>
+    <Fact>
+    Public Sub EditorDialogStaysOpenWhenItsCheckFails()
+        Dim loDialog As Form = Nothing
+        Dim Save = Function(tcName As String) As Boolean
+                       Find(loDialog.Controls.OfType(Of RoleEditor).Single(), "txtName").Text = tcName
+                       loDialog.BeginInvoke(Sub() loDialog.Controls.OfType(Of Button).Single().PerformClick())
+                       Return True
+                   End Function
+        Using loMain As New Global.App.Layout.MainForm
+            Run(Sub() MenuItem(loMain, "Roles and users").DropDownItems(0).PerformClick(),
+                Function()
+                    loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Role")
+                    Return loDialog IsNot Nothing AndAlso Save("")
+                End Function,
+                Answer("OK"),
+                Function() loDialog.Visible AndAlso Save("Clerks"),
+                Function() Not loDialog.Visible)
+        End Using
+        Assert.Equal({"The role name is required."}, maTexts)
+        Dim loRoles As New Roles
+        loRoles.GetAll()
+        Assert.Contains("Clerks", loRoles.Items.Select(Function(r) r.Name))
+    End Sub
+
     <Fact>
     Public Sub StatusesAreSavedAndListedPerCategory()
         For Each lcName In {"Paid", "Open"}
@@ -398,6 +426,11 @@ Public Class AdminTests
             Assert.Equal((Krypton.Toolkit.PaletteModeManager.Custom, "Asphalt"), (loConfigurator.Palette, loConfigurator.PaletteCustomName))
             Assert.NotSame(loPalette, GlobalInstances.KryptonManager.GlobalPalette)
             Assert.True(loEditor.IsDirty)
+            ' The next screen opened shows the palette's colours.
+            Using loNext As New Global.App.Layout.PreferencesForm
+                Dim lnHandle = loNext.Handle
+                Assert.Equal((&H3C3F41, &HE6E6E6), (loNext.BackColor.ToArgb And &HFFFFFF, loNext.ForeColor.ToArgb And &HFFFFFF))
+            End Using
         Finally
             GlobalInstances.KryptonManager.GlobalPaletteMode = lnMode
         End Try

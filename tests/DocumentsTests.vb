@@ -168,6 +168,18 @@ Public Class DocumentsTests
                  loEditor.Init(6)
                  Assert.Equal({"Old"}, Names())
                  Assert.False(Find("btnAddNewDocument").Enabled OrElse Find("btnDelete").Enabled OrElse Find("btnOpenSingle").Enabled)
+
+                 ' In German the category looked up by its caption ("Archiv") is found as well.
+                 GlobalInstances.Language = Global.Telvanor.Languages.Languages.German
+                 Try
+                     loEditor.Init(1)
+                     Assert.True(Find("btnAddNewDocument").Enabled)
+                     loEditor.Init(6)
+                     Assert.Equal({"Old"}, Names())
+                     Assert.False(Find("btnAddNewDocument").Enabled)
+                 Finally
+                     GlobalInstances.Language = Global.Telvanor.Languages.Languages.English
+                 End Try
              End Sub)
     End Sub
 
@@ -215,6 +227,13 @@ Public Class DocumentsTests
                                                              Assert.Equal("scan-me", Find("txtName", f).Text)
                                                              Find("txtName", f).Text = "Letter from file"
                                                              CType(Find("cmbLanguages", f).Nodes, IEnumerable).Cast(Of TreeNode).First(Function(n) n.Name = "eng").Checked = True
+                                                             ' The picker's drop-down closes on a press outside it, as over Save.
+                                                             Dim loPicker = Find("cmbLanguages", f)
+                                                             Find("KryptonDropButton1", loPicker).PerformClick()
+                                                             Dim loPopup = CType(GetType(TelvanorComboboxTreeView).GetProperty("_Container", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(loPicker), Form)
+                                                             Assert.True(loPopup.Visible)
+                                                             CType(loPopup, IMessageFilter).PreFilterMessage(Message.Create(Find("btnSave", f).Handle, &H201, IntPtr.Zero, IntPtr.Zero))
+                                                             Assert.False(loPopup.Visible)
                                                              Find("btnSave", f).PerformClick()
                                                          End Sub))
                  Find("btnAddNewDocument").PerformClick()

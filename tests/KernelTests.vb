@@ -183,7 +183,7 @@ Public Class KernelTests
         Dim loDocx = loExecutor.ExecuteOfficeFile(New TestDocument With {.__Type = "DOCX", .__Content = laDocx})
         Assert.Contains("Docx paragraph text", loDocx.Data)
         Assert.Equal(100, loDocx.Confidence)
-        Assert.Contains("Xlsx cell text", loExecutor.ExecuteOfficeFile(New TestDocument With {.__Type = "XLSX", .__Content = laXlsx}).Data)
+        Assert.Matches("(?s)Header.*Xlsx cell text", loExecutor.ExecuteOfficeFile(New TestDocument With {.__Type = "XLSX", .__Content = laXlsx}).Data)
     End Sub
 
     <Fact>

@@ -32,8 +32,10 @@ Public Class LogsTests
                                  loForm = New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(10, 10), .Size = New Size(200, 150)}
                                  loForm.Show()
                              End Sub)
-        ' Taken here, so that its stack trace names this test.
-        Global.Telvanor.Logs.Logger.Screenshots.Take(MouseButtons.Left)
+        ' Without user32 a mouse press in the program's windows takes it (here, so that its stack
+        ' trace names this test).
+        Dim loFilter = CType(GetType(Global.Telvanor.Logs.Logger).GetField("moFilter", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Static).GetValue(Nothing), IMessageFilter)
+        loFilter.PreFilterMessage(Message.Create(IntPtr.Zero, &H201, IntPtr.Zero, IntPtr.Zero))
         FormsPump.OnUiThread(Sub() loForm.Dispose())
         Dim lcRoot As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Bugreports")
 

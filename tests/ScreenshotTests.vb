@@ -22,7 +22,11 @@ Public Class ScreenshotTests
         Assert.True(Net.WebRequest.RegisterPrefix("https:", New Global.TranslationService.PlainRequestCreator))
     End Sub
 
-    Private Shared Function ShowKnownText() As Form
+    ''' <summary>
+    ''' Shows toUnder first, so the text lies above it.
+    ''' </summary>
+    Private Shared Function ShowKnownText(Optional toUnder As Form = Nothing) As Form
+        toUnder?.Show()
         Dim loBitmap As New Bitmap(520, 110)
         Using g = Graphics.FromImage(loBitmap)
             g.Clear(Color.White)
@@ -48,38 +52,59 @@ Public Class ScreenshotTests
     End Function
 
     ''' <summary>
-    ''' Drags from toFrom to toTo over the overlay; returns "Captured" or "Cancelled".
+    ''' Drags from toFrom to toTo over the overlay of a started selector, which shows the frozen
+    ''' screen; returns "Captured" or "Cancelled".
     ''' </summary>
     Private Shared Function SelectRegion(toSelector As ScreenRegionSelector, toFrom As Point, toTo As Point) As String
         Dim lcEnd As String = Nothing
         AddHandler toSelector.Captured, Sub() lcEnd = "Captured"
         AddHandler toSelector.Cancelled, Sub() lcEnd = "Cancelled"
-        toSelector.Start()
         Dim loOverlay = Overlay(toSelector)
         Send(toSelector, "_MouseHook", loOverlay, &H200, toFrom)
+        Assert.NotNull(loOverlay.BackgroundImage)
         Send(toSelector, "_MouseHook", loOverlay, &H201, toFrom)
         Send(toSelector, "_MouseHook", loOverlay, &H200, toTo)
         Send(toSelector, "_MouseHook", loOverlay, &H202, toTo)
         Return lcEnd
     End Function
 
+    Private Shared Function Member(toMain As MainForm, tcName As String) As Object
+        Dim loProperty = GetType(MainForm).GetProperty(tcName, BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(loProperty IsNot Nothing, loProperty.GetValue(toMain), GetType(MainForm).GetField(tcName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(toMain))
+    End Function
+
+    ''' <summary>
+    ''' The Screenshot role's main window: its source box offers the languages OCR reads, and each
+    ''' capture freezes the screen anew.
+    ''' </summary>
     <Fact>
-    Public Sub RegionSelection_RecognizesAndTranslates_ZeroSizeCancels()
+    Public Sub RegionCapturedTwiceFromTheMainWindow_RecognizesAndTranslates_ZeroSizeCancels()
+        Dim lcRole = Global.Telvanor.Kernel.App.AppTypeName
+        Global.Telvanor.Kernel.App.AppTypeName = "Screenshot"
+        ' An earlier test's refused licence would close the main window.
+        Global.Telvanor.Kernel.GlobalInstances.StopApp = False
         FormsPump.OnUiThread(Sub()
-                                 Using loKnown = ShowKnownText()
-                                     Dim loSelector As New ScreenRegionSelector With {.SourceLanguage = Global.Telvanor.Types.TranslatorLanguages.en, .TargetLanguage = Global.Telvanor.Types.TranslatorLanguages.de}
-                                     Assert.Equal("Captured", SelectRegion(loSelector, New Point(205, 205), New Point(714, 304)))
-                                     Assert.Equal(New Size(510, 100), loSelector.Image.Size)
-                                     Assert.Contains("HELLO WORLD", loSelector.RecognizedText)
-                                     Assert.False(Overlay(loSelector).Visible)
-                                     Assert.Contains("[de]", loSelector.TranslatedText)
-                                     Assert.Contains("HELLO WORLD", loSelector.TranslatedText)
+                                 Using loMain As New MainForm, loKnown = ShowKnownText(loMain)
+                                     Dim loSource = loMain.MainMenuStrip.Items.OfType(Of ToolStripComboBox)().First()
+                                     Assert.Equal({"en", "es", "fr", "it", "pt", "ro"}, loSource.Items.Cast(Of String)())
+                                     For Each lcSource In {"en", "fr"}
+                                         loSource.SelectedItem = lcSource
+                                         loMain.MainMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Capture region").PerformClick()
+                                         Dim loSelector = CType(Member(loMain, "_Region"), ScreenRegionSelector)
+                                         Assert.Equal("Captured", SelectRegion(loSelector, New Point(205, 205), New Point(714, 304)))
+                                         Assert.Equal(New Size(510, 100), CType(Member(loMain, "picCapture"), PictureBox).Image.Size)
+                                         Assert.Contains("HELLO WORLD", CType(Member(loMain, "txtRecognized"), TextBox).Text)
+                                         Assert.Contains("[de] HELLO WORLD", CType(Member(loMain, "txtTranslated"), TextBox).Text)
+                                         Assert.False(Overlay(loSelector).Visible)
+                                     Next
 
                                      Dim loEmpty As New ScreenRegionSelector
+                                     loEmpty.Start()
                                      Assert.Equal("Cancelled", SelectRegion(loEmpty, New Point(300, 250), New Point(300, 250)))
                                      Assert.Null(loEmpty.Image)
                                  End Using
                              End Sub)
+        Global.Telvanor.Kernel.App.AppTypeName = lcRole
     End Sub
 
     <Fact>

@@ -121,10 +121,10 @@ Public Class ServerTests
                                      GlobalInstances.TasksTimer = New Timer With {.Interval = 300, .Enabled = True}
                                      Using loMain As New Global.App.Layout.MainForm
                                          loMain.Show()
-                                         ' Dropped whole by another process (a hard link): the watcher may read a file still being written.
                                          File.WriteAllBytes(Path.Combine(mcDir, "invoice.png"), TextImage("INVOICE 42", Imaging.ImageFormat.Png))
                                          For Each lcCopy In {"invoice.png", "invoice (1).png"}
-                                             Process.Start("ln", $"{mcDir}/invoice.png {lcIn}/").WaitForExit()
+                                             ' Copied in by another process that writes it in pieces.
+                                             Process.Start("sh", $"-c ""{{ sleep 0.3; head -c 1000 {mcDir}/invoice.png; sleep 0.3; tail -c +1001 {mcDir}/invoice.png; }} > {lcIn}/invoice.png""")
                                              FormsPump.Until(Function()
                                                                  llListed = llListed OrElse GlobalInstances.Tasks.Count > 0
                                                                  Return File.Exists(Path.Combine(lcRules, lcCopy))

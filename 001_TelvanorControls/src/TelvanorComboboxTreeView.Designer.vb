@@ -9,6 +9,7 @@ Partial Class TelvanorComboboxTreeView
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing Then _Container.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -29,8 +29,10 @@ Public Class FileExecutor
 	Dim _engine As TesseractEngine = Nothing
 
 	''' <summary>
-	''' A file counts as locked when it cannot be opened for exclusive read-write. Any exception
-	''' counts as locked. A missing file returns False.
+	''' A file counts as locked when it cannot be opened for exclusive read-write, or while it is
+	''' empty or its length still changes over half a second (mono does not enforce share modes
+	''' between processes, so a file still being copied in opens). Any exception counts as
+	''' locked. A missing file returns False.
 	''' </summary>
 	Private Shared Function IsFileLocked(tcPath As String) As Boolean
 		Dim tlResult As Boolean = False
@@ -39,6 +41,9 @@ Public Class FileExecutor
 			Try
 				Using stream = New FileStream(tcPath, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
 				End Using
+				Dim lnLength As Long = New FileInfo(tcPath).Length
+				Threading.Thread.Sleep(500)
+				tlResult = lnLength = 0 OrElse lnLength <> New FileInfo(tcPath).Length
 			Catch
 				tlResult = True
 			End Try
@@ -314,8 +319,7 @@ Public Class FileExecutor
 				Dim book As XSSFWorkbook = New XSSFWorkbook(lcontent)
 				For i As Integer = 0 To book.NumberOfSheets - 1
 					Dim sheet As ISheet = book.GetSheetAt(i)
-					' Starts at row index 1, so the first row of every sheet is never read.
-					For j As Integer = 1 To sheet.LastRowNum
+					For j As Integer = 0 To sheet.LastRowNum
 						If sheet.GetRow(j) IsNot Nothing Then
 							' LastCellNum is one past the last cell, so the final k finds no
 							' cell and the null check skips it.

@@ -11,17 +11,35 @@ Public Class Logger
     Public Shared Screenshots As New Screenshots
     Private Shared moHook As MouseGlobalHook
 
+    Private Shared moFilter As MouseDownFilter
+
     Public Sub New()
-        If moHook IsNot Nothing Then Return
-        ' The hook needs user32; where it cannot be created, logging goes on without screenshots.
+        If moHook IsNot Nothing OrElse moFilter IsNot Nothing Then Return
+        ' The hook needs user32; where it cannot be created, the program's own mouse presses
+        ' take the screenshots.
         Try
             moHook = New MouseGlobalHook
             AddHandler MouseGlobalHook.Mouse_Left_Down, Sub(p) Screenshots.Take(MouseButtons.Left)
             AddHandler MouseGlobalHook.Mouse_Right_Down, Sub(p) Screenshots.Take(MouseButtons.Right)
             AddHandler MouseGlobalHook.Mouse_Middle_Down, Sub(p) Screenshots.Take(MouseButtons.Middle)
         Catch ex As Exception
+            moFilter = New MouseDownFilter
+            Application.AddMessageFilter(moFilter)
         End Try
     End Sub
+
+    Private Class MouseDownFilter
+        Implements IMessageFilter
+
+        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Select Case m.Msg
+                Case &H201 : Screenshots.Take(MouseButtons.Left)
+                Case &H204 : Screenshots.Take(MouseButtons.Right)
+                Case &H207 : Screenshots.Take(MouseButtons.Middle)
+            End Select
+            Return False
+        End Function
+    End Class
 
     Public Sub __Write(tcMessage As String, toMessageType As Object) Implements __logger.__Write
         Dim loLogs As New BusinessObjects.Logs

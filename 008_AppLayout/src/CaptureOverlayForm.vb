@@ -19,4 +19,9 @@ Public Class CaptureOverlayForm
         Me.Region = loFrame
         If Not Me.Visible Then Me.Show()
     End Sub
+
+    Protected Overrides Sub SetVisibleCore(value As Boolean)
+        MyBase.SetVisibleCore(value)
+        If Not value Then OverlayForm.RepaintOpenForms()
+    End Sub
 End Class

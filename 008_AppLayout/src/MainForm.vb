@@ -22,8 +22,8 @@ Public Class MainForm
     Private _Documents As DocumentsEditor
     Private WithEvents _Cache As CacheViewer
     Private _CacheItems As New Dictionary(Of Integer, Telvanor.BusinessObjects.CacheItem)
-    Private WithEvents _Region As New ScreenRegionSelector
-    Private WithEvents _Window As New WindowSelector
+    Private WithEvents _Region As ScreenRegionSelector
+    Private WithEvents _Window As WindowSelector
     Private cmbSource As New ToolStripComboBox
     Private cmbTarget As New ToolStripComboBox
     Friend picCapture As New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
@@ -31,7 +31,8 @@ Public Class MainForm
     Friend txtTranslated As New TextBox With {.Dock = DockStyle.Bottom, .Multiline = True, .Height = 120, .ScrollBars = ScrollBars.Vertical}
 
     Public Sub New()
-        Me.Text = "Telvanor " & Me._AppType.ToString()
+        ' The role's name as the command line gives it; its aliases share the value.
+        Me.Text = "Telvanor " & If([Enum].IsDefined(GetType(AppType), If(Telvanor.Kernel.App.AppTypeName, "")), Telvanor.Kernel.App.AppTypeName, "Client")
         Me.Size = New Size(1000, 700)
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Controls.Add(Me.pnlScreen)
@@ -55,11 +56,20 @@ Public Class MainForm
             Case AppType.WebServer
                 AddItem("Settings", AddressOf ShowSettingsWeb)
             Case AppType.Screenshot
-                AddItem("Capture region", Sub() StartCapture(Me._Region))
-                AddItem("Capture window", Sub() StartCapture(Me._Window))
+                ' A selector freezes the screen once, so each capture takes a new one.
+                AddItem("Capture region", Sub()
+                                              Me._Region = New ScreenRegionSelector
+                                              StartCapture(Me._Region)
+                                          End Sub)
+                AddItem("Capture window", Sub()
+                                              Me._Window = New WindowSelector
+                                              StartCapture(Me._Window)
+                                          End Sub)
                 For Each loCombo As ToolStripComboBox In {Me.cmbSource, Me.cmbTarget}
                     loCombo.DropDownStyle = ComboBoxStyle.DropDownList
-                    loCombo.Items.AddRange([Enum].GetNames(GetType(TranslatorLanguages)))
+                    ' The source offers only the languages that OCR has a Tesseract code for.
+                    loCombo.Items.AddRange([Enum].GetNames(GetType(TranslatorLanguages)).Where(Function(n) loCombo Is Me.cmbTarget OrElse
+                        Converter.LanguageToTesseractLanguage([Enum].Parse(GetType(TranslatorLanguages), n)) <> "").ToArray())
                     Me.mnuMain.Items.Add(loCombo)
                 Next
                 Me.cmbSource.SelectedItem = TranslatorLanguages.en.ToString()
@@ -179,13 +189,16 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Shows toEditor in a dialog; Save runs toSave.
+    ''' Shows toEditor in a dialog; Save closes it and runs toSave once toIsValid passes, and
+    ''' keeps it open when the check fails.
     ''' </summary>
-    Private Sub EditInDialog(toEditor As Control, tcTitle As String, toSave As Action)
+    Private Sub EditInDialog(toEditor As Control, tcTitle As String, toIsValid As Func(Of Boolean), toSave As Action)
         Using loDialog As New Form With {.Text = tcTitle, .Size = New Size(760, 560), .StartPosition = FormStartPosition.CenterParent}
             toEditor.Dock = DockStyle.Fill
             loDialog.Controls.Add(toEditor)
-            loDialog.Controls.Add(New Button With {.Text = "Save", .DialogResult = DialogResult.OK, .Dock = DockStyle.Bottom})
+            Dim loSave As New Button With {.Text = "Save", .Dock = DockStyle.Bottom}
+            AddHandler loSave.Click, Sub() If toIsValid() Then loDialog.DialogResult = DialogResult.OK
+            loDialog.Controls.Add(loSave)
             If loDialog.ShowDialog(Me) = DialogResult.OK Then toSave()
         End Using
     End Sub
@@ -235,27 +248,25 @@ Public Class MainForm
     Private Sub ShowSettings()
         Dim loSettings As New SettingsEditor With {.ClientMode = (Me._AppType = AppType.Client)}
         loSettings.Init(GlobalInstances.Configurator)
-        EditInDialog(loSettings, "Settings", Sub()
-                                                 If Not loSettings.IsValid() Then Return
-                                                 loSettings.Save()
-                                                 GlobalInstances.Configurator.Save()
-                                             End Sub)
+        EditInDialog(loSettings, "Settings", AddressOf loSettings.IsValid, Sub()
+                                                                              loSettings.Save()
+                                                                              GlobalInstances.Configurator.Save()
+                                                                          End Sub)
     End Sub
 
     Private Sub ShowSettingsWeb()
         Dim loSettings As New SettingsEditorWeb
         loSettings.Init(GlobalInstances.Configurator)
-        EditInDialog(loSettings, "Settings", Sub()
-                                                 If Not loSettings.IsValid() Then Return
-                                                 loSettings.Save()
-                                                 GlobalInstances.Configurator.Save()
-                                             End Sub)
+        EditInDialog(loSettings, "Settings", AddressOf loSettings.IsValid, Sub()
+                                                                              loSettings.Save()
+                                                                              GlobalInstances.Configurator.Save()
+                                                                          End Sub)
     End Sub
 
     Private Sub EditRole(tnId As Integer)
         Dim loEditor As New RoleEditor
         loEditor.Init(tnId)
-        EditInDialog(loEditor, "Role", Sub() If loEditor.IsValid() Then loEditor.Save())
+        EditInDialog(loEditor, "Role", AddressOf loEditor.IsValid, AddressOf loEditor.Save)
     End Sub
 
     Private Sub EditRule(tnId As Integer)
@@ -263,14 +274,14 @@ Public Class MainForm
         If GlobalInstances.User = "" AndAlso Not LogIn() Then Return
         Dim loEditor As New RuleEditor
         loEditor.Init(tnId, GlobalInstances.User)
-        EditInDialog(loEditor, "Rule", Sub() If loEditor.IsValid() Then loEditor.Save())
+        EditInDialog(loEditor, "Rule", AddressOf loEditor.IsValid, AddressOf loEditor.Save)
     End Sub
 
     Private Sub EditStatus(tnId As Integer)
         If GlobalInstances.User = "" AndAlso Not LogIn() Then Return
         Dim loEditor As New StatusEditor
         loEditor.Init(tnId, GlobalInstances.User)
-        EditInDialog(loEditor, "Status", Sub() If loEditor.IsValid() Then loEditor.Save())
+        EditInDialog(loEditor, "Status", AddressOf loEditor.IsValid, AddressOf loEditor.Save)
     End Sub
 
     Private Sub ShowPreferences()

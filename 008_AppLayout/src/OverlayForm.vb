@@ -39,14 +39,18 @@ Public Class OverlayForm
     Protected Overrides Sub SetVisibleCore(value As Boolean)
         MyBase.SetVisibleCore(value)
         Me._Selection = Rectangle.Empty
-        ' Without a compositor the windows below are repainted here, since the selector copies
-        ' the screen right after hiding this form. (Running messages here would let the hooks
-        ' act in the middle of the selector's handler.)
-        If Not value Then
-            For Each loForm As Form In Application.OpenForms
-                If loForm.Visible Then loForm.Refresh()
-            Next
-            Threading.Thread.Sleep(20)
-        End If
+        If Not value Then RepaintOpenForms()
+    End Sub
+
+    ''' <summary>
+    ''' Without a compositor the windows below a hidden overlay are repainted here, since the
+    ''' selectors copy the screen right after hiding it. (Running messages here would let the
+    ''' hooks act in the middle of the selector's handler.)
+    ''' </summary>
+    Friend Shared Sub RepaintOpenForms()
+        For Each loForm As Form In Application.OpenForms
+            If loForm.Visible Then loForm.Refresh()
+        Next
+        Threading.Thread.Sleep(20)
     End Sub
 End Class

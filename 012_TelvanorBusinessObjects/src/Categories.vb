@@ -48,8 +48,18 @@ Public Class Categories
         Items = Db.Load(Of Category, __category)("SELECT * FROM categories WHERE pk_id=@p0", tnId)
     End Sub
 
+    ''' <summary>
+    ''' The rows hold the English captions; a caption in the running language finds the row of
+    ''' the same caption key.
+    ''' </summary>
     Public Sub GetByName(tcName As String) Implements __categories.__GetByName
         Items = Db.Load(Of Category, __category)("SELECT * FROM categories WHERE name=@p0 ORDER BY pk_id", tcName)
+        Dim loTranslator As New Global.Telvanor.Languages.Translator
+        For Each loKey In [Enum].GetValues(GetType(Global.Telvanor.Languages.CategoriesCaptions))
+            If Items.Count = 0 AndAlso loTranslator.GetCaption(loKey, Global.Telvanor.Kernel.GlobalInstances.Language) = tcName Then
+                Items = Db.Load(Of Category, __category)("SELECT * FROM categories WHERE name=@p0 ORDER BY pk_id", loTranslator.GetCaption(loKey, Global.Telvanor.Languages.Languages.English))
+            End If
+        Next
     End Sub
 
     Public Sub Save() Implements __categories.__Save

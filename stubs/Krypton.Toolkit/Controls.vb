@@ -243,6 +243,10 @@ Namespace Krypton.Toolkit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            KryptonManager.ApplyGlobalPalette(Me)
+            MyBase.OnHandleCreated(e)
+        End Sub
     End Class
 
     Public Class KryptonTableLayoutPanel : Inherits TableLayoutPanel
@@ -278,6 +282,10 @@ Namespace Krypton.Toolkit
         Public ReadOnly StateCommon As StateValues
         Public Sub New()
             StateCommon = New StateValues(Me)
+        End Sub
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            KryptonManager.ApplyGlobalPalette(Me)
+            MyBase.OnHandleCreated(e)
         End Sub
     End Class
 

@@ -36,8 +36,8 @@ Namespace Krypton.Toolkit
     End Enum
 
     Public Class KryptonPalette
-        Private ReadOnly _back As New Dictionary(Of String, Color)
-        Private ReadOnly _text As New Dictionary(Of String, Color)
+        Friend ReadOnly _back As New Dictionary(Of String, Color)
+        Friend ReadOnly _text As New Dictionary(Of String, Color)
 
         Public Sub Import(tbData As Byte())
             Dim loRoot = XDocument.Load(New MemoryStream(tbData)).Root
@@ -103,6 +103,12 @@ Namespace Krypton.Toolkit
                 _mode = PaletteModeManager.Custom
             End Set
         End Property
+
+        ''' <summary>The global palette's back colour, and its text colour where it has one.</summary>
+        Friend Shared Sub ApplyGlobalPalette(toControl As Control)
+            toControl.BackColor = _palette._back("")
+            If Not _palette._text("").IsEmpty Then toControl.ForeColor = _palette._text("")
+        End Sub
     End Class
 
 End Namespace

@@ -1,9 +1,11 @@
 ''' <summary>
-''' Borderless drop-down window. It hides itself when it loses focus unless CanHide is False
-''' (a drop-down of a control inside it is open).
+''' Borderless drop-down window. It hides itself when it loses focus, or on a mouse press outside
+''' it in the program's windows (mono raises no Deactivate for it), unless CanHide is False (a
+''' drop-down of a control inside it is open).
 ''' </summary>
 Public Class frmPopup
     Inherits Form
+    Implements IMessageFilter
 
     Public Property CanHide As Boolean = True
 
@@ -17,6 +19,15 @@ Public Class frmPopup
     Private Sub frmPopup_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         If CanHide Then Me.Hide()
     End Sub
+
+    Private Sub frmPopup_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged, Me.Disposed
+        If Me.Visible AndAlso Not Me.IsDisposed Then Application.AddMessageFilter(Me) Else Application.RemoveMessageFilter(Me)
+    End Sub
+
+    Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+        If (m.Msg = &H201 OrElse m.Msg = &H204 OrElse m.Msg = &H207) AndAlso Control.FromHandle(m.HWnd)?.FindForm() IsNot Me Then Me.OnDeactivate(EventArgs.Empty)
+        Return False
+    End Function
 
 End Class
 
