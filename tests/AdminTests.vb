@@ -43,18 +43,6 @@ Public Class AdminTests
         Return toControl
     End Function
 
-    ''' <summary>The designer member of that name (property or field, own or inherited).</summary>
-    Private Shared Function Find(toOwner As Object, tcName As String) As Object
-        Dim loType As Type = toOwner.GetType()
-        Do
-            Dim loProperty = loType.GetProperty(tcName, FLAGS Or BindingFlags.DeclaredOnly)
-            If loProperty IsNot Nothing Then Return loProperty.GetValue(toOwner)
-            Dim loField = loType.GetField(tcName, FLAGS Or BindingFlags.DeclaredOnly)
-            If loField IsNot Nothing Then Return loField.GetValue(toOwner)
-            loType = loType.BaseType
-        Loop
-    End Function
-
     Private Shared Function Shown(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
     End Function

@@ -230,7 +230,7 @@ Public Class DocumentsTests
                                                              ' The picker's drop-down closes on a press outside it, as over Save.
                                                              Dim loPicker = Find("cmbLanguages", f)
                                                              Find("KryptonDropButton1", loPicker).PerformClick()
-                                                             Dim loPopup = CType(GetType(TelvanorComboboxTreeView).GetProperty("_Container", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).GetValue(loPicker), Form)
+                                                             Dim loPopup As Form = FormsPump.Find(loPicker, "_Container")
                                                              Assert.True(loPopup.Visible)
                                                              CType(loPopup, IMessageFilter).PreFilterMessage(Message.Create(Find("btnSave", f).Handle, &H201, IntPtr.Zero, IntPtr.Zero))
                                                              Assert.False(loPopup.Visible)

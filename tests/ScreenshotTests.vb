@@ -68,11 +68,6 @@ Public Class ScreenshotTests
         Return lcEnd
     End Function
 
-    Private Shared Function Member(toMain As MainForm, tcName As String) As Object
-        Dim loProperty = GetType(MainForm).GetProperty(tcName, BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return If(loProperty IsNot Nothing, loProperty.GetValue(toMain), GetType(MainForm).GetField(tcName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(toMain))
-    End Function
-
     ''' <summary>
     ''' The Screenshot role's main window: its source box offers the languages OCR reads, and each
     ''' capture freezes the screen anew.
@@ -90,11 +85,11 @@ Public Class ScreenshotTests
                                      For Each lcSource In {"en", "fr"}
                                          loSource.SelectedItem = lcSource
                                          loMain.MainMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Capture region").PerformClick()
-                                         Dim loSelector = CType(Member(loMain, "_Region"), ScreenRegionSelector)
+                                         Dim loSelector = CType(Find(loMain, "_Region"), ScreenRegionSelector)
                                          Assert.Equal("Captured", SelectRegion(loSelector, New Point(205, 205), New Point(714, 304)))
-                                         Assert.Equal(New Size(510, 100), CType(Member(loMain, "picCapture"), PictureBox).Image.Size)
-                                         Assert.Contains("HELLO WORLD", CType(Member(loMain, "txtRecognized"), TextBox).Text)
-                                         Assert.Contains("[de] HELLO WORLD", CType(Member(loMain, "txtTranslated"), TextBox).Text)
+                                         Assert.Equal(New Size(510, 100), CType(Find(loMain, "picCapture"), PictureBox).Image.Size)
+                                         Assert.Contains("HELLO WORLD", CType(Find(loMain, "txtRecognized"), TextBox).Text)
+                                         Assert.Contains("[de] HELLO WORLD", CType(Find(loMain, "txtTranslated"), TextBox).Text)
                                          Assert.False(Overlay(loSelector).Visible)
                                      Next
 

@@ -151,6 +151,19 @@ Friend Module FormsPump
         Loop
     End Sub
 
+    ''' <summary>The designer member of that name (property or field, own or inherited).</summary>
+    Friend Function Find(toOwner As Object, tcName As String) As Object
+        Const FLAGS As System.Reflection.BindingFlags = System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.DeclaredOnly
+        Dim loType As Type = toOwner.GetType()
+        Do
+            Dim loProperty = loType.GetProperty(tcName, FLAGS)
+            If loProperty IsNot Nothing Then Return loProperty.GetValue(toOwner)
+            Dim loField = loType.GetField(tcName, FLAGS)
+            If loField IsNot Nothing Then Return loField.GetValue(toOwner)
+            loType = loType.BaseType
+        Loop
+    End Function
+
     ''' <summary>True when no parent cuts the control off, so a user sees and reaches it.</summary>
     Friend Function OnScreen(toControl As Control) As Boolean
         Dim loBounds = toControl.RectangleToScreen(toControl.ClientRectangle)
