@@ -9,7 +9,7 @@ Imports Telvanor.Security
 
 ''' <summary>
 ''' The administration and settings screens of the Server role, driven as a user drives them on a
-''' shown form; their dialogs and message boxes are answered from a UI timer.
+''' shown form on the UI thread; their dialogs and message boxes are answered from a UI timer.
 ''' </summary>
 <Collection("Database")>
 Public Class AdminTests
@@ -17,23 +17,33 @@ Public Class AdminTests
 
     Private Const FLAGS As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
     Private ReadOnly maTexts As New List(Of String)
-    Private ReadOnly moHost As New Form With {.StartPosition = FormStartPosition.Manual, .Size = New Size(900, 700)}
+    Private moHost As Form
 
     Public Sub New()
         TestDb.Reset()
         Global.Telvanor.Kernel.App.AppTypeName = "Server"
         GlobalInstances.User = "admin"
         GlobalInstances.LicenseType = LicenseType.Free
-        moHost.Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        moHost.Dispose()
         Global.Telvanor.Kernel.App.AppTypeName = Nothing
         GlobalInstances.User = String.Empty
     End Sub
 
 #Region "Helpers"
+
+    ''' <summary>Runs the body on the UI thread with the host form shown; its steps answer the message boxes.</summary>
+    Private Sub OnUi(toBody As Action)
+        FormsPump.OnUiThread(Sub()
+                                 FormsPump.Answering = True
+                                 moHost = New Form With {.StartPosition = FormStartPosition.Manual, .Size = New Size(900, 700)}
+                                 Using moHost
+                                     moHost.Show()
+                                     toBody()
+                                 End Using
+                             End Sub)
+    End Sub
 
     Private Function Host(Of T As Control)(toControl As T) As T
         moHost.Controls.Clear()
@@ -134,44 +144,46 @@ Public Class AdminTests
 
     <Fact>
     Public Sub RoleWithUsersIsEditedAndTheLastAdministratorIsKept()
-        Dim loEditor = Host(New RoleEditor)
-        loEditor.Init(0)
-        Find(loEditor, "txtName").Text = "Clerks"
-        Pick(Find(loEditor, "cmbAccess"), "3")
-        Assert.True(loEditor.IsValid())
-        loEditor.Save()
-        Dim loRoles As New Roles
-        loRoles.GetAll()
-        Dim loRole = loRoles.Items.Single(Function(r) r.Name = "Clerks")
-        Assert.Equal("3", loRole.Category_Access)
+        OnUi(Sub()
+            Dim loEditor = Host(New RoleEditor)
+            loEditor.Init(0)
+            Find(loEditor, "txtName").Text = "Clerks"
+            Pick(Find(loEditor, "cmbAccess"), "3")
+            Assert.True(loEditor.IsValid())
+            loEditor.Save()
+            Dim loRoles As New Roles
+            loRoles.GetAll()
+            Dim loRole = loRoles.Items.Single(Function(r) r.Name = "Clerks")
+            Assert.Equal("3", loRole.Category_Access)
 
-        Dim loGrid As DataGridView = Find(loEditor, "grdItems")
-        Dim lfClick = Sub(tcButton As String) CType(Find(loEditor, tcButton), ToolStripButton).PerformClick()
-        Run(Sub() lfClick("btnNew"), UserDialog("btnOk", "anna", "pw1", "anna@localhost"))
-        Run(Sub() lfClick("btnNew"), UserDialog("btnOk", "bert", "pw2"))
-        ' A taken name is refused, the dialog stays open until cancelled.
-        Run(Sub() lfClick("btnNew"), UserDialog("btnOk", "admin", "pw3"), Answer("OK"), UserDialog("btnCancel", Nothing))
-        Assert.Equal({"anna", "bert"}, Names(loGrid))
-        SelectRow(loGrid, "bert")
-        Run(Sub() lfClick("btnEdit"), UserDialog("btnOk", Nothing, Nothing, "bert@localhost"))
-        SelectRow(loGrid, "anna")
-        Run(Sub() lfClick("btnDelete"), Answer("Yes"))
-        Dim loUsers As New Users
-        loUsers.GetByRoleID(loRole.Pk_id)
-        Assert.Equal({"bert"}, loUsers.Items.Select(Function(u) u.Name))
-        Assert.Equal("bert@localhost", loUsers.Items(0).Email)
-        Assert.True(loUsers.IsLogin("bert", "pw2"))
+            Dim loGrid As DataGridView = Find(loEditor, "grdItems")
+            Dim lfClick = Sub(tcButton As String) CType(Find(loEditor, tcButton), ToolStripButton).PerformClick()
+            Run(Sub() lfClick("btnNew"), UserDialog("btnOk", "anna", "pw1", "anna@localhost"))
+            Run(Sub() lfClick("btnNew"), UserDialog("btnOk", "bert", "pw2"))
+            ' A taken name is refused, the dialog stays open until cancelled.
+            Run(Sub() lfClick("btnNew"), UserDialog("btnOk", "admin", "pw3"), Answer("OK"), UserDialog("btnCancel", Nothing))
+            Assert.Equal({"anna", "bert"}, Names(loGrid))
+            SelectRow(loGrid, "bert")
+            Run(Sub() lfClick("btnEdit"), UserDialog("btnOk", Nothing, Nothing, "bert@localhost"))
+            SelectRow(loGrid, "anna")
+            Run(Sub() lfClick("btnDelete"), Answer("Yes"))
+            Dim loUsers As New Users
+            loUsers.GetByRoleID(loRole.Pk_id)
+            Assert.Equal({"bert"}, loUsers.Items.Select(Function(u) u.Name))
+            Assert.Equal("bert@localhost", loUsers.Items(0).Email)
+            Assert.True(loUsers.IsLogin("bert", "pw2"))
 
-        ' The administrator role's only user stays; an empty role name is refused.
-        loEditor.Init(1)
-        SelectRow(loGrid, "admin")
-        Run(Sub() lfClick("btnDelete"), Answer("Yes"), Answer("OK"))
-        Find(loEditor, "txtName").Text = ""
-        Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
-        loUsers.GetAll()
-        Assert.Equal({"admin", "bert"}, loUsers.Items.Select(Function(u) u.Name))
-        Assert.Equal({"A user with this name already exists.", "Do you want to delete the user?", "Do you want to delete the user?",
-                      "At least one administrator is required.", "The role name is required."}, maTexts)
+            ' The administrator role's only user stays; an empty role name is refused.
+            loEditor.Init(1)
+            SelectRow(loGrid, "admin")
+            Run(Sub() lfClick("btnDelete"), Answer("Yes"), Answer("OK"))
+            Find(loEditor, "txtName").Text = ""
+            Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
+            loUsers.GetAll()
+            Assert.Equal({"admin", "bert"}, loUsers.Items.Select(Function(u) u.Name))
+            Assert.Equal({"A user with this name already exists.", "Do you want to delete the user?", "Do you want to delete the user?",
+                          "At least one administrator is required.", "The role name is required."}, maTexts)
+        End Sub)
     End Sub
 
     <Theory>
@@ -180,58 +192,62 @@ Public Class AdminTests
     <InlineData(LicenseType.Pro, 4, False)>
     <InlineData(LicenseType.Full, 9, True)>
     Public Sub NewUsersStayWithinTheLicence(tnLicense As LicenseType, tnMoreUsers As Integer, tlCanAdd As Boolean)
-        Dim loUsers As New Users
-        For lnUser As Integer = 1 To tnMoreUsers
-            loUsers.Add().Name = "user" & lnUser
-        Next
-        loUsers.Save()
-        GlobalInstances.LicenseType = tnLicense
-        Dim loEditor = Host(New RoleEditor)
-        loEditor.Init(4)
-        Assert.Equal(tlCanAdd, CType(Find(loEditor, "btnNew"), ToolStripButton).Enabled)
+        OnUi(Sub()
+            Dim loUsers As New Users
+            For lnUser As Integer = 1 To tnMoreUsers
+                loUsers.Add().Name = "user" & lnUser
+            Next
+            loUsers.Save()
+            GlobalInstances.LicenseType = tnLicense
+            Dim loEditor = Host(New RoleEditor)
+            loEditor.Init(4)
+            Assert.Equal(tlCanAdd, CType(Find(loEditor, "btnNew"), ToolStripButton).Enabled)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub RuleTakesAUsersMailAndAConditionTheValidatorEvaluates()
-        Dim loUsers As New Users
-        loUsers.GetById(1)
-        loUsers.Items(0).Email = "admin@localhost"
-        loUsers.Items(0).Output_Directory = "/tmp/admin-out"
-        loUsers.Save()
-        Dim loEditor = Host(New RuleEditor)
-        loEditor.Init(0, GlobalInstances.User)
-        Find(loEditor, "txtName").Text = "Invoices"
-        Pick(Find(loEditor, "cmbUsers"), "1", False)
-        Find(loEditor, "chkUseOutputDirectory").Checked = True
-        ' The root row's "+" adds a condition; its "+" an operand, whose "+" the next condition.
-        Dim loConditions As ConditionEditor = Find(loEditor, "ConditionEditor1")
-        Dim lfBoxes = Function() CType(Find(loConditions, "tblContainer"), TableLayoutPanel).Controls.Cast(Of Control).OrderBy(Function(c) CType(Find(loConditions, "tblContainer"), TableLayoutPanel).GetRow(c)).ToList()
-        CType(Find(lfBoxes()(0), "btnAddCondition"), Button).PerformClick()
-        CType(lfBoxes()(1), Conditionbox).Value = "invoice"
-        CType(Find(lfBoxes()(1), "btnAddOperand"), Button).PerformClick()
-        ' An operand row needs And or Or.
-        Assert.False(loConditions.IsValid())
-        CType(lfBoxes()(2), Logicalbox).Operand = LogicalOperands.Or
-        CType(Find(lfBoxes()(2), "btnAddCondition"), Button).PerformClick()
-        CType(lfBoxes()(3), Conditionbox).Condition = Condition.RegExp
-        CType(lfBoxes()(3), Conditionbox).Value = "contract \d+"
-        Assert.True(loEditor.IsValid() AndAlso loConditions.IsValid())
-        loEditor.Save()
+        OnUi(Sub()
+            Dim loUsers As New Users
+            loUsers.GetById(1)
+            loUsers.Items(0).Email = "admin@localhost"
+            loUsers.Items(0).Output_Directory = "/tmp/admin-out"
+            loUsers.Save()
+            Dim loEditor = Host(New RuleEditor)
+            loEditor.Init(0, GlobalInstances.User)
+            Find(loEditor, "txtName").Text = "Invoices"
+            Pick(Find(loEditor, "cmbUsers"), "1", False)
+            Find(loEditor, "chkUseOutputDirectory").Checked = True
+            ' The root row's "+" adds a condition; its "+" an operand, whose "+" the next condition.
+            Dim loConditions As ConditionEditor = Find(loEditor, "ConditionEditor1")
+            Dim lfBoxes = Function() CType(Find(loConditions, "tblContainer"), TableLayoutPanel).Controls.Cast(Of Control).OrderBy(Function(c) CType(Find(loConditions, "tblContainer"), TableLayoutPanel).GetRow(c)).ToList()
+            CType(Find(lfBoxes()(0), "btnAddCondition"), Button).PerformClick()
+            CType(lfBoxes()(1), Conditionbox).Value = "invoice"
+            CType(Find(lfBoxes()(1), "btnAddOperand"), Button).PerformClick()
+            ' An operand row needs And or Or.
+            Assert.False(loConditions.IsValid())
+            CType(lfBoxes()(2), Logicalbox).Operand = LogicalOperands.Or
+            CType(Find(lfBoxes()(2), "btnAddCondition"), Button).PerformClick()
+            CType(lfBoxes()(3), Conditionbox).Condition = Condition.RegExp
+            CType(lfBoxes()(3), Conditionbox).Value = "contract \d+"
+            Assert.True(loEditor.IsValid() AndAlso loConditions.IsValid())
+            loEditor.Save()
 
-        Dim loRules As New Rules
-        loRules.GetAll()
-        Dim loRule As Rule = loRules.Items.Cast(Of Rule).Single(Function(r) r.Name = "Invoices")
-        Assert.Equal(("admin@localhost", "/tmp/admin-out", True, False, "1"), (loRule.Email, loRule.Output_Directory, loRule.Use_Output_Directory, loRule.Use_Email, loRule.Access))
-        Assert.True(Validator.IsValid("an invoice", loRule.Condition))
-        Assert.True(Validator.IsValid("contract 42", loRule.Condition))
-        Assert.False(Validator.IsValid("a letter", loRule.Condition))
+            Dim loRules As New Rules
+            loRules.GetAll()
+            Dim loRule As Rule = loRules.Items.Cast(Of Rule).Single(Function(r) r.Name = "Invoices")
+            Assert.Equal(("admin@localhost", "/tmp/admin-out", True, False, "1"), (loRule.Email, loRule.Output_Directory, loRule.Use_Output_Directory, loRule.Use_Email, loRule.Access))
+            Assert.True(Validator.IsValid("an invoice", loRule.Condition))
+            Assert.True(Validator.IsValid("contract 42", loRule.Condition))
+            Assert.False(Validator.IsValid("a letter", loRule.Condition))
 
-        ' An empty name is refused.
-        loEditor.Init(loRule.Pk_id)
-        Assert.Equal(loRule.Condition.TrimEnd(), loConditions.GetCondition().TrimEnd())
-        Find(loEditor, "txtName").Text = ""
-        Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
-        Assert.Equal({"The name is required."}, maTexts)
+            ' An empty name is refused.
+            loEditor.Init(loRule.Pk_id)
+            Assert.Equal(loRule.Condition.TrimEnd(), loConditions.GetCondition().TrimEnd())
+            Find(loEditor, "txtName").Text = ""
+            Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
+            Assert.Equal({"The name is required."}, maTexts)
+        End Sub)
     End Sub
 
     ''' <summary>
@@ -240,21 +256,23 @@ Public Class AdminTests
     ''' </summary>
     <Fact>
     Public Sub ServerRoleLogsInBeforeTheRuleEditorSoItsAccessTreeListsRolesAndUsers()
-        GlobalInstances.User = String.Empty
-        Dim laNodes As String() = Nothing
-        Using loMain As New Global.App.Layout.MainForm
-            Run(Sub() MenuItem(loMain, "Rules").DropDownItems(0).PerformClick(), LogIn(),
-                Function()
-                    Dim loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Rule")
-                    If loDialog Is Nothing Then Return False
-                    Dim loTree As TreeView = Find(Find(loDialog.Controls.OfType(Of RuleEditor).Single(), "cmbAccess"), "_TrvItems")
-                    laNodes = loTree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) {n.Name}.Concat(n.Nodes.Cast(Of TreeNode).Select(Function(c) c.Name))).ToArray()
-                    loDialog.Close()
-                    Return True
-                End Function)
-        End Using
-        Assert.Equal({"Role_1", "1"}, laNodes)
-        Assert.Equal("admin", GlobalInstances.User)
+        OnUi(Sub()
+            GlobalInstances.User = String.Empty
+            Dim laNodes As String() = Nothing
+            Using loMain As New Global.App.Layout.MainForm
+                Run(Sub() MenuItem(loMain, "Rules").DropDownItems(0).PerformClick(), LogIn(),
+                    Function()
+                        Dim loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Rule")
+                        If loDialog Is Nothing Then Return False
+                        Dim loTree As TreeView = Find(Find(loDialog.Controls.OfType(Of RuleEditor).Single(), "cmbAccess"), "_TrvItems")
+                        laNodes = loTree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) {n.Name}.Concat(n.Nodes.Cast(Of TreeNode).Select(Function(c) c.Name))).ToArray()
+                        loDialog.Close()
+                        Return True
+                    End Function)
+            End Using
+            Assert.Equal({"Role_1", "1"}, laNodes)
+            Assert.Equal("admin", GlobalInstances.User)
+        End Sub)
     End Sub
 
     ''' <summary>
@@ -263,46 +281,50 @@ Public Class AdminTests
     ''' </summary>
     <Fact>
     Public Sub EditorDialogStaysOpenWhenItsCheckFails()
-        Dim loDialog As Form = Nothing
-        Dim Save = Function(tcName As String) As Boolean
-                       Find(loDialog.Controls.OfType(Of RoleEditor).Single(), "txtName").Text = tcName
-                       loDialog.BeginInvoke(Sub() loDialog.Controls.OfType(Of Button).Single().PerformClick())
-                       Return True
-                   End Function
-        Using loMain As New Global.App.Layout.MainForm
-            Run(Sub() MenuItem(loMain, "Roles and users").DropDownItems(0).PerformClick(),
-                Function()
-                    loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Role")
-                    Return loDialog IsNot Nothing AndAlso Save("")
-                End Function,
-                Answer("OK"),
-                Function() loDialog.Visible AndAlso Save("Clerks"),
-                Function() Not loDialog.Visible)
-        End Using
-        Assert.Equal({"The role name is required."}, maTexts)
-        Dim loRoles As New Roles
-        loRoles.GetAll()
-        Assert.Contains("Clerks", loRoles.Items.Select(Function(r) r.Name))
+        OnUi(Sub()
+            Dim loDialog As Form = Nothing
+            Dim Save = Function(tcName As String) As Boolean
+                           Find(loDialog.Controls.OfType(Of RoleEditor).Single(), "txtName").Text = tcName
+                           loDialog.BeginInvoke(Sub() loDialog.Controls.OfType(Of Button).Single().PerformClick())
+                           Return True
+                       End Function
+            Using loMain As New Global.App.Layout.MainForm
+                Run(Sub() MenuItem(loMain, "Roles and users").DropDownItems(0).PerformClick(),
+                    Function()
+                        loDialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Role")
+                        Return loDialog IsNot Nothing AndAlso Save("")
+                    End Function,
+                    Answer("OK"),
+                    Function() loDialog.Visible AndAlso Save("Clerks"),
+                    Function() Not loDialog.Visible)
+            End Using
+            Assert.Equal({"The role name is required."}, maTexts)
+            Dim loRoles As New Roles
+            loRoles.GetAll()
+            Assert.Contains("Clerks", loRoles.Items.Select(Function(r) r.Name))
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub StatusesAreSavedAndListedPerCategory()
-        For Each lcName In {"Paid", "Open"}
-            Dim loEditor = Host(New StatusEditor)
-            loEditor.Init(0, "", 3)
-            Find(loEditor, "txtName").Text = lcName
-            Pick(Find(loEditor, "cmbAccess"), "Role_1")
-            Assert.True(loEditor.IsValid())
-            loEditor.Save()
-        Next
-        Dim loStatuses = Host(New TelvanorComboboxStatuses)
-        loStatuses.Init(3)
-        Assert.Equal({"Paid", "Open"}, loStatuses.Nodes.Select(Function(n) n.Text))
-        loStatuses.Init(1)
-        Assert.Equal({"New"}, loStatuses.Nodes.Select(Function(n) n.Text))
-        Dim loAll As New Statuses
-        loAll.GetAll()
-        Assert.Equal("1", CType(loAll.Items.Last(), Status).Access)
+        OnUi(Sub()
+            For Each lcName In {"Paid", "Open"}
+                Dim loEditor = Host(New StatusEditor)
+                loEditor.Init(0, "", 3)
+                Find(loEditor, "txtName").Text = lcName
+                Pick(Find(loEditor, "cmbAccess"), "Role_1")
+                Assert.True(loEditor.IsValid())
+                loEditor.Save()
+            Next
+            Dim loStatuses = Host(New TelvanorComboboxStatuses)
+            loStatuses.Init(3)
+            Assert.Equal({"Paid", "Open"}, loStatuses.Nodes.Select(Function(n) n.Text))
+            loStatuses.Init(1)
+            Assert.Equal({"New"}, loStatuses.Nodes.Select(Function(n) n.Text))
+            Dim loAll As New Statuses
+            loAll.GetAll()
+            Assert.Equal("1", CType(loAll.Items.Last(), Status).Access)
+        End Sub)
     End Sub
 
     ''' <summary>
@@ -353,161 +375,173 @@ Public Class AdminTests
 
     <Fact>
     Public Sub ServerSettingsAreCheckedSavedAndReadBackOnTheNextStart()
-        WithIni(Of SettingsEditor)("Server", {"Database", "Directories", "Mail"},
-            Sub(loEditor)
-                loEditor.Init(GlobalInstances.Configurator)
-                Dim loWorkflow = Find(loEditor, "WorkflowSettingsEditor1")
-                Find(loWorkflow, "txtInputDirectory").Text = ""
-                Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
-                Find(loWorkflow, "txtInputDirectory").Text = "/tmp/admin-in2"
-                Find(loWorkflow, "txtSmtpPort").Text = "10025"
-                Assert.Equal("/tmp/admin-in", GlobalInstances.Configurator.InputDirectory)
-                Assert.True(loEditor.IsValid())
-                loEditor.Save()
-                GlobalInstances.Configurator.Save()
-                Dim loNext = NextStart()
-                Assert.Equal(("/tmp/admin-in2", "10025", TestDb.ConnectionString), (loNext.InputDirectory, loNext.SmtpPort, loNext.ConnectionString.Replace(";SslMode=None", "")))
-            End Sub)
+        OnUi(Sub()
+            WithIni(Of SettingsEditor)("Server", {"Database", "Directories", "Mail"},
+                Sub(loEditor)
+                    loEditor.Init(GlobalInstances.Configurator)
+                    Dim loWorkflow = Find(loEditor, "WorkflowSettingsEditor1")
+                    Find(loWorkflow, "txtInputDirectory").Text = ""
+                    Run(Sub() Assert.False(loEditor.IsValid()), Answer("OK"))
+                    Find(loWorkflow, "txtInputDirectory").Text = "/tmp/admin-in2"
+                    Find(loWorkflow, "txtSmtpPort").Text = "10025"
+                    Assert.Equal("/tmp/admin-in", GlobalInstances.Configurator.InputDirectory)
+                    Assert.True(loEditor.IsValid())
+                    loEditor.Save()
+                    GlobalInstances.Configurator.Save()
+                    Dim loNext = NextStart()
+                    Assert.Equal(("/tmp/admin-in2", "10025", TestDb.ConnectionString), (loNext.InputDirectory, loNext.SmtpPort, loNext.ConnectionString.Replace(";SslMode=None", "")))
+                End Sub)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub WebSettingsRefuseABadAddressAndAreReadBack()
-        Dim lcTools = Path.Combine(Path.GetTempPath(), "admin-tools")
-        ' The editor puts "LibreOffice" after a folder not ending so.
-        Directory.CreateDirectory(Path.Combine(lcTools, "LibreOffice", "program"))
-        File.WriteAllText(Path.Combine(lcTools, "LibreOffice", "program", "python.exe"), "")
-        File.WriteAllText(Path.Combine(lcTools, "convert.exe"), "")
-        WithIni(Of SettingsEditorWeb)("WebServer", {"Database", "Network", "Tools"},
-            Sub(loEditor)
-                loEditor.Init(GlobalInstances.Configurator)
-                Dim loWeb = Find(loEditor, "WebSettingsEditor1")
-                Dim loTools = Find(loEditor, "ThirdPartySoftwareEditor1")
-                Find(loTools, "txtLibreOffice").Text = lcTools
-                Find(loTools, "txtImageMagick").Text = lcTools
-                Find(loWeb, "txtPort").Text = "8080"
-                Find(loWeb, "txtIP").Text = "300.1.2.3"
-                Assert.All({Find(loTools, "txtImageMagick"), Find(loWeb, "txtPort")}, Sub(c) Assert.True(FormsPump.OnScreen(c)))
-                Assert.False(loEditor.IsValid())
-                Find(loWeb, "txtIP").Text = "127.0.0.1"
-                Assert.True(loEditor.IsValid())
-                loEditor.Save()
-                GlobalInstances.Configurator.Save()
-                Dim loNext = NextStart()
-                Assert.Equal(("127.0.0.1", "8080", lcTools), (loNext.IP, loNext.Port, loNext.ImageMagick))
-            End Sub)
+        OnUi(Sub()
+            Dim lcTools = Path.Combine(Path.GetTempPath(), "admin-tools")
+            ' The editor puts "LibreOffice" after a folder not ending so.
+            Directory.CreateDirectory(Path.Combine(lcTools, "LibreOffice", "program"))
+            File.WriteAllText(Path.Combine(lcTools, "LibreOffice", "program", "python.exe"), "")
+            File.WriteAllText(Path.Combine(lcTools, "convert.exe"), "")
+            WithIni(Of SettingsEditorWeb)("WebServer", {"Database", "Network", "Tools"},
+                Sub(loEditor)
+                    loEditor.Init(GlobalInstances.Configurator)
+                    Dim loWeb = Find(loEditor, "WebSettingsEditor1")
+                    Dim loTools = Find(loEditor, "ThirdPartySoftwareEditor1")
+                    Find(loTools, "txtLibreOffice").Text = lcTools
+                    Find(loTools, "txtImageMagick").Text = lcTools
+                    Find(loWeb, "txtPort").Text = "8080"
+                    Find(loWeb, "txtIP").Text = "300.1.2.3"
+                    Assert.All({Find(loTools, "txtImageMagick"), Find(loWeb, "txtPort")}, Sub(c) Assert.True(FormsPump.OnScreen(c)))
+                    Assert.False(loEditor.IsValid())
+                    Find(loWeb, "txtIP").Text = "127.0.0.1"
+                    Assert.True(loEditor.IsValid())
+                    loEditor.Save()
+                    GlobalInstances.Configurator.Save()
+                    Dim loNext = NextStart()
+                    Assert.Equal(("127.0.0.1", "8080", lcTools), (loNext.IP, loNext.Port, loNext.ImageMagick))
+                End Sub)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub PreferencesStoreTheChosenLanguageAndApplyTheSkinAtOnce()
-        Dim lnMode = GlobalInstances.KryptonManager.GlobalPaletteMode
-        Dim loConfigurator As New Configurator(True) With {.Language = Languages.Languages.English}
-        Dim loEditor = Host(New PreferencesEditor)
-        loEditor.Init(loConfigurator)
-        Run(Sub() Pick(Find(loEditor, "cmbLanguage"), "de-DE", False), Answer("OK"))
-        Assert.Equal(Languages.Languages.German, loConfigurator.Language)
-        Try
-            GlobalInstances.KryptonManager.GlobalPaletteMode = Krypton.Toolkit.PaletteModeManager.Microsoft365Blue
-            Pick(Find(loEditor, "cmbSkin"), CInt(Krypton.Toolkit.PaletteModeManager.Office2010Black).ToString(), False)
-            Assert.Equal(Krypton.Toolkit.PaletteModeManager.Office2010Black, GlobalInstances.KryptonManager.GlobalPaletteMode)
-            Dim loPalette = GlobalInstances.KryptonManager.GlobalPalette
-            Pick(Find(loEditor, "cmbSkin"), "Asphalt", False)
-            Assert.Equal((Krypton.Toolkit.PaletteModeManager.Custom, "Asphalt"), (loConfigurator.Palette, loConfigurator.PaletteCustomName))
-            Assert.NotSame(loPalette, GlobalInstances.KryptonManager.GlobalPalette)
-            Assert.True(loEditor.IsDirty)
-            ' The next screen opened shows the palette's colours.
-            Using loNext As New Global.App.Layout.PreferencesForm
-                Dim lnHandle = loNext.Handle
-                Assert.Equal((&H3C3F41, &HE6E6E6), (loNext.BackColor.ToArgb And &HFFFFFF, loNext.ForeColor.ToArgb And &HFFFFFF))
-            End Using
-        Finally
-            GlobalInstances.KryptonManager.GlobalPaletteMode = lnMode
-        End Try
+        OnUi(Sub()
+            Dim lnMode = GlobalInstances.KryptonManager.GlobalPaletteMode
+            Dim loConfigurator As New Configurator(True) With {.Language = Languages.Languages.English}
+            Dim loEditor = Host(New PreferencesEditor)
+            loEditor.Init(loConfigurator)
+            Run(Sub() Pick(Find(loEditor, "cmbLanguage"), "de-DE", False), Answer("OK"))
+            Assert.Equal(Languages.Languages.German, loConfigurator.Language)
+            Try
+                GlobalInstances.KryptonManager.GlobalPaletteMode = Krypton.Toolkit.PaletteModeManager.Microsoft365Blue
+                Pick(Find(loEditor, "cmbSkin"), CInt(Krypton.Toolkit.PaletteModeManager.Office2010Black).ToString(), False)
+                Assert.Equal(Krypton.Toolkit.PaletteModeManager.Office2010Black, GlobalInstances.KryptonManager.GlobalPaletteMode)
+                Dim loPalette = GlobalInstances.KryptonManager.GlobalPalette
+                Pick(Find(loEditor, "cmbSkin"), "Asphalt", False)
+                Assert.Equal((Krypton.Toolkit.PaletteModeManager.Custom, "Asphalt"), (loConfigurator.Palette, loConfigurator.PaletteCustomName))
+                Assert.NotSame(loPalette, GlobalInstances.KryptonManager.GlobalPalette)
+                Assert.True(loEditor.IsDirty)
+                ' The next screen opened shows the palette's colours.
+                Using loNext As New Global.App.Layout.PreferencesForm
+                    Dim lnHandle = loNext.Handle
+                    Assert.Equal((&H3C3F41, &HE6E6E6), (loNext.BackColor.ToArgb And &HFFFFFF, loNext.ForeColor.ToArgb And &HFFFFFF))
+                End Using
+            Finally
+                GlobalInstances.KryptonManager.GlobalPaletteMode = lnMode
+            End Try
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub LogsAreFilteredByUserTypeAndDateAndShowTheirDetails()
-        Dim loUsers As New Users
-        loUsers.Add().Name = "bert"
-        loUsers.Save()
-        Dim loLogs As New Global.Telvanor.BusinessObjects.Logs
-        loLogs.Items.AddRange({New Log(0, "admin", Now, 0, "admin info"), New Log(0, "bert", Now, 2, "bert failure"),
-                               New Log(0, "", Now, 1, "system debug"), New Log(0, "admin", Now.AddDays(-3), 0, "admin old")})
-        loLogs.Save()
-        Dim loViewer = Host(New LogViewer)
-        loViewer.Init()
-        Dim loUsersBox As ToolStripComboBox = Find(loViewer, "cmbUsers")
-        Dim loGrid As DataGridView = Find(loViewer, "grdItems")
-        Dim lfRows = Function() String.Join(",", loGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Details").Value))
-        Assert.Equal({"Alle", "System-Logs", "admin", "bert"}, loUsersBox.Items.Cast(Of Object).Select(Function(i) CStr(i.Value)))
-        Assert.Equal({"admin info", "bert failure", "system debug"}, lfRows().Split(","c).OrderBy(Function(c) c))
-        CType(Find(loViewer, "btnCritical"), ToolStripButton).PerformClick()
-        Assert.DoesNotContain("bert failure", lfRows())
-        loUsersBox.SelectedIndex = 2
-        Assert.Equal("admin info", lfRows())
-        Run(Sub() CType(Find(loViewer, "btnDateSpan"), ToolStripButton).PerformClick(),
-            Function()
-                Dim loRange = Shown(Of frmDateRange)()
-                If loRange Is Nothing Then Return False
-                CType(Find(loRange, "dtpFrom"), DateTimePicker).Value = Today.AddDays(-5)
-                loRange.BeginInvoke(Sub() CType(Find(loRange, "btnOk"), Button).PerformClick())
-                Return True
-            End Function)
-        Assert.Equal("admin info,admin old", lfRows())
-        loGrid.Rows(1).Selected = True
-        GetType(DataGridView).GetMethod("OnCellClick", FLAGS).Invoke(loGrid, {New DataGridViewCellEventArgs(0, 1)})
-        Assert.Equal("admin old", Find(loViewer, "txtMessage").Text)
+        OnUi(Sub()
+            Dim loUsers As New Users
+            loUsers.Add().Name = "bert"
+            loUsers.Save()
+            Dim loLogs As New Global.Telvanor.BusinessObjects.Logs
+            loLogs.Items.AddRange({New Log(0, "admin", Now, 0, "admin info"), New Log(0, "bert", Now, 2, "bert failure"),
+                                   New Log(0, "", Now, 1, "system debug"), New Log(0, "admin", Now.AddDays(-3), 0, "admin old")})
+            loLogs.Save()
+            Dim loViewer = Host(New LogViewer)
+            loViewer.Init()
+            Dim loUsersBox As ToolStripComboBox = Find(loViewer, "cmbUsers")
+            Dim loGrid As DataGridView = Find(loViewer, "grdItems")
+            Dim lfRows = Function() String.Join(",", loGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Details").Value))
+            Assert.Equal({"Alle", "System-Logs", "admin", "bert"}, loUsersBox.Items.Cast(Of Object).Select(Function(i) CStr(i.Value)))
+            Assert.Equal({"admin info", "bert failure", "system debug"}, lfRows().Split(","c).OrderBy(Function(c) c))
+            CType(Find(loViewer, "btnCritical"), ToolStripButton).PerformClick()
+            Assert.DoesNotContain("bert failure", lfRows())
+            loUsersBox.SelectedIndex = 2
+            Assert.Equal("admin info", lfRows())
+            Run(Sub() CType(Find(loViewer, "btnDateSpan"), ToolStripButton).PerformClick(),
+                Function()
+                    Dim loRange = Shown(Of frmDateRange)()
+                    If loRange Is Nothing Then Return False
+                    CType(Find(loRange, "dtpFrom"), DateTimePicker).Value = Today.AddDays(-5)
+                    loRange.BeginInvoke(Sub() CType(Find(loRange, "btnOk"), Button).PerformClick())
+                    Return True
+                End Function)
+            Assert.Equal("admin info,admin old", lfRows())
+            loGrid.Rows(1).Selected = True
+            GetType(DataGridView).GetMethod("OnCellClick", FLAGS).Invoke(loGrid, {New DataGridViewCellEventArgs(0, 1)})
+            Assert.Equal("admin old", Find(loViewer, "txtMessage").Text)
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub CacheShowsOnePiePerCategoryAndIsClearedAfterConfirmation()
-        Dim loDocuments As New Documents
-        For lnDocument As Integer = 1 To 4
-            loDocuments.Items.Add(New Document With {.Name = "doc", .Fk_Category = 2})
-        Next
-        loDocuments.Save()
-        ' The cache folder holds files named by document id; another name is no item.
-        Dim lcCache = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), SysPath.CachePathName)
-        Directory.CreateDirectory(lcCache)
-        File.WriteAllText(Path.Combine(lcCache, loDocuments.Items(0).__Pk_id & ".pdf"), "")
-        File.WriteAllText(Path.Combine(lcCache, "notes.txt"), "")
-        Dim lfCharts = Function(toViewer As CacheViewer)
-                           Until(Function() CType(Find(toViewer, "btnRefresh"), ToolStripButton).Enabled)
-                           Return CType(Find(toViewer, "pnlCharts"), Control).Controls.Cast(Of PieChart).Select(Function(c) (c.Caption, c.Segment, c.Total, c.InCache)).ToArray()
-                       End Function
-        Global.Telvanor.Kernel.App.AppTypeName = "Client"
-        Using loMain As New Global.App.Layout.MainForm
-            Run(Sub() loMain.Show(), LogIn())
-            MenuItem(loMain, "Cache").PerformClick()
-            Dim loViewer As CacheViewer = Find(loMain, "_Cache")
-            Assert.Equal({("Contract", 25, "4", "1")}, lfCharts(loViewer))
-            Run(Sub() CType(Find(loViewer, "btnClearCache"), ToolStripButton).PerformClick(), Answer("Yes"))
-            Until(Function() CType(Find(loViewer, "btnClearCache"), ToolStripButton).Enabled)
-            Assert.Empty(Directory.GetFiles(lcCache))
-            Assert.Empty(lfCharts(loViewer))
-        End Using
-        ' Category 3 has no documents: its share is 0, not an overflow that stops the charts.
-        Dim loEmpty = Host(New CacheViewer)
-        loEmpty.Init(New Dictionary(Of Integer, CacheItem) From {{0, New CacheItem With {.CategoryId = 3}}})
-        Assert.Equal({("Invoice", 0, "0", "1")}, lfCharts(loEmpty))
+        OnUi(Sub()
+            Dim loDocuments As New Documents
+            For lnDocument As Integer = 1 To 4
+                loDocuments.Items.Add(New Document With {.Name = "doc", .Fk_Category = 2})
+            Next
+            loDocuments.Save()
+            ' The cache folder holds files named by document id; another name is no item.
+            Dim lcCache = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), SysPath.CachePathName)
+            Directory.CreateDirectory(lcCache)
+            File.WriteAllText(Path.Combine(lcCache, loDocuments.Items(0).__Pk_id & ".pdf"), "")
+            File.WriteAllText(Path.Combine(lcCache, "notes.txt"), "")
+            Dim lfCharts = Function(toViewer As CacheViewer)
+                               Until(Function() CType(Find(toViewer, "btnRefresh"), ToolStripButton).Enabled)
+                               Return CType(Find(toViewer, "pnlCharts"), Control).Controls.Cast(Of PieChart).Select(Function(c) (c.Caption, c.Segment, c.Total, c.InCache)).ToArray()
+                           End Function
+            Global.Telvanor.Kernel.App.AppTypeName = "Client"
+            Using loMain As New Global.App.Layout.MainForm
+                Run(Sub() loMain.Show(), LogIn())
+                MenuItem(loMain, "Cache").PerformClick()
+                Dim loViewer As CacheViewer = Find(loMain, "_Cache")
+                Assert.Equal({("Contract", 25, "4", "1")}, lfCharts(loViewer))
+                Run(Sub() CType(Find(loViewer, "btnClearCache"), ToolStripButton).PerformClick(), Answer("Yes"))
+                Until(Function() CType(Find(loViewer, "btnClearCache"), ToolStripButton).Enabled)
+                Assert.Empty(Directory.GetFiles(lcCache))
+                Assert.Empty(lfCharts(loViewer))
+            End Using
+            ' Category 3 has no documents: its share is 0, not an overflow that stops the charts.
+            Dim loEmpty = Host(New CacheViewer)
+            loEmpty.Init(New Dictionary(Of Integer, CacheItem) From {{0, New CacheItem With {.CategoryId = 3}}})
+            Assert.Equal({("Invoice", 0, "0", "1")}, lfCharts(loEmpty))
+        End Sub)
     End Sub
 
     <Fact>
     Public Sub TasksGridFollowsTheServersTasks()
-        GlobalInstances.Tasks = New List(Of Global.Telvanor.Reflection.Reflection.Telvanor.Controls.__taskforgrid)
-        Try
-            Dim loViewer = Host(New TasksViewer)
-            Dim loGrid As DataGridView = Find(loViewer, "grdItems")
-            For Each lcName In {"a.png", "b.pdf"}
-                GlobalInstances.Tasks.Add(New TaskForGrid With {.Name = lcName, .Type = "PNG"})
-            Next
-            Until(Function() loGrid.Rows.Count = 2)
-            Assert.Equal({"a.png", "b.pdf"}, Names(loGrid, "colName"))
-            GlobalInstances.Tasks.RemoveAt(0)
-            Until(Function() loGrid.Rows.Count = 1)
-            Assert.Equal({"b.pdf"}, Names(loGrid, "colName"))
-        Finally
-            GlobalInstances.Tasks = Nothing
-        End Try
+        OnUi(Sub()
+            GlobalInstances.Tasks = New List(Of Global.Telvanor.Reflection.Reflection.Telvanor.Controls.__taskforgrid)
+            Try
+                Dim loViewer = Host(New TasksViewer)
+                Dim loGrid As DataGridView = Find(loViewer, "grdItems")
+                For Each lcName In {"a.png", "b.pdf"}
+                    GlobalInstances.Tasks.Add(New TaskForGrid With {.Name = lcName, .Type = "PNG"})
+                Next
+                Until(Function() loGrid.Rows.Count = 2)
+                Assert.Equal({"a.png", "b.pdf"}, Names(loGrid, "colName"))
+                GlobalInstances.Tasks.RemoveAt(0)
+                Until(Function() loGrid.Rows.Count = 1)
+                Assert.Equal({"b.pdf"}, Names(loGrid, "colName"))
+            Finally
+                GlobalInstances.Tasks = Nothing
+            End Try
+        End Sub)
     End Sub
 
 End Class
