@@ -13,7 +13,7 @@ command -v mariadbd >/dev/null || command -v mysqld >/dev/null || need+=(mariadb
 [ -d /usr/share/fonts/truetype/dejavu ] || need+=(fonts-dejavu-core)
 [ -n "$(ls /usr/lib/*/libtesseract.so.5* 2>/dev/null)" ] || need+=(libtesseract5)
 command -v dovecot >/dev/null || need+=(dovecot-imapd)
-for l in eng deu rus fra ita por spa ron; do dpkg -s tesseract-ocr-$l >/dev/null 2>&1 || need+=(tesseract-ocr-$l); done
+for l in eng deu rus fra ita por spa ron pol; do dpkg -s tesseract-ocr-$l >/dev/null 2>&1 || need+=(tesseract-ocr-$l); done
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null

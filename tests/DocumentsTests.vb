@@ -199,6 +199,8 @@ Public Class DocumentsTests
                  Assert.Equal(2, Names().Length)
 
                  Find("btnClearSearch").PerformClick()
+                 ' The emptied box keeps its width, to be clicked for the next search.
+                 Assert.Equal(100, CType(Find("txtSearchString"), ToolStripTextBox).TextBox.Width)
                  Find("btnMoreSearchSettings").PerformClick()
                  Dim loSearcher As DocumentSearcher = Find("_DocumentSearcher")
                  Assert.True(loSearcher.Visible AndAlso Not loSearcher.SearchAdditionally.Visible)

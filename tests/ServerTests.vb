@@ -198,6 +198,22 @@ Public Class ServerTests
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM tasks"))
     End Sub
 
+    ''' <summary>A document the Client imported (a file or scanned pages) is read in the languages it was given.</summary>
+    <Fact>
+    Public Sub ExecuteFile_ImportedDocumentIsReadInItsOwnLanguages()
+        Dim loDocuments As New Global.Telvanor.BusinessObjects.Documents
+        loDocuments.Items.Add(New Global.Telvanor.BusinessObjects.Document(0, "scan", TextImage("INVOICE 42", Imaging.ImageFormat.Jpeg), "", "Import", Now, Now, 1, "", Guid.NewGuid.ToString, 0, "JPG", "", 0, "eng,deu"))
+        loDocuments.Save()
+        Dim lnId = loDocuments.Items(0).__Pk_id
+        Dim loTasks As New Global.Telvanor.BusinessObjects.Tasks
+        loTasks.Items.Add(New Global.Telvanor.BusinessObjects.Task(0, lnId))
+        loTasks.Save()
+        Call New OcrEngine().ExecuteFile(Load(lnId))
+        Assert.Matches("(?s)^<eng>.*INVOICE 42.*<deu>.*INVOICE 42", Load(lnId).__Ocr_Data)
+        Assert.True(Load(lnId).__Confidence > 0)
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM tasks"))
+    End Sub
+
     <Fact>
     Public Sub ExecuteFile_ConditionPicksCategory_RuleSendsMail()
         ' The mail servers' start resets the database.

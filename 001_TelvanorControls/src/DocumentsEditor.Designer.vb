@@ -418,6 +418,7 @@ Partial Class DocumentsEditor
         Me.txtSearchString.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
         Me.txtSearchString.Name = "txtSearchString"
         Me.txtSearchString.Size = New System.Drawing.Size(100, 25)
+        Me.txtSearchString.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         '
         'ImageList1
         '

@@ -59,7 +59,7 @@ Public Class OcrEngine
                 ' appended to find the file.
                 lcSourceFilePath = toDocument.__Source.Split("|")(1) & Constants.Point & toDocument.__Type
             Case Else
-                lcSourceFilePath = Constants.Unknown
+                lcSourceFilePath = Constants.Unknown & Constants.Point & toDocument.__Type
         End Select
 
         GlobalInstances.Logger.__Write($"{Constants.MessageFileSentToExecute}{lcSourceFilePath}", MessageType.Debug)
