@@ -167,6 +167,9 @@ Public Class DataTests
         Dim loCategories As New BO.Categories
         loCategories.GetAllForUser("eve")
         Assert.Equal("Contract;Invoice", String.Join(";", loCategories.Items.Select(Function(c) c.__Name)))
+        ' A name no row holds finds none, also in English, whose captions the rows hold.
+        loCategories.GetByName("No such category")
+        Assert.Empty(loCategories.Items)
     End Sub
 
     <Fact>

@@ -49,15 +49,17 @@ Public Class Categories
     End Sub
 
     ''' <summary>
-    ''' The rows hold the English captions; a caption in the running language finds the row of
-    ''' the same caption key.
+    ''' The rows hold the English captions; in another language a caption finds the row of the
+    ''' same caption key.
     ''' </summary>
     Public Sub GetByName(tcName As String) Implements __categories.__GetByName
         Items = Db.Load(Of Category, __category)("SELECT * FROM categories WHERE name=@p0 ORDER BY pk_id", tcName)
+        If Items.Count > 0 OrElse Global.Telvanor.Kernel.GlobalInstances.Language = Global.Telvanor.Languages.Languages.English Then Return
         Dim loTranslator As New Global.Telvanor.Languages.Translator
         For Each loKey In [Enum].GetValues(GetType(Global.Telvanor.Languages.CategoriesCaptions))
-            If Items.Count = 0 AndAlso loTranslator.GetCaption(loKey, Global.Telvanor.Kernel.GlobalInstances.Language) = tcName Then
+            If loTranslator.GetCaption(loKey, Global.Telvanor.Kernel.GlobalInstances.Language) = tcName Then
                 Items = Db.Load(Of Category, __category)("SELECT * FROM categories WHERE name=@p0 ORDER BY pk_id", loTranslator.GetCaption(loKey, Global.Telvanor.Languages.Languages.English))
+                Return
             End If
         Next
     End Sub
