@@ -32,7 +32,7 @@ Public Class MainForm
 
     Public Sub New()
         ' The role's name as the command line gives it; its aliases share the value.
-        Me.Text = "Telvanor " & If([Enum].IsDefined(GetType(AppType), If(Telvanor.Kernel.App.AppTypeName, "")), Telvanor.Kernel.App.AppTypeName, "Client")
+        Me.Text = "Telvanor " & If(Me._AppType = AppType.Client, "Client", Telvanor.Kernel.App.AppTypeName)
         Me.Size = New Size(1000, 700)
         Me.StartPosition = FormStartPosition.CenterScreen
         Me.Controls.Add(Me.pnlScreen)
