@@ -68,6 +68,13 @@ Public Class ControlsTests
                                  Assert.True(Validator.IsValid("an invoice", lcCondition))
                                  Assert.True(Validator.IsValid("contract 42", lcCondition))
                                  Assert.False(Validator.IsValid("a letter", lcCondition))
+                                 ' The root holds a second condition after the first one's subtree.
+                                 Dim loThird As New Conditionbox With {.Index = 4, .ParentIndex = 0, .Type = DataType.Text, .Condition = Condition.Equal, .Value = "letter"}
+                                 lcCondition &= loThird.ToString() & vbCrLf
+                                 Using loEditor As New ConditionEditor
+                                     loEditor.LoadCondition(lcCondition)
+                                     Assert.Equal(lcCondition, loEditor.GetCondition())
+                                 End Using
                              End Sub)
     End Sub
 

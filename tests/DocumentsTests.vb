@@ -204,6 +204,8 @@ Public Class DocumentsTests
                  Find("btnMoreSearchSettings").PerformClick()
                  Dim loSearcher As DocumentSearcher = Find("_DocumentSearcher")
                  Assert.True(loSearcher.Visible AndAlso Not loSearcher.SearchAdditionally.Visible)
+                 Dim loFields As TableLayoutPanel = Find("TableLayoutPanel4", loSearcher)
+                 Assert.Equal({"Created (range)", "Category"}, {"TableLayoutPanel5", "cmbCategory"}.Select(Function(n) loFields.GetControlFromPosition(0, loFields.GetRow(Find(n, loSearcher))).Text))
                  Dim loExtension As TelvanorComboboxExtensions = Find("cmbExtension", loSearcher)
                  loExtension.SelectedNode = loExtension.Nodes.Cast(Of TreeNode).First(Function(n) n.Name = "PDF")
                  Find("btnFind", loSearcher).PerformClick()
@@ -236,12 +238,19 @@ Public Class DocumentsTests
                                                              Assert.True(loPopup.Visible)
                                                              CType(loPopup, IMessageFilter).PreFilterMessage(Message.Create(Find("btnSave", f).Handle, &H201, IntPtr.Zero, IntPtr.Zero))
                                                              Assert.False(loPopup.Visible)
+                                                             File.Delete(lcFile)
+                                                             Find("btnSave", f).PerformClick()
+                                                         End Sub),
+                          Answer("OK"),
+                          InDialog(Of frmScanningWizard)(Sub(f)
+                                                             File.WriteAllText(lcFile, "hello")
                                                              Find("btnSave", f).PerformClick()
                                                          End Sub))
                  Find("btnAddNewDocument").PerformClick()
                  Assert.Equal({"Letter from file"}, Names())
              End Sub)
         Assert.Equal({"Supported files"}, laFilter)
+        Assert.Contains("scan-me.txt", laTexts.Single())
         Dim loDocument = AllDocuments().Single()
         Assert.Equal({"Letter from file", "1", "eng", "TXT", "hello"}, {loDocument.__Name, CStr(loDocument.__Fk_Category), loDocument.__Ocr_Languages, loDocument.__Type, File.ReadAllText(lcFile)})
         Dim loTasks As New Tasks
@@ -308,6 +317,9 @@ Public Class DocumentsTests
                  FormsPump.Until(Function() Not loDocuments.IsLocked(lnId) AndAlso Shown(Of frmNotification)() IsNot Nothing, 20000)
                  Assert.False(loDocuments.IsLocked(lnId))
                  Assert.Equal("The application can't be started.", Find("lblMessage", Shown(Of frmNotification)()).Text)
+                 ' The copy is written beside no empty temp file of the same name.
+                 Dim loCopy = New DirectoryInfo(Path.GetTempPath()).GetFiles("*.tmp.txt").OrderBy(Function(f) f.LastWriteTimeUtc).Last()
+                 Assert.False(File.Exists(Path.ChangeExtension(loCopy.FullName, Nothing)))
                  ' The rest of the open (compare, unlock once more) ends meanwhile.
                  FormsPump.Until(Function() False, 1000)
                  NotificationBox.HideAllImmediately()
@@ -317,9 +329,10 @@ Public Class DocumentsTests
     <Fact>
     Public Sub EditRequiresANameAndSavesThenStatusAndDeleteFollowTheMenu()
         Dim lnId = AddDocument("Draft", 1)
-        AddDocument("Keep", 1)
+        Dim lnKeep = AddDocument("Keep", 1)
         Dim loStatuses As New Statuses
         loStatuses.Items.Add(New Status With {.Name = "Approved", .Fk_Category = 1})
+        loStatuses.Items.Add(New Status With {.Name = "Signed", .Fk_Category = 2})
         loStatuses.Save()
         Dim loDocuments As New Documents
         OnUi(Sub()
@@ -356,8 +369,21 @@ Public Class DocumentsTests
                  RunSteps(Answer("Yes"))
                  Find("btnDelete").PerformClick()
                  Assert.Equal({"Keep"}, Names())
+
+                 ' Another category offers its own statuses, and the one of the old category is dropped.
+                 SelectRow("Keep")
+                 RunSteps(InDialog(Of frmDocumentEditor)(Sub(f)
+                                                             Dim loBox = Find("DocumentEditor1", f)
+                                                             CType(Box(f, "cmbCategory"), TelvanorComboboxCategories).SelectNodeByName("2")
+                                                             loBox.GetType().GetMethod("CategoryChanged", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(loBox, {Nothing, Nothing})
+                                                             laTexts.AddRange(CType(Box(f, "cmbStatus"), TelvanorComboboxStatuses).Nodes.Select(Function(n) n.Text))
+                                                             laTexts.Add(CStr(CType(Find("doc", loBox), Document).Fk_Status))
+                                                             Find("btnCancel", f).PerformClick()
+                                                         End Sub))
+                 Find("btnEditSingle").PerformClick()
+                 FormsPump.Until(Function() Not loDocuments.IsLocked(lnKeep), 20000)
              End Sub)
-        Assert.Equal({"The name is required.", "Do you want to delete the document?", "The document is open by another user.", "Do you want to delete the document?"}, laTexts)
+        Assert.Equal({"The name is required.", "Do you want to delete the document?", "The document is open by another user.", "Do you want to delete the document?", "Signed", "0"}, laTexts)
     End Sub
 
     ''' <summary>

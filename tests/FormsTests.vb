@@ -97,11 +97,13 @@ Public Class FormsTests
             Dim lcFailed As String = Nothing
             Dim llSaveAfterFail As Boolean = True
             Dim loWizard As frmMySQLClientWizard = Nothing
+            Dim laLabels As String() = Nothing
             Global.Telvanor.Kernel.App.AppTypeName = "Client"
             Try
                 RunSteps(Function()
                              loWizard = Shown(Of frmMySQLClientWizard)()
                              If loWizard Is Nothing Then Return False
+                             laLabels = {Find(loWizard, "ServerLabel").Text, Find(loWizard, "LoginLabel").Text}
                              Find(loWizard, "ServerBox").Text = "127.0.0.1"
                              Find(loWizard, "LoginBox").Text = "telvanor"
                              Find(loWizard, "PasswordBox").Text = "wrong"
@@ -124,6 +126,7 @@ Public Class FormsTests
                 Assert.True(GlobalInstances.StopApp)
                 Assert.NotEmpty(laTexts)
                 Assert.False(llSaveAfterFail)
+                Assert.Equal({"Сервер:", "Логин:"}, laLabels)
                 Assert.Contains("denied", lcFailed)
                 Assert.Contains("127.0.0.1", loConfigurator.ConnectionString)
                 Assert.Contains("telvanor", loConfigurator.ConnectionString)

@@ -22,8 +22,8 @@ Public Class LanguagesTests
     <Fact>
     Public Sub EnglishCaptionsAreTheSeededNames()
         Dim loTranslator As New L.Translator()
-        Dim lcCategories = {L.CategoriesCaptions.DocumentsCategory, L.CategoriesCaptions.System, L.CategoriesCaptions.Software, L.CategoriesCaptions.Basic, L.CategoriesCaptions.Contract, L.CategoriesCaptions.Invoice}
-        Assert.Equal({"Document categories", "System", "Software", "Basic", "Contract", "Invoice"}, lcCategories.Select(Function(c) loTranslator.GetCaption(c, L.Languages.English)))
+        Dim lcCategories = {L.CategoriesCaptions.DocumentsCategory, L.CategoriesCaptions.System, L.CategoriesCaptions.Software, L.CategoriesCaptions.Basic, L.CategoriesCaptions.Contract, L.CategoriesCaptions.Invoice, L.CategoriesCaptions.Cache}
+        Assert.Equal({"Document categories", "System", "Software", "Basic", "Contract", "Invoice", "Cache"}, lcCategories.Select(Function(c) loTranslator.GetCaption(c, L.Languages.English)))
         Dim lcRoles = {L.RolesCaptions.Roles, L.RolesCaptions.Administrator, L.RolesCaptions.Supervisor, L.RolesCaptions.Manager, L.RolesCaptions.User, L.RolesCaptions.Undefined}
         Assert.Equal({"Roles", "Administrator", "Supervisor", "Manager", "User", "Undefined"}, lcRoles.Select(Function(r) loTranslator.GetCaption(r, L.Languages.English)))
         Assert.Equal("Проверка пройдена. Сохраните изменения.", loTranslator.GetCaption("Проверка пройдена. Сохраните изменения.", L.Languages.Russian))
@@ -34,7 +34,6 @@ Public Class LanguagesTests
         Dim loTranslator As New L.Translator()
         Assert.Throws(Of Exception)(Function() loTranslator.GetCaption(CObj(42), L.Languages.English))
         Assert.Throws(Of Exception)(Function() loTranslator.GetCaption(L.RolesCaptions.User, L.Languages.French))
-        Assert.Throws(Of Exception)(Function() loTranslator.GetCaption(L.CategoriesCaptions.Cache, L.Languages.English))
         For Each loLanguage In {L.Languages.Russian, L.Languages.German, L.Languages.Belorussian, L.Languages.Ukranian, L.Languages.Spanish}
             Assert.Throws(Of Exception)(Function() loTranslator.GetCaption(CType(99, L.CategoriesCaptions), loLanguage))
             Assert.Throws(Of Exception)(Function() loTranslator.GetCaption(CType(99, L.RolesCaptions), loLanguage))

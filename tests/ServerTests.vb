@@ -221,6 +221,8 @@ Public Class ServerTests
             Sql("UPDATE categories SET `condition`=@p0 WHERE pk_id=2", Contains("CONTRACT"))
             Sql("UPDATE categories SET `condition`=@p0 WHERE pk_id=3", Contains("INVOICE"))
             Sql("INSERT INTO rules (name, `condition`, email, use_email) VALUES ('Contracts', @p0, 'office@example.org', 1)", Contains("CONTRACT"))
+            ' A folder that can't be made is logged, and the document's processing ends as usual.
+            Sql("INSERT INTO rules (name, `condition`, output_directory, use_output_directory) VALUES ('Unwritable', @p0, '/proc/telvanor', 1)", Contains("Nothing"))
             With GlobalInstances.Configurator
                 .EmailAddress = "test@localhost"
                 .EmailPassword = "test"

@@ -119,6 +119,7 @@ Public Class CacheViewer
                 End If
             Next
         Catch ex As Exception
+            Kernel.GlobalInstances.Logger.__Write(ex.Message, Kernel.MessageType.Error)
         End Try
     End Sub
 

@@ -177,7 +177,9 @@ Public Class ConditionEditor : Inherits TelvanorControl
     ''' </summary>
     Private Sub AddNewCondition(ByVal toControl As Object, Optional ByVal tlInserting As Boolean = True)
 
-        Dim lnLastRow As Integer = tblContainer.GetRow(toControl) + 1
+        ' A new box goes below its parent; a loaded one is appended below the rows loaded so far,
+        ' since a parent's earlier children already fill the rows under it.
+        Dim lnLastRow As Integer = If(tlInserting, tblContainer.GetRow(toControl) + 1, tblContainer.Controls.Count)
 
         tblContainer.RowStyles.Insert(lnLastRow, New RowStyle(SizeType.AutoSize))
 
@@ -230,7 +232,7 @@ Public Class ConditionEditor : Inherits TelvanorControl
 
     Private Sub AddNewLogicalOperand(ByVal toControl As Object, Optional ByVal tlInserting As Boolean = True)
 
-        Dim lnLastRow As Integer = (tblContainer.GetRow(toControl) + 1)
+        Dim lnLastRow As Integer = If(tlInserting, tblContainer.GetRow(toControl) + 1, tblContainer.Controls.Count)
 
         tblContainer.RowStyles.Insert(lnLastRow, New RowStyle(SizeType.AutoSize))
 
@@ -324,6 +326,7 @@ Public Class ConditionEditor : Inherits TelvanorControl
 
         tblContainer.Controls.Remove(toControl)
         conditionBoxList.Remove(toControl)
+        toControl.Dispose()
         RaiseEvent Changed()
     End Sub
 
@@ -339,6 +342,7 @@ Public Class ConditionEditor : Inherits TelvanorControl
 
         tblContainer.Controls.Remove(toControl)
         logicalOperandList.Remove(toControl)
+        toControl.Dispose()
         RaiseEvent Changed()
 
     End Sub
@@ -373,7 +377,7 @@ Public Class ConditionEditor : Inherits TelvanorControl
 
     ''' <summary>
     ''' This empties the passed list as it removes each box from the grid and from its tracking
-    ''' list.
+    ''' list, and disposes it.
     ''' </summary>
     Private Sub RemoveControls(ByVal toList As List(Of Object))
 
@@ -389,6 +393,7 @@ Public Class ConditionEditor : Inherits TelvanorControl
                 conditionBoxList.Remove(toList(0))
             End If
 
+            toList(0).Dispose()
             toList.RemoveAt(0)
 
         End While

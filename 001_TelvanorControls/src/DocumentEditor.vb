@@ -104,6 +104,11 @@ Public Class DocumentEditor
     If Not valueChanging Then Exit Sub
 
     doc.Fk_Category = CInt(cmbCategory.SelectedNode.Name)
+    ' Statuses belong to a category, so they are reloaded, and a status of another category is
+    ' dropped.
+    cmbStatus.Init(doc.Fk_Category)
+    cmbStatus.SelectNodeByName(doc.Fk_Status.ToString)
+    If cmbStatus.SelectedNode Is Nothing Then doc.Fk_Status = 0
 
     Me.IsDirty = True
     RaiseEvent Changed()

@@ -48,6 +48,8 @@ Public Class DocumentSearcher
     ''' </summary>
     Public Sub Init(ByVal tcSearchString As String)
         If Not Me.mlInitialized Then
+            ' Loading the fields below is no change of the user's, so Changed stays unraised.
+            Me.mbChangeFromFind = False
             ' The date pickers start at 1/1/1800.
             Me.dtpEditedFrom.Value = #1/1/1800#
             Me.dtpEditedTo.Value = #1/1/1800#

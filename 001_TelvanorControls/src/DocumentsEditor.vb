@@ -110,11 +110,11 @@ Public Class DocumentsEditor
 #Region "Private Functions"
     Private Sub SetEnabledState()
         Dim ldCategories As New Categories()
-        ' Expects at least one category with the translated Archive name. Archive documents cannot
-        ' be added, scanned, opened, edited or deleted from here.
+        ' Archive documents cannot be added, scanned, opened, edited or deleted from here. Without a
+        ' category of the translated Archive name, no category is the archive.
         ldCategories.GetByName(New Translator().GetCaption(CategoriesCaptions.Archive, GlobalInstances.Language))
 
-        If (Me._CategoryId = ldCategories.Items(0).__Pk_id) Then
+        If (ldCategories.Items.Count > 0 AndAlso Me._CategoryId = ldCategories.Items(0).__Pk_id) Then
             Me.btnAddNewDocument.Enabled = False
             Me.btnEdit.Enabled = False
             Me.btnEditSingle.Enabled = False
@@ -304,6 +304,8 @@ Public Class DocumentsEditor
                              Dim lcTempExtension As String = Captions.DOTCHAR & ldDocuments.Items(0).__Type.ToLower()
 
                              File.WriteAllBytes(lcTempFileName, ldDocuments.Items(0).__Content)
+                             ' The empty file GetTempFileName made is not used.
+                             File.Delete(Path.ChangeExtension(lcTempFileName, Nothing))
 
                              Dim fi = New FileInfo(lcTempFileName)
                              Dim dCreateTime As Date = fi.LastWriteTime
@@ -898,8 +900,9 @@ Public Class DocumentsEditor
 
         ' This is called last so that the archive restrictions override the selection-based
         ' enabling above. In a non-archive category it sets every Open, Edit and Delete item to
-        ' enabled again.
+        ' enabled again, so without a selection the three buttons are disabled once more.
         SetEnabledState()
+        If Not lbEnable Then Me.btnOpen.Enabled = False : Me.btnEdit.Enabled = False : Me.btnDelete.Enabled = False
 
     End Sub
 

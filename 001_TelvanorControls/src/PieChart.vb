@@ -446,6 +446,8 @@ Public Class PieChart
                 Dim colors() As Color = {Color.FromArgb(0, 255, 255, 255)}
                 gammaCircleBrush.SurroundColors = colors
                 g.FillEllipse(gammaCircleBrush, barShadowUnderRect)
+                gammaCircleBrush.Dispose()
+                barShadowUnderPath.Dispose()
             End If
 
             '  dra dark-color disk if percent lower 50
@@ -460,6 +462,7 @@ Public Class PieChart
                 Dim barFrontSideRect As New Rectangle(shadowLeftDelta, (shadowTopDelta + shadowHeight / 2), shadowWidth, shadowTopDelta + diskHeight / 7)
                 g.FillRectangle(gFrontBrush, barFrontSideRect)
                 g.FillEllipse(gFrontBrush, barFrontRect)
+                gFrontBrush.Dispose()
             End If
 
             'draw segment color
@@ -482,6 +485,8 @@ Public Class PieChart
             If (_segment > 50) Then
                 g.FillRectangle(gSegmentBrush, barSegmentSideRect)
             End If
+            gSegmentBrush.Dispose()
+            GPath.Dispose()
 
             'draw light color
             Dim gLightRect As New Rectangle(shadowLeftDelta, shadowTopDelta, shadowWidth, shadowHeight)
@@ -489,6 +494,7 @@ Public Class PieChart
             ' The top face must be painted after the sides so it hides their upper halves, and the
             ' segment's top face must come after it to lie on top.
             g.FillEllipse(gLightBrush, gLightRect)
+            gLightBrush.Dispose()
 
             ' draw segment light
             Dim gSegmentLightRect As New Rectangle(shadowLeftDelta, shadowTopDelta, shadowWidth, shadowHeight)
@@ -497,9 +503,12 @@ Public Class PieChart
             ' The slice uses the same start angle and sweep as the side path, so its top lines up
             ' with its wall.
             g.FillPie(gSegmentLightBrush, gSegmentLightRect, 0, CSng(_segment * 360 / 100))
+            gSegmentLightBrush.Dispose()
 
             ' In any case, show bg to control
+            Dim loOldImage = picChart.BackgroundImage
             picChart.BackgroundImage = picBmp
+            loOldImage?.Dispose()
             ' The bitmap is exactly the size of the picture box, so centring it does no scaling.
             picChart.BackgroundImageLayout = ImageLayout.Center
         End Using

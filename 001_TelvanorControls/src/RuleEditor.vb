@@ -99,7 +99,7 @@ Public Class RuleEditor
                     For Each loSubTreeNode In loTreeNode.Nodes
                         If loSubTreeNode.Name = loUsers.Items(0).Pk_id.ToString Then
                             loSubTreeNode.Checked = True
-                            moRule.Access = loUsers.Items(0).Pk_id.ToString
+                            moRule.Access = String.Join(",", moRule.Access.Split({","c}, StringSplitOptions.RemoveEmptyEntries).Union({loUsers.Items(0).Pk_id.ToString}))
                         End If
                     Next
                 Next

@@ -61,8 +61,8 @@ Public Class TelvanorComboboxCategories : Inherits TelvanorComboboxTreeView
             ' carica l'elenco delle categorie
             For Each category As __category In _categories.Items
                 ' Excludes the software category by id, comparing only against the first match
-                ' found.
-                If Not category.__Pk_id = software.Items(0).__Pk_id Then
+                ' found; with none found, nothing is excluded.
+                If software.Items.Count = 0 OrElse Not category.__Pk_id = software.Items(0).__Pk_id Then
                     Dim node As New TreeNode(category.__Name)
                     node.Name = category.__Pk_id.ToString()
                     node.ImageIndex = 1

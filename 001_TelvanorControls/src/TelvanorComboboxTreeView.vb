@@ -77,6 +77,7 @@ Public Class TelvanorComboboxTreeView
         Dim lbmp_Area As Bitmap = New Bitmap(KryptonTextBox1.Width, KryptonTextBox1.Height)
         KryptonTextBox1.DrawToBitmap(lbmp_Area, New Rectangle(0, 0, KryptonTextBox1.Width, KryptonTextBox1.Height))
         ll_color = lbmp_Area.GetPixel(1, 1)
+        lbmp_Area.Dispose()
         picCaption.BackColor = ll_color
         picIcon.BackColor = ll_color
     End Sub
@@ -102,6 +103,7 @@ Public Class TelvanorComboboxTreeView
                 New Rectangle(2, 2, KryptonTextBox1.Width - 3, KryptonTextBox1.Height - 3),
                 GraphicsUnit.Pixel)
         End Using
+        lbmp_Area.Dispose()
         picCaption.Image = bm_img_cloneCaption
     End Sub
 

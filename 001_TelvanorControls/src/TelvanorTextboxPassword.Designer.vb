@@ -65,6 +65,7 @@ Partial Class TelvanorTextboxPassword
         Me.txtPassword.Location = New System.Drawing.Point(0, 0)
         Me.txtPassword.Margin = New System.Windows.Forms.Padding(0, 0, 3, 0)
         Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.ReadOnly = True
         Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
         Me.txtPassword.Size = New System.Drawing.Size(77, 23)
         Me.txtPassword.TabIndex = 0

@@ -90,7 +90,7 @@ Partial Class frmMySQLClientWizard
         Me.ServerLabel.Name = "btnSave"
         Me.ServerLabel.Size = New System.Drawing.Size(107, 23)
         Me.ServerLabel.TabIndex = 0
-        Me.ServerLabel.Values.Text = "Применить"
+        Me.ServerLabel.Values.Text = "Сервер:"
         '
         'LoginLabel
         '
@@ -99,7 +99,7 @@ Partial Class frmMySQLClientWizard
         Me.LoginLabel.Name = "btnFinish"
         Me.LoginLabel.Size = New System.Drawing.Size(107, 23)
         Me.LoginLabel.TabIndex = 2
-        Me.LoginLabel.Values.Text = "Завершить"
+        Me.LoginLabel.Values.Text = "Логин:"
         '
         'PasswordLabel
         '

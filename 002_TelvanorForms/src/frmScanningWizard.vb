@@ -167,6 +167,7 @@ Public Class frmScanningWizard
     Private Sub BtnDeleteClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
 
         picPage.Image = Nothing
+        _Pages(_SelectedIndex).Dispose()
         _Pages.RemoveAt(_SelectedIndex)
 
         ' The index is clamped before the page is shown, so deleting the last page moves to the
@@ -258,10 +259,13 @@ Public Class frmScanningWizard
             ' Saving runs on a pool thread while the dialog stays open (hiding it would end the
             ' modal dialog, and the caller would dispose it before its controls are read). Close is
             ' sent back through Application.OpenForms(0).Invoke because this delegate is not on the
-            ' UI thread.
+            ' UI thread, which is also why the boxes are read here, before it starts.
+            _CategoryId = cmbCategories.GetCategoryId()
+            Dim lcName As String = txtName.Text
+            Dim lcLanguages As String = Join(cmbLanguages.GetValue.ToArray, ",")
             System.Threading.Tasks.Task.Run(Sub()
+                         Try
                          Progress.ShowSavingData(False)
-                         _CategoryId = cmbCategories.GetCategoryId()
 
                          Dim doku As New Documents
                          Dim _Task As Tasks
@@ -275,7 +279,7 @@ Public Class frmScanningWizard
                          ' "PDF".
                          If Not [String].IsNullOrEmpty(_FileName) Then
                              'Datei
-                             fileDocument = New Document(0, txtName.Text, _
+                             fileDocument = New Document(0, lcName, _
                                                           File.ReadAllBytes(_FileName), _
                                                           [String].Empty, _
                                                           [String].Empty & New Translator().GetCaption( _
@@ -285,7 +289,7 @@ Public Class frmScanningWizard
                                                           Guid.NewGuid.ToString, 0, _
                                                           Path.GetExtension(_FileName).ToUpper.Trim("."c), _
                                                           [String].Empty, 0, _
-                                                          Join(cmbLanguages.GetValue.ToArray, ","))
+                                                          lcLanguages)
 
                              doku.Items.Add(fileDocument)
                              doku.Save()
@@ -304,7 +308,7 @@ Public Class frmScanningWizard
 
                                  _bmpFile.Save(fileName, Imaging.ImageFormat.Jpeg)
 
-                                 _documents = New Document(0, txtName.Text, _
+                                 _documents = New Document(0, lcName, _
                                                            File.ReadAllBytes(fileName), _
                                                            [String].Empty, _
                                                            [String].Empty & _
@@ -314,7 +318,7 @@ Public Class frmScanningWizard
                                                            [String].Empty, _
                                                            _Guid, 0, "JPG", _
                                                            [String].Empty, 0, _
-                                                           Join(cmbLanguages.GetValue.ToArray, ","))
+                                                           lcLanguages)
                                  doku.Items.Add(_documents)
                                  File.Delete(fileName)
                              Next
@@ -341,6 +345,15 @@ Public Class frmScanningWizard
                          Application.OpenForms(0).Invoke(Sub()
                                                              Me.Close()
                                                          End Sub)
+                         Catch ex As Exception
+                             ' A file that can't be read or a failed save is shown, and Save can be
+                             ' clicked again.
+                             Progress.Hide()
+                             Me.Invoke(Sub()
+                                           Kernel.MsgBox.Show(ex.Message, MessageboxStyle.Error, MessageboxButtonsStyle.OK, "Scannerassistent", 0)
+                                           btnSave.Enabled = True
+                                       End Sub)
+                         End Try
                      End Sub)
         End If
     End Sub

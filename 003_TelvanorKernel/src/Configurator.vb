@@ -336,7 +336,7 @@ Partial Public Class Configurator
         Try
             Using Key As RegistryKey = Registry.CurrentUser.OpenSubKey(a.t.em(), True)
                 If Key Is Nothing Then
-                    Registry.CurrentUser.CreateSubKey(a.t.em())
+                    Registry.CurrentUser.CreateSubKey(a.t.em()).Dispose()
                 End If
                 Using key2 As RegistryKey = Registry.CurrentUser.OpenSubKey(a.t.em(), True)
                     Return key2.GetValue(a.t.en(), String.Empty).ToString
@@ -443,7 +443,7 @@ Partial Public Class Configurator
         Try
             Using key2 As RegistryKey = Registry.CurrentUser.OpenSubKey(a.t.em(), True)
                 If key2 Is Nothing Then
-                    Registry.CurrentUser.CreateSubKey(a.t.em())
+                    Registry.CurrentUser.CreateSubKey(a.t.em()).Dispose()
                 End If
                 Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(a.t.em(), True)
                     key.SetValue(a.t.en(), tcName)

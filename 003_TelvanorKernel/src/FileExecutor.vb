@@ -391,11 +391,11 @@ Public Class FileExecutor
 			End Using
 		End Using
 
-		' With no text layer, confidence is the sum divided by the number of images, capped at
-		' 100. For example, 2 images in 2 languages scoring 80, 70, 60 and 90 give 300 / 2 =
-		' 150, which becomes 100. Any text layer gives 100; no text and no image gives 0.
+		' With no text layer, confidence is the sum divided by the number of images and languages,
+		' capped at 100. For example, 2 images in 2 languages scoring 80, 70, 60 and 90 give
+		' 300 / 4 = 75. Any text layer gives 100; no text and no image gives 0.
 		If String.IsNullOrWhiteSpace(lcResult) Then
-			Dim lnRc As Double = If(lnImagesCount = 0, 0, rc / lnImagesCount)
+			Dim lnRc As Double = If(lnImagesCount = 0, 0, rc / (lnImagesCount * coLanguages.Count))
 
 			If lnRc > 100 Then
 				lnRc = 100
@@ -416,6 +416,7 @@ Public Class FileExecutor
 		Dim lcResult As String = String.Empty
 		If _language <> tcLanguages Then
 			_language = tcLanguages
+			_engine?.Dispose()
 			_engine = New TesseractEngine(AppInfo.TesseractDatafilesPath, tcLanguages, EngineMode.LstmOnly)
 		End If
 		Using bitmap As New Bitmap(toImage)
@@ -426,6 +427,7 @@ Public Class FileExecutor
 					lcResult = page.GetText
 				End Using
 			End Using
+			newSızeBitmap.Dispose()
 		End Using
 
 		' Demo and TELVANOR licences keep only the first 512 characters and add a saved-symbols

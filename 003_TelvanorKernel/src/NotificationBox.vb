@@ -66,8 +66,8 @@ Public Class NotificationBox
                                                 ' notification of 300 x 100 give Left 1620 and Top
                                                 ' 940.
                                                 Dim tRectanglePosition As Rectangle = Screen.FromPoint(Application.OpenForms(0).Location).WorkingArea
-                                                lnWidth = tRectanglePosition.Width
-                                                lnHeight = tRectanglePosition.Height
+                                                lnWidth = tRectanglePosition.Right
+                                                lnHeight = tRectanglePosition.Bottom
 
                                                 .Left = lnWidth - .Width
                                                 .Top = lnHeight - .Height

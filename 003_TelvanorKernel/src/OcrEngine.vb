@@ -24,6 +24,7 @@ Public Class OcrEngine
                 llLocked = Monitor.TryEnter(GlobalInstances.Lock)
             Finally
                 If llLocked Then
+                    Try
                     ' A task is matched by created date, name and type, not by key, and only
                     ' the first match is removed.
                     For Each task In GlobalInstances.Tasks
@@ -38,7 +39,9 @@ Public Class OcrEngine
                             Exit For
                         End If
                     Next
+                    Finally
                     Monitor.Exit(GlobalInstances.Lock)
+                    End Try
                 End If
             End Try
         Loop While Not llLocked
@@ -175,10 +178,10 @@ Public Class OcrEngine
                         Try
                             Directory.CreateDirectory(rule.__Output_Directory)
                         Catch ex As Exception
+                            ' The copy below then fails and is logged as well.
                             GlobalInstances.Logger.__Write($"{ex.Message}{Constants.ExceptionStackTrace}{ex.StackTrace}",
                                 MessageType.Critical)
                         End Try
-                        Directory.CreateDirectory(rule.__Output_Directory)
                     End If
 
                     Try
@@ -231,6 +234,7 @@ Public Class OcrEngine
                                                           String.Concat(lcTranslator.GetCaption("KERNEL", GlobalInstances.Language),
                                                           Constants.SubjectForEmail, rule.__Name, Constants.ForEmail),
                                                           lcFullPathToFile)
+                    Directory.Delete(lcTempDir, True)
                 End If
                 Exit For
             End If

@@ -58,6 +58,7 @@ Public Class Progress
                                                 ' The picture is laid over the live controls so the
                                                 ' parent looks frozen behind the progress form. Hide
                                                 ' removes it again.
+                                                fakeform.Image?.Dispose()
                                                 fakeform.Image = formBmp
                                                 fakeform.Size = form.Size
                                                 fakeform.Location = New Point(0, 0)
@@ -76,18 +77,18 @@ Public Class Progress
     End Sub
 
     Public Shared Sub ShowGettingData(Optional tlCenterScreen As Boolean = False)
-        Show("Getting data...", False)
+        Show("Getting data...", tlCenterScreen)
     End Sub
 
     Public Shared Sub ShowRecognitionScreenshot(Optional tlCenterScreen As Boolean = False)
-        Show("Recognizing screenshot...", False)
+        Show("Recognizing screenshot...", tlCenterScreen)
     End Sub
 
     Public Shared Sub ShowSavingData(Optional tlCenterScreen As Boolean = False)
-        Show("Saving data...", False)
+        Show("Saving data...", tlCenterScreen)
     End Sub
 
     Public Shared Sub ShowTranslatingText(Optional tlCenterScreen As Boolean = False)
-        Show("Translating text...", False)
+        Show("Translating text...", tlCenterScreen)
     End Sub
 End Class

@@ -29,7 +29,7 @@ Public Class RegistryFunctions
                 ' The default value of the extension key names the class key used for the second
                 ' lookup.
                 Dim oValue = hKey.GetValue(Nothing)
-                If oValue Is Nothing Then Return False
+                If oValue Is Nothing Then hKey.Close() : Return False
                 lcFile = oValue.ToString()
                 hKey.Close()
             Catch ex As Exception
@@ -43,6 +43,7 @@ Public Class RegistryFunctions
                 lcParamName = hKey.GetValue(Nothing).ToString()
                 hKey.Close()
             Catch ex As Exception
+                hKey?.Close()
                 Return False
             End Try
 

@@ -13,6 +13,7 @@ Friend Module CaptionConstants
   Public Const C_SYSTEM As String = "System"
   Public Const C_ARCHIVE As String = "Archive"
   Public Const C_SOFTWARE As String = "Software"
+  Public Const C_CACHE As String = "Cache"
   Public Const C_CATEGORY_CAPTION_NOT_IMPLEMENTED As String = "Category caption not implemented."
   Public Const C_ROLES As String = "Roles"
   Public Const C_ADMINISTRATOR As String = "Administrator"

@@ -33,8 +33,11 @@ Public Class EnglishCategoriesCaptionsTranslator
       Case CategoriesCaptions.Software
         categoryCaption = C_SOFTWARE
 
-      ' Unlisted values, Cache included, throw a plain Exception; each new CategoriesCaptions
-      ' member needs a case here.
+      Case CategoriesCaptions.Cache
+        categoryCaption = C_CACHE
+
+      ' Unlisted values throw a plain Exception; each new CategoriesCaptions member needs a case
+      ' here.
       Case Else
         Throw New Exception(C_CATEGORY_CAPTION_NOT_IMPLEMENTED)
 

@@ -5,8 +5,7 @@ Option Infer Off
 Public Class GermanCategoriesCaptionsTranslator
 
   ''' <summary>
-  ''' Returns the German caption for toType. Unlike the English translator, Cache has a case here,
-  ''' so the two accept different value sets.
+  ''' Returns the German caption for toType.
   ''' </summary>
   Public Shared Function Translate(ByVal toType As CategoriesCaptions) As String
 

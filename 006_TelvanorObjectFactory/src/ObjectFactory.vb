@@ -48,9 +48,11 @@ Public Class ObjectFactory
                 Dim paramsType As Type() = {}
                 For intI As Integer = 0 To toParamArray.Length - 1
                     ReDim Preserve paramsType(intI)
-                    paramsType(intI) = toParamArray(intI).GetType
+                    paramsType(intI) = toParamArray(intI)?.GetType
                 Next
-                lObject = tpType.GetConstructor(paramsType).Invoke(toParamArray)
+                ' An argument of Nothing has no type to look the constructor up by, so the binder
+                ' picks one that takes it.
+                lObject = If(paramsType.Contains(Nothing), Activator.CreateInstance(tpType, toParamArray), tpType.GetConstructor(paramsType).Invoke(toParamArray))
             End If
         End If
 

@@ -6,7 +6,8 @@ Friend NotInheritable Class FnvHasher
         If line Is Nothing Then Return hash
         For i As Integer = 0 To line.Length - 1
             ' FNV-1a: xor each UTF-16 unit, then multiply.
-            hash = (CUInt(AscW(line(i))) Xor hash) * 16777619UI
+            ' The product is taken modulo 2^32, as FNV requires, since VB checks overflow.
+            hash = CUInt(((CUInt(AscW(line(i))) Xor hash) * 16777619UL) And &HFFFFFFFFUL)
         Next
         Return hash
     End Function

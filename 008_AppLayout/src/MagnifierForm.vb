@@ -57,9 +57,14 @@ Public Class MagnifierForm
                 g2.SetClip(path)
                 g2.DrawImage(temp_bmp, 0, 0)
                 g2.DrawEllipse(Pens.LimeGreen, 1, 1, 97, 97)
+                temp_bmp.Dispose()
+                path.Dispose()
+                Dim loOldImage = Me.BackgroundImage
                 Me.BackgroundImage = new_bmp
+                loOldImage?.Dispose()
             End Using
         End Using
+        zoom_source.Dispose()
 
         Me.TopMost = True
         Dim new_location As New Point(0, 0)
@@ -77,9 +82,9 @@ Public Class MagnifierForm
             new_location.Y = 0
         End If
 
-        ' Only the primary screen's height is used for the bottom clamp.
-        If Screen.PrimaryScreen.Bounds.Height < (new_location.Y + 100) Then
-            new_location.Y = Screen.PrimaryScreen.Bounds.Height - 100
+        ' The bottom clamp uses the screen under the cursor.
+        If Screen.FromPoint(cursor_point).Bounds.Bottom < (new_location.Y + 100) Then
+            new_location.Y = Screen.FromPoint(cursor_point).Bounds.Bottom - 100
         End If
 
         Me.Location = new_location

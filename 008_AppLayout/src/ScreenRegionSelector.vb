@@ -49,6 +49,8 @@ Public Class ScreenRegionSelector
 
         Me.rect_current_start = New Point(0, 0)
         Me.rect_current_end = New Point(0, 0)
+        ' The first move picks the screen again and takes its snapshot.
+        Me.CurrentScreen = Nothing
         Me.area_screenshot_is_running = True
 
         ' Assigning the WithEvents fields attaches the Handles methods, so hook events start
@@ -59,6 +61,7 @@ Public Class ScreenRegionSelector
         ' Hidden first so an earlier overlay is not copied into the snapshot.
         Me.screenBlackForm.Hide()
 
+        Me.screenBlackForm_bmp?.Dispose()
         Me.screenBlackForm_bmp = New Bitmap(screenBlackForm.Width, screenBlackForm.Height)
         Using graphics = System.Drawing.Graphics.FromImage(screenBlackForm_bmp)
             graphics.CopyFromScreen(New Point(0, 0), New Point(0, 0), New Size(screenBlackForm.Width, screenBlackForm.Height))
@@ -114,8 +117,8 @@ Public Class ScreenRegionSelector
             Dim y2 As Integer
 
             ' Screens are switched only before a drag is anchored, so a selection never spans
-            ' two screens.
-            If Me.rect_current_start.X = 0 And Me.rect_current_start.Y = 0 Then
+            ' two screens; a drag anchored before the first move picks its screen here too.
+            If Me.rect_current_start.X = 0 And Me.rect_current_start.Y = 0 OrElse Me.CurrentScreen Is Nothing Then
                 Dim allScreens As Screen() = Screen.AllScreens
 
                 For Each s As Screen In allScreens
@@ -135,6 +138,7 @@ Public Class ScreenRegionSelector
                             ' Fresh snapshot of the new screen, used as the overlay background
                             ' and the magnifier source. The magnifier is hidden during the
                             ' copy so it is not in the snapshot.
+                            Me.screenBlackForm_bmp?.Dispose()
                             Me.screenBlackForm_bmp = New Bitmap(screenBlackForm.Width, screenBlackForm.Height)
                             Me.scObj.Hide()
                             Using graphics = System.Drawing.Graphics.FromImage(screenBlackForm_bmp)

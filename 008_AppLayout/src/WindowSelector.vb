@@ -78,7 +78,7 @@ Public Class WindowSelector
             End If
             ' The outline form is skipped, or it would report itself as the window under the
             ' cursor.
-            If Not hWndCursor = Me.rc.Handle Then
+            If Not hWndCursor = Me.rc.Handle AndAlso hWndCursor <> IntPtr.Zero Then
                 ' Extended frame bounds leave out the invisible resize borders that
                 ' GetWindowRect includes. GetWindowRect is the fallback when the DWM call
                 ' returns non-zero.
