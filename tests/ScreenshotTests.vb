@@ -97,6 +97,14 @@ Public Class ScreenshotTests
                                      loEmpty.Start()
                                      Assert.Equal("Cancelled", SelectRegion(loEmpty, New Point(300, 250), New Point(300, 250)))
                                      Assert.Null(loEmpty.Image)
+
+                                     ' A press before any move: the move that follows picks the screen.
+                                     Dim loPressFirst As New ScreenRegionSelector
+                                     loPressFirst.Start()
+                                     Send(loPressFirst, "_MouseHook", Overlay(loPressFirst), &H201, New Point(205, 205))
+                                     Send(loPressFirst, "_MouseHook", Overlay(loPressFirst), &H200, New Point(714, 304))
+                                     Assert.NotNull(Overlay(loPressFirst).BackgroundImage)
+                                     Send(loPressFirst, "_KeyboardHook", Overlay(loPressFirst), &H101, toKey:=Keys.Escape)
                                  End Using
                              End Sub)
         Global.Telvanor.Kernel.App.AppTypeName = lcRole
