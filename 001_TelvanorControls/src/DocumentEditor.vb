@@ -108,7 +108,7 @@ Public Class DocumentEditor
     ' dropped.
     cmbStatus.Init(doc.Fk_Category)
     cmbStatus.SelectNodeByName(doc.Fk_Status.ToString)
-    If cmbStatus.SelectedNode Is Nothing Then doc.Fk_Status = 0
+    If cmbStatus.SelectedNode Is Nothing Then doc.Fk_Status = 0 : cmbStatus.RefreshCaption()
 
     Me.IsDirty = True
     RaiseEvent Changed()

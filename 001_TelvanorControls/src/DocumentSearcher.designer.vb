@@ -203,7 +203,7 @@ Partial Class DocumentSearcher
         '
         Me.Label4.Location = New System.Drawing.Point(3, 59)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(53, 20)
+        Me.Label4.Size = New System.Drawing.Size(95, 20)
         Me.Label4.TabIndex = 1
         Me.Label4.Values.Text = "Created (range)"
         '
@@ -227,7 +227,7 @@ Partial Class DocumentSearcher
         '
         Me.Label7.Location = New System.Drawing.Point(3, 138)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(95, 20)
+        Me.Label7.Size = New System.Drawing.Size(53, 20)
         Me.Label7.TabIndex = 5
         Me.Label7.Values.Text = "Category"
         '
