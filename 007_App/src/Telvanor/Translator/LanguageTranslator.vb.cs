@@ -38,7 +38,7 @@ namespace Telvanor.Translator {
                         // The address is appended only when it is non-empty, so the default call
                         // sends none.
                         if (!string.IsNullOrEmpty(tcEmail)) {
-                            lcFull += LocalizedText.GetTextSegment3() + tcEmail;
+                            lcFull += LocalizedText.GetTextSegment3() + HttpUtility.UrlEncode(tcEmail);
                         }
                         string lcJSon = wc.DownloadString(lcFull);
                         var loSerializer = new JavaScriptSerializer();
