@@ -371,6 +371,11 @@ Public Class DocumentsTests
                  Assert.Equal({"Keep"}, Names())
 
                  ' Another category offers its own statuses, and the one of the old category is dropped.
+                 ' No category bears the software category's name: the category list loads all.
+                 Dim loSoftware As New Categories
+                 loSoftware.GetByName("Software")
+                 loSoftware.Items(0).__Name = "Programs"
+                 loSoftware.Save()
                  SelectRow("Keep")
                  RunSteps(InDialog(Of frmDocumentEditor)(Sub(f)
                                                              Dim loBox = Find("DocumentEditor1", f)
