@@ -124,8 +124,9 @@ Public Class CacheViewer
     End Sub
 
     Private Sub _BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BackgroundWorker.RunWorkerCompleted
-        ' Re-enables the button that Init disabled.
+        ' Re-enables the buttons that Init disabled.
         btnRefresh.Enabled = True
+        btnClearCache.Enabled = True
     End Sub
 
 #End Region
@@ -171,9 +172,10 @@ Public Class CacheViewer
 
 
     Public Sub Init(toCache As Dictionary(Of Integer, BusinessObjects.CacheItem))
-        ' Stays disabled until the worker completes; if it is already busy, nothing new is
-        ' processed.
+        ' Both stay disabled until the worker completes, so clearing the cache cannot empty the list
+        ' it is reading; if it is already busy, nothing new is processed.
         btnRefresh.Enabled = False
+        btnClearCache.Enabled = False
         'salvo gli elementi letti in locale
         _itemRead = toCache
 
