@@ -83,8 +83,9 @@ Public Class MagnifierForm
         End If
 
         ' The bottom clamp uses the screen under the cursor.
-        If Screen.FromPoint(cursor_point).Bounds.Bottom < (new_location.Y + 100) Then
-            new_location.Y = Screen.FromPoint(cursor_point).Bounds.Bottom - 100
+        Dim lnBottom As Integer = Screen.FromPoint(cursor_point).Bounds.Bottom
+        If lnBottom < (new_location.Y + 100) Then
+            new_location.Y = lnBottom - 100
         End If
 
         Me.Location = new_location
