@@ -50,8 +50,8 @@ if [ "$ROLE" = "test" ]; then
   echo "${p:-0} passed, ${f:-0} failed"
   exit $rc
 else
-  exe=008_AppLayout/src/bin/Debug/net48/Telvanor.exe
-  [ -f "$exe" ] || dotnet build 008_AppLayout/src/AppLayout.vbproj
+  exe=src/App.Layout/bin/Debug/net48/Telvanor.exe
+  [ -f "$exe" ] || dotnet build src/App.Layout/App.Layout.vbproj
   if [ "$ROLE" = "Screenshot" ] && ! (exec 3<>/dev/tcp/127.0.0.1/18080) 2>/dev/null; then
     ts=stubs/TranslationService/bin/Debug/net48/TranslationService.exe
     [ -f "$ts" ] || dotnet build stubs/TranslationService/TranslationService.vbproj
