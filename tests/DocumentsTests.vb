@@ -203,7 +203,7 @@ Public Class DocumentsTests
                  Assert.Equal(100, CType(Find("txtSearchString"), ToolStripTextBox).TextBox.Width)
                  Find("btnMoreSearchSettings").PerformClick()
                  Dim loSearcher As DocumentSearcher = Find("_DocumentSearcher")
-                 Assert.True(loSearcher.Visible AndAlso Not loSearcher.SearchAdditionally.Visible)
+                 Assert.True(loSearcher.Visible AndAlso Not loSearcher.CategoryPicker.Visible)
                  Dim loFields As TableLayoutPanel = Find("TableLayoutPanel4", loSearcher)
                  Assert.Equal({"Created (range)", "Category"}, {"TableLayoutPanel5", "cmbCategory"}.Select(Function(n) loFields.GetControlFromPosition(0, loFields.GetRow(Find(n, loSearcher))).Text))
                  Dim loExtension As TelvanorComboboxExtensions = Find("cmbExtension", loSearcher)

@@ -656,14 +656,14 @@ Public Class DocumentsEditor
         Dim loSize As Size = New Size(438, 198)
 
         If (Me._CategoryId <> 0) Then
-            Me._DocumentSearcher.SearchAdditionally.Visible = False
-            Me._DocumentSearcher.SelectStatusText.Visible = False
+            Me._DocumentSearcher.CategoryPicker.Visible = False
+            Me._DocumentSearcher.StatusLabel.Visible = False
         Else
             ' Without a category the popup is 30 pixels taller, to show the extra search and
             ' status fields.
             loSize = New Size(438, 228)
-            Me._DocumentSearcher.SearchAdditionally.Visible = True
-            Me._DocumentSearcher.SelectStatusText.Visible = True
+            Me._DocumentSearcher.CategoryPicker.Visible = True
+            Me._DocumentSearcher.StatusLabel.Visible = True
         End If
 
         Dim loScreen As Screen = Screen.FromControl(Me)
@@ -677,7 +677,7 @@ Public Class DocumentsEditor
             ldPosition.X += (Me.btnMoreSearchSettings.Bounds.Width - loSize.Width)
         End If
 
-        Me._DocumentSearcher.GetStatuses.Visible = False
+        Me._DocumentSearcher.StatusPicker.Visible = False
         ' The searcher is given the category and reset only while the box shows the hint. Typed
         ' text is handed on as the initial search.
         If (Me.txtSearchString.Text = Me._InitialSearchText) Then
