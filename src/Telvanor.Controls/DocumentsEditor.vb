@@ -301,7 +301,6 @@ Public Class DocumentsEditor
                              ' picks the right program.
                              Dim lcTempFileName = Path.GetTempFileName() & Captions.DOTCHAR & ldDocuments.Items(0).__Type.ToLower()
                              GlobalInstances.Logger.__Write(Captions.FileWritten & lcTempFileName, MessageType.Information)
-                             Dim lcTempExtension As String = Captions.DOTCHAR & ldDocuments.Items(0).__Type.ToLower()
 
                              File.WriteAllBytes(lcTempFileName, ldDocuments.Items(0).__Content)
                              ' The empty file GetTempFileName made is not used.
@@ -485,8 +484,8 @@ Public Class DocumentsEditor
     ''' and its eighth the category id, following the parameter order of InitDocuments. Swapping
     ''' names here changes what gets filtered.
     ''' </summary>
-    Private Sub AddNewDocument(ByVal pcDocumentPath As String, ByVal pnCategoryId As Integer, ByVal pdCreatedFrom As Date, ByVal pdCreatedTo As Date, ByVal pdEditedFrom As Date, ByVal pdEditedTo As Date, ByVal pcAdditionalString As String, ByVal lnStatus As Integer, ByVal lnGroup As Integer) Handles _DocumentSearcher.Search
-        InitDocuments(pcDocumentPath, pnCategoryId, pdCreatedFrom, pdCreatedTo, pdEditedFrom, pdEditedTo, pcAdditionalString, lnStatus, lnGroup)
+    Private Sub _DocumentSearcher_Search(ByVal pcSearchText As String, ByVal pnSource As Integer, ByVal pdCreatedFrom As Date, ByVal pdCreatedTo As Date, ByVal pdEditedFrom As Date, ByVal pdEditedTo As Date, ByVal pcExtension As String, ByVal pnCategoryId As Integer, ByVal pnStatusId As Integer) Handles _DocumentSearcher.Search
+        InitDocuments(pcSearchText, pnSource, pdCreatedFrom, pdCreatedTo, pdEditedFrom, pdEditedTo, pcExtension, pnCategoryId, pnStatusId)
     End Sub
 
     Private Sub SetStatus(sender As Object, e As EventArgs)
@@ -634,7 +633,6 @@ Public Class DocumentsEditor
                         ' signature goes beside it under the same base name.
                         Dim lcFileName As String = loDialog.FileName & Captions.DOTCHAR & loDocuments.Items(0).__Type.ToLower()
                         GlobalInstances.Logger.__Write(Captions.FilesAppended & lcFileName, MessageType.Information)
-                        Dim lcExt As String = Captions.DOTCHAR & loDocuments.Items(0).__Type.ToLower()
                         File.WriteAllBytes(lcFileName, loDocuments.Items(0).__Content)
                         lcFileName = loDialog.FileName & Captions.SigDotPKCS7
                         File.WriteAllBytes(lcFileName, loSignatures.Items(0).__Signature)
