@@ -28,11 +28,11 @@ Public Class LogViewer
 	End Sub
 
 	Private Sub SetLayout()
-		Dim style As Color = GlobalInstances.KryptonManager.GlobalPalette.GetBackColor1(Krypton.Toolkit.PaletteBackStyle.GridBackgroundSheet, Krypton.Toolkit.PaletteState.Normal)
-		Dim fText As Color = GlobalInstances.KryptonManager.GlobalPalette.GetContentShortTextColor1(Krypton.Toolkit.PaletteContentStyle.GridDataCellSheet, Krypton.Toolkit.PaletteState.Normal)
+		Dim rowBackColor As Color = GlobalInstances.KryptonManager.GlobalPalette.GetBackColor1(Krypton.Toolkit.PaletteBackStyle.GridBackgroundSheet, Krypton.Toolkit.PaletteState.Normal)
+		Dim rowForeColor As Color = GlobalInstances.KryptonManager.GlobalPalette.GetContentShortTextColor1(Krypton.Toolkit.PaletteContentStyle.GridDataCellSheet, Krypton.Toolkit.PaletteState.Normal)
 		' Alternating rows take the current Krypton palette colors, so the grid follows the theme.
-		grdItems.AlternatingRowsDefaultCellStyle.BackColor = style
-		grdItems.AlternatingRowsDefaultCellStyle.ForeColor = fText
+		grdItems.AlternatingRowsDefaultCellStyle.BackColor = rowBackColor
+		grdItems.AlternatingRowsDefaultCellStyle.ForeColor = rowForeColor
 
 		GridHelper.CreateColumns(grdItems, BusinessObjects.Log.GetColumns())
 
@@ -54,7 +54,7 @@ Public Class LogViewer
 		txtMessage.Text = "Alle"
 
 		' Get the data
-		Dim por As New BusinessObjects.Logs
+		Dim logEntries As New BusinessObjects.Logs
 		Dim uName As String
 		' Key -1 is the "Alle" entry added in Init.
 		If cmbUsers.ComboBox.SelectedItem.key = -1 Then
@@ -62,10 +62,10 @@ Public Class LogViewer
 		Else
 			uName = cmbUsers.ComboBox.SelectedItem.value
 		End If
-		por.GetByFilter(uName, mDateFrom, mDateTo, CType(btnInfo.Checked, Boolean), CType(btnDebug.Checked, Boolean), CType(btnCritical.Checked, Boolean))
+		logEntries.GetByFilter(uName, mDateFrom, mDateTo, btnInfo.Checked, btnDebug.Checked, btnCritical.Checked)
 
 		' Create internal view
-		grdItems.DataSource = por.Items
+		grdItems.DataSource = logEntries.Items
 
 		SetLayout()
 	End Sub
