@@ -6,7 +6,7 @@ Option Strict On
 ''' role captions are the names that the database seeds.
 ''' </summary>
 Friend Module CaptionConstants
-  Public Const C_CLASSIFICATIONS_OF_DOCUMENTS As String = "Document categories"
+  Public Const C_DOCUMENT_CATEGORIES As String = "Document categories"
   Public Const C_BASIC As String = "Basic"
   Public Const C_CONTRACT As String = "Contract"
   Public Const C_INVOICE As String = "Invoice"
@@ -24,16 +24,16 @@ Friend Module CaptionConstants
   Public Const C_ALL As String = "All"
   Public Const C_ROLES_CAPTION_NOT_IMPLEMENTED As String = "Role caption not implemented."
 
-  Public Const C_CLASSES_OF_DOCUMENTS As String = "Dokumentkategorien"
-  Public Const C_AGREEMENTS As String = "Vertrag"
-  Public Const C_INVOICES As String = "Rechnung"
-  Public Const C_POOL As String = "Zwischenspeicher"
-  Public Const C_LITERAL_ARCHIVE As String = "Archiv"
-  Public Const C_LITERAL_ROLES As String = "Rollen"
-  Public Const C_LITERAL_ADMINISTRATOR As String = "Administrator"
-  Public Const C_LITERAL_SUPERVISOR As String = "Vorgesetzter"
-  Public Const C_LITERAL_MANAGER As String = "Manager"
-  Public Const C_LITERAL_USER As String = "Benutzer"
-  Public Const C_LITERAL_UNDEFINED As String = "Undefiniert"
-  Public Const C_LITERAL_ALL As String = "Alle"
+  Public Const C_GERMAN_DOCUMENT_CATEGORIES As String = "Dokumentkategorien"
+  Public Const C_GERMAN_CONTRACT As String = "Vertrag"
+  Public Const C_GERMAN_INVOICE As String = "Rechnung"
+  Public Const C_GERMAN_CACHE As String = "Zwischenspeicher"
+  Public Const C_GERMAN_ARCHIVE As String = "Archiv"
+  Public Const C_GERMAN_ROLES As String = "Rollen"
+  Public Const C_GERMAN_ADMINISTRATOR As String = "Administrator"
+  Public Const C_GERMAN_SUPERVISOR As String = "Vorgesetzter"
+  Public Const C_GERMAN_MANAGER As String = "Manager"
+  Public Const C_GERMAN_USER As String = "Benutzer"
+  Public Const C_GERMAN_UNDEFINED As String = "Undefiniert"
+  Public Const C_GERMAN_ALL As String = "Alle"
 End Module

@@ -13,7 +13,7 @@ Public Class EnglishCategoriesCaptionsTranslator
     Select Case toType
 
       Case CategoriesCaptions.DocumentCategories
-        categoryCaption = C_CLASSIFICATIONS_OF_DOCUMENTS
+        categoryCaption = C_DOCUMENT_CATEGORIES
 
       Case CategoriesCaptions.Basic
         categoryCaption = C_BASIC

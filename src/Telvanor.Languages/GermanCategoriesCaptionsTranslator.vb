@@ -13,25 +13,25 @@ Public Class GermanCategoriesCaptionsTranslator
     Select Case toType
 
       Case CategoriesCaptions.DocumentCategories
-        categoryCaption = C_CLASSES_OF_DOCUMENTS
+        categoryCaption = C_GERMAN_DOCUMENT_CATEGORIES
 
       Case CategoriesCaptions.Basic
         categoryCaption = C_BASIC
 
       Case CategoriesCaptions.Contract
-        categoryCaption = C_AGREEMENTS
+        categoryCaption = C_GERMAN_CONTRACT
 
       Case CategoriesCaptions.Invoice
-        categoryCaption = C_INVOICES
+        categoryCaption = C_GERMAN_INVOICE
 
       Case CategoriesCaptions.Cache
-        categoryCaption = C_POOL
+        categoryCaption = C_GERMAN_CACHE
 
       Case CategoriesCaptions.System
         categoryCaption = C_SYSTEM
 
       Case CategoriesCaptions.Archive
-        categoryCaption = C_LITERAL_ARCHIVE
+        categoryCaption = C_GERMAN_ARCHIVE
 
       Case CategoriesCaptions.Software
         categoryCaption = C_SOFTWARE

@@ -6,7 +6,7 @@ Public Class GermanRolesCaptionsTranslator
 
   ''' <summary>
   ''' Returns the German caption for toType. It has the same cases as the English roles translator
-  ''' but reads the C_LITERAL_ constants.
+  ''' but reads the C_GERMAN_ constants.
   ''' </summary>
   Public Shared Function Translate(ByVal toType As RolesCaptions) As String
 
@@ -14,25 +14,25 @@ Public Class GermanRolesCaptionsTranslator
     Select Case toType
 
       Case RolesCaptions.Roles
-        roleCaption = C_LITERAL_ROLES
+        roleCaption = C_GERMAN_ROLES
 
       Case RolesCaptions.Administrator
-        roleCaption = C_LITERAL_ADMINISTRATOR
+        roleCaption = C_GERMAN_ADMINISTRATOR
 
       Case RolesCaptions.Supervisor
-        roleCaption = C_LITERAL_SUPERVISOR
+        roleCaption = C_GERMAN_SUPERVISOR
 
       Case RolesCaptions.Manager
-        roleCaption = C_LITERAL_MANAGER
+        roleCaption = C_GERMAN_MANAGER
 
       Case RolesCaptions.User
-        roleCaption = C_LITERAL_USER
+        roleCaption = C_GERMAN_USER
 
       Case RolesCaptions.Undefined
-        roleCaption = C_LITERAL_UNDEFINED
+        roleCaption = C_GERMAN_UNDEFINED
 
       Case RolesCaptions.All
-        roleCaption = C_LITERAL_ALL
+        roleCaption = C_GERMAN_ALL
 
       ' Values outside the listed members throw a plain Exception with the same message as
       ' the English translator.
