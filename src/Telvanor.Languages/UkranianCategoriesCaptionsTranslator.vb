@@ -6,7 +6,7 @@ Public Class UkranianCategoriesCaptionsTranslator
     Public Shared Function Translate(ByVal toType As CategoriesCaptions) As String
         Select Case toType
             Case CategoriesCaptions.DocumentCategories
-                Return My.Resources.ddocumentCategories
+                Return My.Resources.documentCategories
             Case CategoriesCaptions.Basic
                 Return My.Resources.basicCategory
             Case CategoriesCaptions.Contract

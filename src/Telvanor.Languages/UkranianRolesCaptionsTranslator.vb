@@ -8,7 +8,7 @@ Public Class UkranianRolesCaptionsTranslator
         Select Case toType
 
             Case RolesCaptions.Roles
-                Return My.Resources.ddRoles
+                Return My.Resources.roles
 
             Case RolesCaptions.Administrator
                 Return My.Resources.administratorRole

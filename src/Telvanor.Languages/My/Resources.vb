@@ -3,7 +3,7 @@ Namespace My.Resources
     ''' Ukrainian category and role captions.
     ''' </summary>
     Friend Module Resources
-        Public Const ddocumentCategories As String = "Категорії документів"
+        Public Const documentCategories As String = "Категорії документів"
         Public Const basicCategory As String = "Основні"
         Public Const contractCategory As String = "Договір"
         Public Const invoiceCategory As String = "Рахунок"
@@ -12,7 +12,7 @@ Namespace My.Resources
         Public Const archiveCategory As String = "Архів"
         Public Const softwareCategory As String = "Програмне забезпечення"
         Public Const unrecognizedType As String = "Невідоме значення."
-        Public Const ddRoles As String = "Ролі"
+        Public Const roles As String = "Ролі"
         Public Const administratorRole As String = "Адміністратор"
         Public Const supervisorRole As String = "Керівник"
         Public Const managerRole As String = "Менеджер"
