@@ -2,7 +2,7 @@
 ''' Maps one exact phrase to its Belorussian text; any other text comes back unchanged.
 ''' </summary>
 Public Class BelorussianTranslation
-    Public Shared Function Translate(toString As String) As String
-        Return Phrases.Find(toString, 3)
+    Public Shared Function Translate(toPhrase As String) As String
+        Return Phrases.Find(toPhrase, 3)
     End Function
 End Class

@@ -1,14 +1,14 @@
 Public Class CommonCaptionsTranslator
-    Public Function GetTranslation(toString As String, toLanguage As Languages) As String
+    Public Function GetTranslation(toPhrase As String, toLanguage As Languages) As String
         Select Case toLanguage
-            Case Languages.Russian : Return RussianTranslation.Translate(toString)
-            Case Languages.German : Return GermanTranslation.Translate(toString)
-            Case Languages.Belorussian : Return BelorussianTranslation.Translate(toString)
-            Case Languages.Ukranian : Return UkranianTranslation.Translate(toString)
-            Case Languages.Spanish : Return SpanishTranslation.Translate(toString)
+            Case Languages.Russian : Return RussianTranslation.Translate(toPhrase)
+            Case Languages.German : Return GermanTranslation.Translate(toPhrase)
+            Case Languages.Belorussian : Return BelorussianTranslation.Translate(toPhrase)
+            Case Languages.Ukranian : Return UkranianTranslation.Translate(toPhrase)
+            Case Languages.Spanish : Return SpanishTranslation.Translate(toPhrase)
             ' English has no case, so English requests, like any unlisted language, return the
             ' input unchanged rather than throwing.
-            Case Else : Return toString
+            Case Else : Return toPhrase
         End Select
     End Function
 End Class

@@ -2,7 +2,7 @@
 ''' Maps one exact phrase to its Spanish text; any other text comes back unchanged.
 ''' </summary>
 Public Class SpanishTranslation
-    Public Shared Function Translate(toString As String) As String
-        Return Phrases.Find(toString, 4)
+    Public Shared Function Translate(toPhrase As String) As String
+        Return Phrases.Find(toPhrase, 4)
     End Function
 End Class

@@ -8,7 +8,7 @@ Public Class Translator
             Case Else : Throw New Exception(SR.ThisValueOfLanguageIsNotSupported)
         End Select
     End Function
-    Public Function GetCaption(toString As String, toLanguage As Languages) As String
-        Return New CommonCaptionsTranslator().GetTranslation(toString, toLanguage)
+    Public Function GetCaption(toPhrase As String, toLanguage As Languages) As String
+        Return New CommonCaptionsTranslator().GetTranslation(toPhrase, toLanguage)
     End Function
 End Class

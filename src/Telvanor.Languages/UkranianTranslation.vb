@@ -11,14 +11,14 @@ Public Class UkranianTranslation
     ''' default Binary setting, letter case must also match. A Nothing argument is compared as an
     ''' empty string by VB. If no case matches it, Nothing is returned.
     ''' </summary>
-    Public Shared Function Translate(toString As String) As String
+    Public Shared Function Translate(toPhrase As String) As String
         ' The Case values are resource properties, not constants. VB therefore evaluates them at
         ' run time, one after another from the top, until one equals the argument. Two rules
         ' follow. A lookup costs up to one resource read and one string comparison per case, so
         ' phrases near the end cost the most. If two Russian resources hold the same text, only
         ' the earlier case can ever match, and the later one is silently skipped. After editing
         ' RussianResources, keep every Russian text distinct, or the later mapping stops working.
-        Select Case toString
+        Select Case toPhrase
             ' Each pair below is one mapping. To add a phrase, add a Russian resource, a Ukrainian
             ' resource and one Case here. Until all three exist, the phrase falls through
             ' unchanged rather than failing.
@@ -680,6 +680,6 @@ Public Class UkranianTranslation
         ' exception is raised and nothing is logged. A caller cannot tell a missing translation
         ' from a Ukrainian text that happens to equal the Russian one. To check for missing
         ' translations, compare the result against the input.
-        Return toString
+        Return toPhrase
     End Function
 End Class
