@@ -4,7 +4,7 @@ Imports Telvanor.Types
 
 Public Class MySqlEditor
 
-    Private _init As Boolean = True
+    Private _captureEvents As Boolean = True
     Private _configurator As Configurator
     Public Event Changed()
 
@@ -25,15 +25,15 @@ Public Class MySqlEditor
     End Sub
 
     Public Sub Init(toConfigurator As Configurator)
-        ' _init stays False while loading, so the Changed handler ignores this Text assignment and
+        ' _captureEvents stays False while loading, so the Changed handler ignores this Text assignment and
         ' neither writes back nor marks the settings dirty.
-        _init = False
+        _captureEvents = False
         _configurator = toConfigurator
 
         txtConnectionString.Text = toConfigurator.ConnectionString
 
         IsDirty = False
-        _init = True
+        _captureEvents = True
     End Sub
 
     Public Function IsValid() As Boolean
@@ -52,7 +52,7 @@ Public Class MySqlEditor
 
     Private Sub Changes() Handles txtConnectionString.Changed
         ' Edits go straight into the shared configurator, so Init must have set it first.
-        If Not _init Then Exit Sub
+        If Not _captureEvents Then Exit Sub
         _configurator.ConnectionString = txtConnectionString.Text
         IsDirty = True
         RaiseEvent Changed()

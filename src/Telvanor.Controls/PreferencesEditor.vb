@@ -7,11 +7,11 @@ Public Class PreferencesEditor
     Inherits Controls.TelvanorControl
 
     ''' <summary>
-    ''' Inverted flag: False while Init fills the lists, True otherwise. The AfterSelect handlers
+    ''' False while Init fills the lists, True otherwise. The AfterSelect handlers
     ''' act only when it is True, so loading never writes back to the configurator or raises
     ''' Changed.
     ''' </summary>
-    Dim _startup As Boolean = True
+    Dim _captureEvents As Boolean = True
     Dim _configurator As Configurator
     Private _imlBranchImageList As New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = New Size(16, 16), .TransparentColor = Color.Transparent}
 
@@ -38,7 +38,7 @@ Public Class PreferencesEditor
     ''' </summary>
     Public Sub Init(toConfigurator As Configurator)
 
-        _startup = False
+        _captureEvents = False
         _configurator = toConfigurator
 
         _imlBranchImageList.Images.Clear()
@@ -98,7 +98,7 @@ Public Class PreferencesEditor
         cmbLanguage.RefreshCaption()
 
         IsDirty = False
-        _startup = True
+        _captureEvents = True
 
     End Sub
 
@@ -108,7 +108,7 @@ Public Class PreferencesEditor
 
     Private Sub cmbLanguage_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles cmbLanguage.AfterSelect
         ' Action Unknown means the selection was set from code, not by the user.
-        If e.Action <> TreeViewAction.Unknown AndAlso _startup AndAlso _configurator.Language <> maLanguages(cmbLanguage.SelectedNode.Index) Then
+        If e.Action <> TreeViewAction.Unknown AndAlso _captureEvents AndAlso _configurator.Language <> maLanguages(cmbLanguage.SelectedNode.Index) Then
             _configurator.Language = maLanguages(cmbLanguage.SelectedNode.Index)
             MsgBox.Show(My.Resources.LanguageChange, MessageboxStyle.Confirmation, MessageboxButtonsStyle.Ok, My.Resources.LanguageChangeTitle, 0)
             IsDirty = True
@@ -117,7 +117,7 @@ Public Class PreferencesEditor
     End Sub
 
     Private Sub cmbSkin_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles cmbSkin.AfterSelect
-        If e.Action <> TreeViewAction.Unknown AndAlso _startup AndAlso Not cmbSkin.SelectedNode Is Nothing Then
+        If e.Action <> TreeViewAction.Unknown AndAlso _captureEvents AndAlso Not cmbSkin.SelectedNode Is Nothing Then
             Dim ChangeIt As Boolean = False
             ' The skin changes when the palette mode differs, or when both are Custom but the
             ' theme name differs.

@@ -12,7 +12,7 @@ Public Class StatusEditor
 
 #Region "Fields"
 
-    Private lInternalChange As Boolean = True
+    Private mbCaptureEvents As Boolean = True
 #End Region
 
 #Region "Properties"
@@ -52,7 +52,7 @@ Public Class StatusEditor
 
     Private Sub Change()
 
-        If Not Me.lInternalChange Then Return
+        If Not Me.mbCaptureEvents Then Return
         Me.mcStatus.Name = Me.txtName.Text
 
         Me.IsDirty = True
@@ -65,7 +65,7 @@ Public Class StatusEditor
     Private Sub User_Changed(ByVal sender As System.Object, ByVal e As EventArgs) _
         Handles cmbAccess.Changed
 
-        If Not Me.lInternalChange Then Return
+        If Not Me.mbCaptureEvents Then Return
 
         Dim result As String = String.Empty
 
@@ -85,7 +85,7 @@ Public Class StatusEditor
     Private Sub Category_Changed(ByVal sender As System.Object, ByVal e As TreeViewEventArgs) _
     Handles cmbCategory.Changed
 
-        If Not Me.lInternalChange Then Return
+        If Not Me.mbCaptureEvents Then Return
         ' The selected node's name must be a numeric category id.
         Me.mcStatus.Fk_Category = CInt(Me.cmbCategory.SelectedNode.Name)
 
@@ -119,7 +119,7 @@ Public Class StatusEditor
             Me.mcStatuses.Items.Add(Me.mcStatus)
         End If
 
-        Me.lInternalChange = False
+        Me.mbCaptureEvents = False
 
         Me.mcStatus = CType(Me.mcStatuses.Items.Item(0), Status)
         Me.txtName.Text = Me.mcStatus.Name
@@ -137,7 +137,7 @@ Public Class StatusEditor
         Next
 
         Me.IsDirty = False
-        Me.lInternalChange = True
+        Me.mbCaptureEvents = True
 
         If Not String.IsNullOrEmpty(tcUser) Then
 

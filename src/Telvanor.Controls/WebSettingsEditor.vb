@@ -8,7 +8,7 @@ Imports Telvanor.Languages
 Public Class WebSettingsEditor
     Inherits TelvanorControl
 
-    Dim _updating As Boolean = True
+    Dim _captureEvents As Boolean = True
     Dim _configurator As Configurator
 
     Public Delegate Sub ChangedEventHandler()
@@ -21,7 +21,7 @@ Public Class WebSettingsEditor
     Private Sub txt_TextChanged(sender As Object, e As EventArgs) Handles txtPort.TextChanged, txtIP.TextChanged
         ' Only edits made after Init reach here; each change in either box copies both fields into
         ' the configurator.
-        If Me._updating = True Then
+        If Me._captureEvents = True Then
             _configurator.IP = txtIP.Text
             _configurator.Port = txtPort.Text
 
@@ -62,14 +62,14 @@ Public Class WebSettingsEditor
     Public Sub Init(toConfigurator As Configurator)
         ' Setting the text boxes below raises txt_TextChanged; with the flag False the handler
         ' neither writes back to the configurator nor marks the panel dirty.
-        Me._updating = False
+        Me._captureEvents = False
 
         _configurator = toConfigurator
         txtIP.Text = toConfigurator.IP
         txtPort.Text = toConfigurator.Port
 
         Me.IsDirty = False
-        Me._updating = True
+        Me._captureEvents = True
     End Sub
 
     ''' <summary>
