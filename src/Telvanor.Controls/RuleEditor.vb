@@ -162,7 +162,7 @@ Public Class RuleEditor
     Private Sub chk_CheckedChanged(sender As Object, e As EventArgs) Handles chkUseEmail.CheckedChanged, chkUseOutputDirectory.CheckedChanged
         LoadPropertyValue()
     End Sub
-    Private Sub cmb_Changed() Handles ConditionEditor1.Changed
+    Private Sub ConditionEditor1_Changed() Handles ConditionEditor1.Changed
         LoadPropertyValue()
     End Sub
 
