@@ -157,7 +157,7 @@ Public Class RoleEditor
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         ' The user is added to _Users first so that Save in EditItem stores it. Fk_Role ties it to
         ' this role.
-        Dim _User As User = CType(_Users.Add(), User)
+        Dim _User As User = _Users.Add()
         _User.Fk_Role = _Role.Pk_id
         EditItem(_User)
         ' A cancelled dialog leaves it unsaved: the next Save would store it empty.
