@@ -16,7 +16,7 @@ Public Class TelvanorComboboxTreeView
     Private lc_base_Text As String = String.Empty
     Private ln_DropDownHeight As Integer = 100
     Private ln_DropDownWidth As Integer
-    Private lo_base_lastMouseMove As DateTime = #1/1/1800#
+    Private lo_base_lastPopupHide As DateTime = #1/1/1800#
     Private lb_UseCheckBoxes As Boolean = False
 #End Region
 
@@ -53,7 +53,7 @@ Public Class TelvanorComboboxTreeView
 
     Private Sub Container_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _Container.VisibleChanged
         If _Container.Visible = False Then
-            lo_base_lastMouseMove = Now()
+            lo_base_lastPopupHide = Now()
         End If
     End Sub
 
@@ -96,7 +96,7 @@ Public Class TelvanorComboboxTreeView
 
         Dim lbmp_Area As Bitmap = New Bitmap(KryptonTextBox1.Width, KryptonTextBox1.Height)
         KryptonTextBox1.DrawToBitmap(lbmp_Area, New Rectangle(0, 0, KryptonTextBox1.Width, KryptonTextBox1.Height))
-        Using g As Graphics = Graphics.FromImage(CType(bm_img_cloneCaption, Image))
+        Using g As Graphics = Graphics.FromImage(bm_img_cloneCaption)
             ' Crops the text box border. For a 72x16 caption, source (2,2,69,13) is drawn at
             ' (3,0,69,13).
             g.DrawImage(lbmp_Area, New Rectangle(3, 0, KryptonTextBox1.Width - 3, KryptonTextBox1.Height - 3),
@@ -109,9 +109,9 @@ Public Class TelvanorComboboxTreeView
 
     Private Sub _OpenPopUp()
 
-        ' The popup stamps lo_base_lastMouseMove when it hides. A click on the drop button first
+        ' The popup stamps lo_base_lastPopupHide when it hides. A click on the drop button first
         ' deactivates an open popup, so a reopen within 0.1 s is that same click and is ignored.
-        If Now().Subtract(lo_base_lastMouseMove).TotalSeconds < 0.1 Then Exit Sub
+        If Now().Subtract(lo_base_lastPopupHide).TotalSeconds < 0.1 Then Exit Sub
         If Me.ParentForm.GetType() Is GetType(frmPopup) Then
             CType(Me.ParentForm, frmPopup).CanHide = False
         End If
