@@ -20,20 +20,20 @@ Public Class TasksViewer
 
     Private Sub TranslateControls()
         'Текст колонок
-        Dim lnFC As Color = GlobalInstances.KryptonManager _
+        Dim loBackColor As Color = GlobalInstances.KryptonManager _
                                       .GlobalPalette.GetBackColor1(
                                             Krypton.Toolkit.PaletteBackStyle.GridBackgroundAlternate,
                                             Krypton.Toolkit.PaletteState.Normal)
 
-        Dim lnFT As Color = GlobalInstances.KryptonManager _
+        Dim loForeColor As Color = GlobalInstances.KryptonManager _
                                       .GlobalPalette.GetContentShortTextColor1(
                                             Krypton.Toolkit.PaletteContentStyle.GridDataCellSequence,
                                             Krypton.Toolkit.PaletteState.Normal)
 
         ' Alternating rows take their colours from the global palette, so they follow the active
         ' theme.
-        grdItems.AlternatingRowsDefaultCellStyle.BackColor = lnFC
-        grdItems.AlternatingRowsDefaultCellStyle.ForeColor = lnFT
+        grdItems.AlternatingRowsDefaultCellStyle.BackColor = loBackColor
+        grdItems.AlternatingRowsDefaultCellStyle.ForeColor = loForeColor
 
         GridHelper.CreateColumns(grdItems, TaskForGrid.GetColumns())
 
