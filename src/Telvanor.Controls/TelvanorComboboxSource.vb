@@ -37,13 +37,13 @@ Public Class TelvanorComboboxSource : Inherits TelvanorComboboxTreeView
 
             ' carica il nodo che rappresenta qualsiasi sorgente
             If ShowNodeAnySource Then
-                Dim nodeQualsiasiCategoria As New TreeNode(New Translator().GetCaption(StringTable.AnySourceCaption(), GlobalInstances.Language))
+                Dim nodeQualsiasiSorgente As New TreeNode(New Translator().GetCaption(StringTable.AnySourceCaption(), GlobalInstances.Language))
                 ' Name is the value the host reads. This node uses the shared AnyId, like the
                 ' categories picker.
-                nodeQualsiasiCategoria.Name = StringTable.AnyId()
-                nodeQualsiasiCategoria.ImageIndex = 0
-                nodeQualsiasiCategoria.SelectedImageIndex = 0
-                _Result.Add(nodeQualsiasiCategoria)
+                nodeQualsiasiSorgente.Name = StringTable.AnyId()
+                nodeQualsiasiSorgente.ImageIndex = 0
+                nodeQualsiasiSorgente.SelectedImageIndex = 0
+                _Result.Add(nodeQualsiasiSorgente)
             End If
 
             ' carica le opzioni
