@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Imports Telvanor.Kernel
-Imports A4S = Telvanor.Reflection.Reflection.Telvanor.BusinessObjects.__status
+Imports IStatus = Telvanor.Reflection.Reflection.Telvanor.BusinessObjects.__status
 
 ''' <summary>
 ''' Combobox со списком статусов. Наследуем Treeview.
@@ -147,7 +147,7 @@ Public Class TelvanorComboboxStatuses
         ' statuses take 4 passes.
         Do
             Restart = False
-            For Each Status As A4S In Statuses.Items
+            For Each Status As IStatus In Statuses.Items
                 If Status.__Fk_Category = tnCategoryId Then Continue For
                 Statuses.Items.Remove(Status)
                 Restart = True
@@ -155,7 +155,7 @@ Public Class TelvanorComboboxStatuses
             Next
         Loop While Restart
 
-        For Each Status As A4S In Statuses.Items
+        For Each Status As IStatus In Statuses.Items
             ' The id is stored as text so that GetStatusId can turn it back with CInt.
             Dim tnNode As New TreeNode(Status.__Name) With {
                 .Name = Status.__Pk_id.ToString,
