@@ -25,8 +25,8 @@ Public Class MySqlEditor
     End Sub
 
     Public Sub Init(toConfigurator As Configurator)
-        ' _captureEvents stays False while loading, so the Changed handler ignores this Text assignment and
-        ' neither writes back nor marks the settings dirty.
+        ' _captureEvents stays False while loading, so the Changed handler ignores this Text
+        ' assignment and neither writes back nor marks the settings dirty.
         _captureEvents = False
         _configurator = toConfigurator
 
