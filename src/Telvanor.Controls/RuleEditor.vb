@@ -7,7 +7,7 @@ Public Class RuleEditor
     Inherits TelvanorControl
 
     Public Event Changed()
-    Private mbIsInitialized As Boolean = True
+    Private mbCaptureEvents As Boolean = True
     Private moRule As Rule
     Private ReadOnly moRules As New Rules
 
@@ -59,7 +59,7 @@ Public Class RuleEditor
 
         ' Handlers skip while this is False, so filling the controls below does not copy values
         ' back into the rule, mark it dirty or raise Changed.
-        mbIsInitialized = False
+        mbCaptureEvents = False
         moRule = moRules.Items(0)
 
         ' Init the gui
@@ -88,7 +88,7 @@ Public Class RuleEditor
 
         ConditionEditor1.LoadCondition(moRule.Condition)
         IsDirty = False
-        mbIsInitialized = True
+        mbCaptureEvents = True
 
         'Select access of the current user
         If Not String.IsNullOrEmpty(tcUser) Then
@@ -135,7 +135,7 @@ Public Class RuleEditor
     ''' Set the value of every control in the property
     ''' </summary>
     Private Sub LoadPropertyValue()
-        If mbIsInitialized Then
+        If mbCaptureEvents Then
 
             moRule.Name = txtName.Text
             ' Carriage returns are trimmed from both ends of the condition text.
@@ -167,7 +167,7 @@ Public Class RuleEditor
     End Sub
 
     Private Sub CmbAccess_Changed(sender As Object, e As EventArgs) Handles cmbAccess.Changed
-        If mbIsInitialized Then
+        If mbCaptureEvents Then
             Dim lcAccess As String = String.Empty
             ' Joining gives, for example, "3,7," and the trim leaves "3,7". When nothing is
             ' checked, Access becomes empty.

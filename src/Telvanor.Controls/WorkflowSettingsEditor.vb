@@ -14,7 +14,7 @@ Public Class WorkflowSettingsEditor
     ''' </summary>
     Public ClientMode As Boolean = False
 
-    Private mbInit As Boolean = True
+    Private mbCaptureEvents As Boolean = True
     Private mConfigurator As Kernel.Configurator
 
     ''' <summary>
@@ -24,10 +24,10 @@ Public Class WorkflowSettingsEditor
 
     ''' <summary>
     ''' Any single edit copies all eight fields to the configurator, so Init must have run first;
-    ''' before that mConfigurator is Nothing while mbInit already starts True.
+    ''' before that mConfigurator is Nothing while mbCaptureEvents already starts True.
     ''' </summary>
     Private Sub OnControlValueChanged(sender As Object, e As EventArgs) Handles txtInputDirectory.Changed, txtOutputDirectory.Changed, txtEmailAddress.TextChanged, txtEmailPassword.Changed, txtImapPort.TextChanged, txtImapServer.TextChanged, txtSmtpPort.TextChanged, txtSmtpServer.TextChanged
-        If mbInit Then
+        If mbCaptureEvents Then
             mConfigurator.InputDirectory = txtInputDirectory.Text
             mConfigurator.OutputDirectory = txtOutputDirectory.Text
             mConfigurator.EmailAddress = txtEmailAddress.Text
@@ -61,7 +61,7 @@ Public Class WorkflowSettingsEditor
     Public Sub Init(ByVal toConfigurator As Kernel.Configurator)
         ' Cleared while loading so the Text assignments below do not write back to the
         ' configurator, set IsDirty or raise Changed.
-        mbInit = False
+        mbCaptureEvents = False
         mConfigurator = toConfigurator
 
         txtInputDirectory.Text = toConfigurator.InputDirectory
@@ -73,10 +73,10 @@ Public Class WorkflowSettingsEditor
         txtImapServer.Text = toConfigurator.ImapServer
         txtImapPort.Text = toConfigurator.ImapPort
 
-        ' Loading is not a user edit, so the control starts clean; mbInit is restored last so
-        ' later edits write through.
+        ' Loading is not a user edit, so the control starts clean; mbCaptureEvents is restored
+        ' last so later edits write through.
         IsDirty = False
-        mbInit = True
+        mbCaptureEvents = True
     End Sub
 
     ''' <summary>
