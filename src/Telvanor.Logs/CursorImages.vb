@@ -6,7 +6,7 @@ Friend Class CursorImages
         Return New Bitmap(GetType(CursorImages).Assembly.GetManifestResourceStream("Telvanor.Logs.blank.png"))
     End Function
 
-    Public Shared ReadOnly Property MCurs As Bitmap = Load()
-    Public Shared ReadOnly Property MCur_R As Bitmap = Load()
-    Public Shared ReadOnly Property MCus_M As Bitmap = Load()
+    Public Shared ReadOnly Property LeftButtonCursor As Bitmap = Load()
+    Public Shared ReadOnly Property RightButtonCursor As Bitmap = Load()
+    Public Shared ReadOnly Property MiddleButtonCursor As Bitmap = Load()
 End Class

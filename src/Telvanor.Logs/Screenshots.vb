@@ -12,9 +12,9 @@ Public Class Screenshots
         _Graphics.CopyFromScreen(_StartPoint, New Point(0, 0), _S)
         ' The cursor is mapped into bitmap coordinates: a form at (100,50) and a cursor at
         ' (130,80) draw the overlay at (30,30).
-        If frmButton = MouseButtons.Left Then _Graphics.DrawImage(CursorImages.MCurs, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
-        If frmButton = MouseButtons.Right Then _Graphics.DrawImage(CursorImages.MCur_R, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
-        If frmButton = MouseButtons.Middle Then _Graphics.DrawImage(CursorImages.MCus_M, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
+        If frmButton = MouseButtons.Left Then _Graphics.DrawImage(CursorImages.LeftButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
+        If frmButton = MouseButtons.Right Then _Graphics.DrawImage(CursorImages.RightButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
+        If frmButton = MouseButtons.Middle Then _Graphics.DrawImage(CursorImages.MiddleButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
         Return _Bitmap
     End Function
 
