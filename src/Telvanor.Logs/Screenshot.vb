@@ -12,16 +12,16 @@ Public Class Screenshot
     ''' </summary>
     Function GetFilteredStackTrace() As String
         Dim _Stack() As String = Split(StackTrace, StringTable.GetString08())
-        Dim _Builder As String = String.Empty
+        Dim _Filtered As String = String.Empty
 
         For Each _s As String In _Stack
             If _s.Contains(StringTable.GetString67()) Or (_s.Contains(StringTable.GetString68()) Or _s.Contains(StringTable.GetString69())) Then
             Else
-                _Builder &= _s & StringTable.GetString08()
+                _Filtered &= _s & StringTable.GetString08()
             End If
         Next
 
-        Return _Builder
+        Return _Filtered
     End Function
 
 End Class

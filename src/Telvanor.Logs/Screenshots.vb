@@ -2,19 +2,19 @@ Public Class Screenshots
 
     Public Items As New List(Of Screenshot)
 
-    Private Function GrabScreenshot(ByVal frmButton As MouseButtons) As Bitmap
+    Private Function GrabScreenshot(ByVal toButton As MouseButtons) As Bitmap
         Dim _StartPoint As New Point(0, 0)
         ' Captures only the first open form, using its screen-coordinate bounds.
         _StartPoint = Application.OpenForms(0).Location
-        Dim _S As Size = Application.OpenForms(0).Size
-        Dim _Bitmap As New Bitmap(_S.Width, _S.Height)
+        Dim _Size As Size = Application.OpenForms(0).Size
+        Dim _Bitmap As New Bitmap(_Size.Width, _Size.Height)
         Dim _Graphics As Graphics = Graphics.FromImage(_Bitmap)
-        _Graphics.CopyFromScreen(_StartPoint, New Point(0, 0), _S)
+        _Graphics.CopyFromScreen(_StartPoint, New Point(0, 0), _Size)
         ' The cursor is mapped into bitmap coordinates: a form at (100,50) and a cursor at
         ' (130,80) draw the overlay at (30,30).
-        If frmButton = MouseButtons.Left Then _Graphics.DrawImage(CursorImages.LeftButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
-        If frmButton = MouseButtons.Right Then _Graphics.DrawImage(CursorImages.RightButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
-        If frmButton = MouseButtons.Middle Then _Graphics.DrawImage(CursorImages.MiddleButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
+        If toButton = MouseButtons.Left Then _Graphics.DrawImage(CursorImages.LeftButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
+        If toButton = MouseButtons.Right Then _Graphics.DrawImage(CursorImages.RightButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
+        If toButton = MouseButtons.Middle Then _Graphics.DrawImage(CursorImages.MiddleButtonCursor, New Point(Cursor.Position.X - _StartPoint.X, Cursor.Position.Y - _StartPoint.Y))
         Return _Bitmap
     End Function
 
