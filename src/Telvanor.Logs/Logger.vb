@@ -33,9 +33,9 @@ Public Class Logger
 
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
             Select Case m.Msg
-                Case &H201 : Screenshots.Take(MouseButtons.Left)
-                Case &H204 : Screenshots.Take(MouseButtons.Right)
-                Case &H207 : Screenshots.Take(MouseButtons.Middle)
+                Case MouseGlobalHook.WM_LBUTTONDOWN : Screenshots.Take(MouseButtons.Left)
+                Case MouseGlobalHook.WM_RBUTTONDOWN : Screenshots.Take(MouseButtons.Right)
+                Case MouseGlobalHook.WM_MBUTTONDOWN : Screenshots.Take(MouseButtons.Middle)
             End Select
             Return False
         End Function

@@ -19,13 +19,13 @@ Public Class MouseGlobalHook
     Const WM_MOUSEWHEEL = &H20A
 
     Const WM_LBUTTONDBLCLK = &H203
-    Const WM_LBUTTONDOWN = &H201
+    Friend Const WM_LBUTTONDOWN = &H201
     Const WM_LBUTTONUP = &H202
     Const WM_MBUTTONDBLCLK = &H209
-    Const WM_MBUTTONDOWN = &H207
+    Friend Const WM_MBUTTONDOWN = &H207
     Const WM_MBUTTONUP = &H208
     Private Const WM_RBUTTONDBLCLK = &H206
-    Const WM_RBUTTONDOWN = &H204
+    Friend Const WM_RBUTTONDOWN = &H204
     Const WM_RBUTTONUP = &H205
     Public Delegate Function CallBack(ByVal nCode As Integer, ByVal wParam As IntPtr, ByVal lParam As MsllHookStruct) As IntPtr
     ''' <summary>
@@ -91,15 +91,15 @@ Public Class MouseGlobalHook
                 Case WM_MBUTTONDBLCLK
                     RaiseEvent Mouse_Middle_DoubleClick(lParam.Point)
                 Case WM_MOUSEWHEEL
-                    Dim _Value As Wheel_Direction
+                    Dim _Direction As Wheel_Direction
                     ' A negative MouseData counts as WheelDown; zero or positive counts as
                     ' WheelUp.
                     If lParam.MouseData < 0 Then
-                        _Value = Wheel_Direction.WheelDown
+                        _Direction = Wheel_Direction.WheelDown
                     Else
-                        _Value = Wheel_Direction.WheelUp
+                        _Direction = Wheel_Direction.WheelUp
                     End If
-                    RaiseEvent Mouse_Wheel(lParam.Point, _Value)
+                    RaiseEvent Mouse_Wheel(lParam.Point, _Direction)
             End Select
         End If
         ' Runs on every path, including when tracking is off, so later hooks in the chain still
@@ -115,7 +115,7 @@ Public Class MouseGlobalHook
     ''' <summary>
     ''' Only toggles event raising; the hook itself stays installed.
     ''' </summary>
-    Public Sub CanTrack(ByVal tlBoolean As Boolean)
-        mState = tlBoolean
+    Public Sub CanTrack(ByVal tlEnabled As Boolean)
+        mState = tlEnabled
     End Sub
 End Class
