@@ -248,6 +248,6 @@ Namespace Mail
         Function __CheckImapServerSettings() As Boolean
         Sub __CheckMails()
         Function __CheckSmtpServerSettings() As Boolean
-        Sub __SendMail(ByVal tcRecipient As String, ByVal tcSubject As String, ByVal lcAttachmentFile As String)
+        Sub __SendMail(ByVal tcRecipient As String, ByVal tcSubject As String, ByVal tcAttachmentFile As String)
     End Interface
 End Namespace
