@@ -9,7 +9,6 @@ namespace Telvanor.ThemePalettes.My.Resources {
     [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0")]
     [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
     [global::System.Runtime.CompilerServices.CompilerGeneratedAttribute()]
-    [global::Microsoft.VisualBasic.HideModuleNameAttribute()]
     internal sealed class Resources {
         
         private static global::System.Resources.ResourceManager resourceMan;
