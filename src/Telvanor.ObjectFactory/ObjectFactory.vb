@@ -11,11 +11,7 @@ Public Class ObjectFactory
             'lấy assembly
             Dim aAssembly As System.Reflection.Assembly = Nothing
             For Each toAssembly As System.Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies
-                If toAssembly.FullName.StartsWith(Replace(Replace(tcAssemblyDLL,
-                                                                  ".dll",
-                                                                  ""),
-                                                          ".dll",
-                                                          "")) = True Then
+                If toAssembly.FullName.StartsWith(Replace(tcAssemblyDLL, ".dll", "")) = True Then
                     If tcAssemblyDLL.EndsWith(".dll") = True And _
                         toAssembly.ExportedTypes.Count > 0 Then
                         aAssembly = toAssembly
