@@ -10,14 +10,14 @@ Public Class ObjectFactory
         If IsNothing(lObject) Then
             'lấy assembly
             Dim aAssembly As System.Reflection.Assembly = Nothing
-            For Each toAssembly As System.Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies
-                If toAssembly.FullName.StartsWith(Replace(tcAssemblyDLL, ".dll", "")) = True Then
+            For Each loAssembly As System.Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies
+                If loAssembly.FullName.StartsWith(Replace(tcAssemblyDLL, ".dll", "")) = True Then
                     If tcAssemblyDLL.EndsWith(".dll") = True And _
-                        toAssembly.ExportedTypes.Count > 0 Then
-                        aAssembly = toAssembly
+                        loAssembly.ExportedTypes.Count > 0 Then
+                        aAssembly = loAssembly
                         Exit For
                     ElseIf tcAssemblyDLL.EndsWith(".dll") = True Then
-                        aAssembly = toAssembly
+                        aAssembly = loAssembly
                         Exit For
                     End If
                 End If
@@ -25,9 +25,9 @@ Public Class ObjectFactory
 
             If aAssembly Is Nothing Then
                 'load file dll chứa chương trình
-                Dim tcPathDLL As String = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, tcAssemblyDLL)
-                If System.IO.File.Exists(tcPathDLL) Then
-                    aAssembly = System.Reflection.Assembly.LoadFrom(tcPathDLL)
+                Dim lcPathDLL As String = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, tcAssemblyDLL)
+                If System.IO.File.Exists(lcPathDLL) Then
+                    aAssembly = System.Reflection.Assembly.LoadFrom(lcPathDLL)
                 Else
                     aAssembly = AppDomain.CurrentDomain.Load(Split(tcAssemblyDLL, ".dll")(0))
                     If aAssembly Is Nothing _
