@@ -22,11 +22,11 @@ Public Class frmMySQLClientWizard
         ' Этот вызов необходим для конструктора форм Windows Forms.
         InitializeComponent()
 
-        ' In design mode the text stays as set in the designer. For application type 2 the notice
+        ' In design mode the text stays as set in the designer. For the WebServer role the notice
         ' names Clickhouse instead. The replacement only matches while the designer text still
         ' contains "MySQL SERVER".
         If Not Me.DesignMode Then
-            If App.GetAppType = 2 Then
+            If App.GetAppType = AppType.WebServer Then
                 Me.AttentionLabel.Text = Me.AttentionLabel.Text.Replace("MySQL SERVER", "Clickhouse")
             End If
         End If
