@@ -38,16 +38,16 @@ Public Class frmMySQLClientWizard
 
         ' The test connects to the mysql schema, so it succeeds only if this login may open that
         ' schema.
-        Dim CONNECT_STRING = "Database=mysql;" & "Data Source=" & Me.ServerBox.Text & ";User Id=" & Me.LoginBox.Text & ";Password=" & Me.PasswordBox.Text & ";charset=utf8;convertzerodatetime=True;Allow Zero Datetime=True;"
+        Dim lcConnectionString = "Database=mysql;" & "Data Source=" & Me.ServerBox.Text & ";User Id=" & Me.LoginBox.Text & ";Password=" & Me.PasswordBox.Text & ";charset=utf8;convertzerodatetime=True;Allow Zero Datetime=True;"
 
         Try
 
             ' Opening the connection is the whole test. No query is run, and the Using blocks
             ' close the connection at once.
-            Using conn As New MySqlCommand
-                Using sqlConn As New MySqlConnection(CONNECT_STRING)
-                    conn.Connection = sqlConn
-                    conn.Connection.Open()
+            Using cmd As New MySqlCommand
+                Using sqlConn As New MySqlConnection(lcConnectionString)
+                    cmd.Connection = sqlConn
+                    cmd.Connection.Open()
                 End Using
             End Using
         Catch ex As Exception
