@@ -29,13 +29,7 @@ Public Class frmLogin
             Dim oUser As New Users
 
             If oUser.IsLogin(LoginTextBox.Text, PasswordTextBox.Text) = False Then
-                Dim sText As String
-                Dim sTitle As String
-
-                sText = "Incorrect login or password."
-                sTitle = "Invalid login"
-
-                MsgBox.Show(sText, MessageboxStyle.Information, MessageboxButtonsStyle.OkCancel, sTitle, 0)
+                MsgBox.Show("Incorrect login or password.", MessageboxStyle.Information, MessageboxButtonsStyle.OkCancel, "Invalid login", 0)
                 e.Cancel = True
             End If
         End If
