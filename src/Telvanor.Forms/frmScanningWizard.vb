@@ -146,18 +146,15 @@ Public Class frmScanningWizard
 
     Private Sub _TwainScanner_PageScanned(ByVal scanned As Image) Handles _TwainScanner.PageScanned
 
-        Dim scanner As Image
-        scanner = scanned
-
         ' The list keeps its own Bitmap copy, while picPage shows the image as delivered by the
         ' scanner.
-        _Pages.Add(New Bitmap(scanner))
+        _Pages.Add(New Bitmap(scanned))
 
         _SelectedIndex = _Pages.Count - 1
 
         ' Invoke runs the assignment on the thread that owns the control, so this event may be
         ' raised from another thread.
-        picPage.Invoke(Sub() picPage.Image = scanner)
+        picPage.Invoke(Sub() picPage.Image = scanned)
 
         Me.Invoke(Sub()
                       CheckNavButtons()
@@ -284,7 +281,7 @@ Public Class frmScanningWizard
                                                           [String].Empty, _
                                                           [String].Empty & New Translator().GetCaption( _
                                                           "Import", GlobalInstances.Language), _
-                                                          Now(), Now(), CInt(_CategoryId), _
+                                                          Now(), Now(), _CategoryId, _
                                                           [String].Empty, _
                                                           Guid.NewGuid.ToString, 0, _
                                                           Path.GetExtension(_FileName).ToUpper.Trim("."c), _
@@ -314,7 +311,7 @@ Public Class frmScanningWizard
                                                            [String].Empty & _
                                                            New Translator().GetCaption("Import", _
                                                            GlobalInstances.Language), _
-                                                           Now(), Now(), CInt(_CategoryId), _
+                                                           Now(), Now(), _CategoryId, _
                                                            [String].Empty, _
                                                            _Guid, 0, "JPG", _
                                                            [String].Empty, 0, _
