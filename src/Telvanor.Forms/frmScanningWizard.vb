@@ -124,7 +124,7 @@ Public Class frmScanningWizard
         ' Sources are bound only once. The saved default is preselected by matching its name
         ' against the Value.
         If cmbSources.DataSource Is Nothing Then
-            OrderSourceList()
+            SetSourceListMembers()
             cmbSources.DataSource = New BindingSource(_SourceList, Nothing)
             Dim savedTwainSourceName As String = GlobalInstances.Configurator.GetTwainSourceName()
 
@@ -137,7 +137,7 @@ Public Class frmScanningWizard
         End If
     End Sub
 
-    Private Sub OrderSourceList()
+    Private Sub SetSourceListMembers()
 
         ' Key is the TWAIN source Id as text, and Value is its display name.
         cmbSources.DisplayMember = "Value"
@@ -268,7 +268,7 @@ Public Class frmScanningWizard
                          Dim _Task As Tasks
 
                          Dim fileDocument As Document
-                         Dim _documents As Document
+                         Dim pageDocument As Document
 
                          ' _FileName is set only by __InitDocumentAddingWizard with a non-empty
                          ' file. In that case the file is stored as a single document and scanned
@@ -305,7 +305,7 @@ Public Class frmScanningWizard
 
                                  _bmpFile.Save(fileName, Imaging.ImageFormat.Jpeg)
 
-                                 _documents = New Document(0, lcName, _
+                                 pageDocument = New Document(0, lcName, _
                                                            File.ReadAllBytes(fileName), _
                                                            [String].Empty, _
                                                            [String].Empty & _
@@ -316,7 +316,7 @@ Public Class frmScanningWizard
                                                            _Guid, 0, "JPG", _
                                                            [String].Empty, 0, _
                                                            lcLanguages)
-                                 doku.Items.Add(_documents)
+                                 doku.Items.Add(pageDocument)
                                  File.Delete(fileName)
                              Next
                              ' One Save covers all pages. Nothing is saved per page inside the
