@@ -44,11 +44,10 @@ Partial Public Class frmMySQLWebServerWizard
         builder.Server = ServerBox.Text
         builder.UserID = LoginBox2.Text
         builder.Password = PasswordBox.Text
-        Dim s_connect As String = builder.ConnectionString
 
         Try
             Using cmd As New MySqlCommand
-                Using mysql As New MySqlConnection(s_connect)
+                Using mysql As New MySqlConnection(builder.ConnectionString)
 
                     cmd.Connection = mysql
                     ' Opening is the whole test: the Using blocks close the connection at once,
