@@ -73,20 +73,17 @@ Public Class OcrEngine
         ' archives and unknown files return early.
         Select Case FileTypeChecker.GetFileType(lcSourceFilePath)
             Case FileType.Bitmap
-                Dim lcOCRResult As DocumentResult = fExecutor.ExecuteBitmapFile(toDocument)
-                toDocument.__Ocr_Data = lcOCRResult.Data
-                toDocument.__Confidence = lcOCRResult.Confidence
-                lcOCRResult = Nothing
+                Dim loOcrResult As DocumentResult = fExecutor.ExecuteBitmapFile(toDocument)
+                toDocument.__Ocr_Data = loOcrResult.Data
+                toDocument.__Confidence = loOcrResult.Confidence
             Case FileType.Pdf
-                Dim lcOCRResult As DocumentResult = fExecutor.ExecutePdfFile(toDocument)
-                toDocument.__Ocr_Data = lcOCRResult.Data
-                toDocument.__Confidence = lcOCRResult.Confidence
-                lcOCRResult = Nothing
+                Dim loOcrResult As DocumentResult = fExecutor.ExecutePdfFile(toDocument)
+                toDocument.__Ocr_Data = loOcrResult.Data
+                toDocument.__Confidence = loOcrResult.Confidence
             Case FileType.Office
-                Dim lcOCRResult As DocumentResult = fExecutor.ExecuteOfficeFile(toDocument)
-                toDocument.__Ocr_Data = lcOCRResult.Data
-                toDocument.__Confidence = lcOCRResult.Confidence
-                lcOCRResult = Nothing
+                Dim loOcrResult As DocumentResult = fExecutor.ExecuteOfficeFile(toDocument)
+                toDocument.__Ocr_Data = loOcrResult.Data
+                toDocument.__Confidence = loOcrResult.Confidence
             Case FileType.Archive
                 ' The archive itself is not saved or routed; only its lock and tasks are
                 ' released.
@@ -107,13 +104,13 @@ Public Class OcrEngine
         If toDocument.__Source.Split("|")(0) = Constants.SourceFileMonitor Or
            toDocument.__Source.Split("|")(0) = Constants.SourceHotFolder Then
 
-            Dim lcCategoriesList As Reflection.Reflection.Telvanor.BusinessObjects.__categories =
+            Dim loCategories As Reflection.Reflection.Telvanor.BusinessObjects.__categories =
                 ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectCategories, Nothing)
-            lcCategoriesList.__GetAll()
+            loCategories.__GetAll()
 
             ' Ищем к какой категории документ подходит (кроме НЕ настроенных)
             toDocument.__Fk_Category = 1
-            For Each category In lcCategoriesList.__Items
+            For Each category In loCategories.__Items
                 ' Category 1 is the default set above and has no condition of its own, so it
                 ' is never tested.
                 If category.__Pk_id = 1 Then
@@ -131,12 +128,12 @@ Public Class OcrEngine
         End If
 
         ' Сохраняем документ в л/б
-        Dim lcDocuments As Reflection.Reflection.Telvanor.BusinessObjects.__documents =
+        Dim loDocuments As Reflection.Reflection.Telvanor.BusinessObjects.__documents =
             ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectDocuments, Nothing)
-        lcDocuments.__Items.Add(toDocument)
+        loDocuments.__Items.Add(toDocument)
         ' The source is deleted only after this save, so a failed save leaves the file to be
         ' picked up again.
-        lcDocuments.__Save()
+        loDocuments.__Save()
 
         GlobalInstances.Logger.__Write($"{Constants.SavingToDbInfo}{lcSourceFilePath}{Constants.SavingToDbStartToDb}", MessageType.Debug)
 
@@ -153,11 +150,11 @@ Public Class OcrEngine
                                            MessageType.Critical)
         End Try
 
-        Dim lcRules As Reflection.Reflection.Telvanor.BusinessObjects.__rules =
+        Dim loRules As Reflection.Reflection.Telvanor.BusinessObjects.__rules =
             ObjectFactory.ObjectFactory.CreateObject(Constants.ObjectBusinessModel, Constants.ObjectRules, Nothing)
-        lcRules.__GetAll()
+        loRules.__GetAll()
 
-        For Each rule In lcRules.__Items
+        For Each rule In loRules.__Items
             ' Rule 1 is skipped like category 1.
             If rule.__Pk_id = 1 Then
                 Continue For
@@ -190,15 +187,15 @@ Public Class OcrEngine
                         Dim lcFullPathToFileWithoutNumber As String = Path.Combine(rule.__Output_Directory, toDocument.__Name & Constants.Point & toDocument.__Type.ToLower)
 
                         If File.Exists(lcFullPathToFileWithoutNumber) Then
-                            Dim lcAddPartPath As Int32 = 1
+                            Dim lnNumber As Int32 = 1
 
                             ' Counts up from 1 until a free name is found, e.g. with the plain
                             ' name taken the first try uses number 1, then 2.
                             While File.Exists(lcFullPathToFileWithoutNumber)
 
                                 lcFullPathToFileWithoutNumber = Path.Combine(rule.__Output_Directory,
-                                    toDocument.__Name & Constants.SpecialCharInjectedBeforeNumberOfOutFile & lcAddPartPath.ToString() & Constants.SpecialCharInjectedAfterNumberOfOutFile & toDocument.__Type.ToLower)
-                                lcAddPartPath += 1
+                                    toDocument.__Name & Constants.SpecialCharInjectedBeforeNumberOfOutFile & lnNumber.ToString() & Constants.SpecialCharInjectedAfterNumberOfOutFile & toDocument.__Type.ToLower)
+                                lnNumber += 1
 
                             End While
 
@@ -229,9 +226,9 @@ Public Class OcrEngine
 
                     GlobalInstances.Logger.__Write($"{Constants.MessageStartSessionDebug}",
                                                    MessageType.Debug)
-                    Dim lcTranslator As New Telvanor.Languages.Translator()
+                    Dim loTranslator As New Telvanor.Languages.Translator()
                     GlobalInstances.MailClient.__SendMail(rule.__Email,
-                                                          String.Concat(lcTranslator.GetCaption("KERNEL", GlobalInstances.Language),
+                                                          String.Concat(loTranslator.GetCaption("KERNEL", GlobalInstances.Language),
                                                           Constants.SubjectForEmail, rule.__Name, Constants.ForEmail),
                                                           lcFullPathToFile)
                     Directory.Delete(lcTempDir, True)
