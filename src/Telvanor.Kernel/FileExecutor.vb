@@ -35,7 +35,7 @@ Public Class FileExecutor
 	''' locked. A missing file returns False.
 	''' </summary>
 	Private Shared Function IsFileLocked(tcPath As String) As Boolean
-		Dim tlResult As Boolean = False
+		Dim llResult As Boolean = False
 
 		If File.Exists(tcPath) Then
 			Try
@@ -43,13 +43,13 @@ Public Class FileExecutor
 				End Using
 				Dim lnLength As Long = New FileInfo(tcPath).Length
 				Threading.Thread.Sleep(500)
-				tlResult = lnLength = 0 OrElse lnLength <> New FileInfo(tcPath).Length
+				llResult = lnLength = 0 OrElse lnLength <> New FileInfo(tcPath).Length
 			Catch
-				tlResult = True
+				llResult = True
 			End Try
 		End If
 
-		Return tlResult
+		Return llResult
 	End Function
 
 	''' <summary>
@@ -85,11 +85,11 @@ Public Class FileExecutor
 	''' owns and must dispose the returned bitmap.
 	''' </summary>
 	Private Function ResizeBitmap(bitmap As Bitmap, width As Integer, height As Integer) As Bitmap
-		Dim previewsBitmap As Bitmap = New Bitmap(width, height)
-		Using g As Graphics = Graphics.FromImage(previewsBitmap)
+		Dim resizedBitmap As Bitmap = New Bitmap(width, height)
+		Using g As Graphics = Graphics.FromImage(resizedBitmap)
 			g.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
 			g.DrawImage(bitmap, 0, 0, width, height)
-			Return previewsBitmap
+			Return resizedBitmap
 		End Using
 	End Function
 
@@ -216,7 +216,6 @@ Public Class FileExecutor
 				loFormat = SevenZipFormat.Lzh
 		End Select
 
-		Dim lcID As New List(Of String)
 		' Each archive unpacks into its own new temp folder, so names from different archives
 		' cannot clash.
 		Dim lcNewArchiveDirectory As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)
@@ -295,10 +294,10 @@ Public Class FileExecutor
 		Dim oDocumentResult As New DocumentResult
 		Dim lcText As String = String.Empty
 
-		Using lcontent As New MemoryStream(toDocument.__Content)
+		Using loContent As New MemoryStream(toDocument.__Content)
 			' The stored type is upper case without the dot (see AddDocumentToQueue).
 			If toDocument.__Type.ToLower = "docx" Then
-				Dim doc As XWPFDocument = New XWPFDocument(lcontent)
+				Dim doc As XWPFDocument = New XWPFDocument(loContent)
 				' Reads paragraph text first and table cells after it, with one line per
 				' paragraph or cell.
 				For Each p As XWPFParagraph In doc.Paragraphs
@@ -316,7 +315,7 @@ Public Class FileExecutor
 				lcText = OcrLanguage.LanguageResultPlain & lcText & OcrLanguage.LanguageResultEnd
 			End If
 			If toDocument.__Type.ToLower = "xlsx" Then
-				Dim book As XSSFWorkbook = New XSSFWorkbook(lcontent)
+				Dim book As XSSFWorkbook = New XSSFWorkbook(loContent)
 				For i As Integer = 0 To book.NumberOfSheets - 1
 					Dim sheet As ISheet = book.GetSheetAt(i)
 					For j As Integer = 0 To sheet.LastRowNum
@@ -421,13 +420,13 @@ Public Class FileExecutor
 		End If
 		Using bitmap As New Bitmap(toImage)
 			' Scales the image by 4 before recognition, for example 200x50 becomes 800x200.
-			Dim newSızeBitmap = ResizeBitmap(bitmap, bitmap.Width * 4, bitmap.Height * 4)
-			Using page = _engine.Process(newSızeBitmap)
+			Dim newSizeBitmap = ResizeBitmap(bitmap, bitmap.Width * 4, bitmap.Height * 4)
+			Using page = _engine.Process(newSizeBitmap)
 				Using Iterator As ResultIterator = page.GetIterator()
 					lcResult = page.GetText
 				End Using
 			End Using
-			newSızeBitmap.Dispose()
+			newSizeBitmap.Dispose()
 		End Using
 
 		' Demo and TELVANOR licences keep only the first 512 characters and add a saved-symbols
@@ -463,15 +462,15 @@ Public Class FileTypeChecker
 
 	'Решение файла
 	Public Shared Function CanProceedFile(tcFile As String) As Boolean
-		Dim tcExtension As String = Path.GetExtension(tcFile).ToLower
+		Dim lcExtension As String = Path.GetExtension(tcFile).ToLower
 
-		If ArchiveExtensions.Contains(tcExtension) Then
+		If ArchiveExtensions.Contains(lcExtension) Then
 			Return True
-		ElseIf BitmapExtensions.Contains(tcExtension) Then
+		ElseIf BitmapExtensions.Contains(lcExtension) Then
 			Return True
-		ElseIf PdfExtensions.Contains(tcExtension) Then
+		ElseIf PdfExtensions.Contains(lcExtension) Then
 			Return True
-		ElseIf OfficeExtensions.Contains(tcExtension) Then
+		ElseIf OfficeExtensions.Contains(lcExtension) Then
 			Return True
 		Else
 			GlobalInstances.Logger.__Write(MainCaptions.FormatIsNotSupported2 & tcFile, MessageType.Debug)
@@ -481,18 +480,18 @@ Public Class FileTypeChecker
 
 	'Определение типа файла
 	Public Shared Function GetFileType(tcFile As String) As FileType
-		Dim tcExtension As String = Path.GetExtension(tcFile).ToLower
+		Dim lcExtension As String = Path.GetExtension(tcFile).ToLower
 
-		If ArchiveExtensions.Contains(tcExtension) Then
+		If ArchiveExtensions.Contains(lcExtension) Then
 			GlobalInstances.Logger.__Write(MainCaptions.FileRecognizedAsArchive, MessageType.Debug)
 			Return FileType.Archive
-		ElseIf BitmapExtensions.Contains(tcExtension) Then
+		ElseIf BitmapExtensions.Contains(lcExtension) Then
 			GlobalInstances.Logger.__Write(MainCaptions.FileRecognizedAsBitmap, MessageType.Debug)
 			Return FileType.Bitmap
-		ElseIf PdfExtensions.Contains(tcExtension) Then
+		ElseIf PdfExtensions.Contains(lcExtension) Then
 			GlobalInstances.Logger.__Write(MainCaptions.FileRecognizedAsPDF, MessageType.Debug)
 			Return FileType.Pdf
-		ElseIf OfficeExtensions.Contains(tcExtension) Then
+		ElseIf OfficeExtensions.Contains(lcExtension) Then
 			GlobalInstances.Logger.__Write(MainCaptions.FileRecognizedAsOffice, MessageType.Debug)
 			Return FileType.Office
 		Else
@@ -505,8 +504,8 @@ Public Class FileTypeChecker
 	''' Matches against the FileFormats values exactly, without changing case. Anything else
 	''' returns Nothing.
 	''' </summary>
-	Public Shared Function GetImageFormat(tcExtension As String) As Imaging.ImageFormat
-		Select Case tcExtension
+	Public Shared Function GetImageFormat(lcExtension As String) As Imaging.ImageFormat
+		Select Case lcExtension
 			Case FileFormats.Bmp
 				Return Imaging.ImageFormat.Bmp
 			Case FileFormats.Jpg, FileFormats.Jpeg
