@@ -23,7 +23,7 @@ Partial Public Class Configurator
     Public Language As Telvanor.Languages.Languages
     Public LibreOffice As String
     Public OutputDirectory As String
-    Public Palette As k.PaletteModeManager = CType(23, k.PaletteModeManager)
+    Public Palette As k.PaletteModeManager = k.PaletteModeManager.Microsoft365Blue
     Public PaletteCustomName As String = String.Empty
     Public Port As String
     Public SmtpPort As String
@@ -177,7 +177,7 @@ Partial Public Class Configurator
             If data.Sections(a.t.cy).GetKeyData(a.t.ea) Is Nothing Then
                 ' With no palette key, the palette falls back to the same default as the field
                 ' initialiser. The custom name is read only when a palette key exists.
-                Palette = CType(23, k.PaletteModeManager)
+                Palette = k.PaletteModeManager.Microsoft365Blue
             Else
                 Palette = [Enum].Parse(GetType(k.PaletteModeManager), data.Sections(a.t.cy).GetKeyData(a.t.ea).Value)
                 If data.Sections(a.t.cy).GetKeyData(a.t.eb) IsNot Nothing Then
