@@ -364,7 +364,7 @@ Partial Public Class Configurator
         }
         data.Sections(a.t.cy).SetKeyData(k)
         k = New KeyData(a.t.eb) With {
-            .Value = PaletteCustomName.ToString
+            .Value = PaletteCustomName
         }
         data.Sections(a.t.cy).SetKeyData(k)
         If Not String.IsNullOrEmpty(ConnectionString) Then
