@@ -51,32 +51,32 @@ Public Module GlobalInstances
             Return
         End If
 
-        Dim toTasks As __tasks = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_BUSINESS_OBJECTS, CLASSES_BUSINESS_OBJECTS.CLASS_TASKS, Nothing)
+        Dim loTasks As __tasks = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_BUSINESS_OBJECTS, CLASSES_BUSINESS_OBJECTS.CLASS_TASKS, Nothing)
 
-        toTasks.__GetAll()
+        loTasks.__GetAll()
 
-        If toTasks.__Items.Count = 0 Then Return
+        If loTasks.__Items.Count = 0 Then Return
         ' A task's document is added only if it is not already in Queue and Queue holds fewer than
         ' 3 documents. Once 3 are queued, the remaining tasks wait for a later tick.
-        For lnCountTasks As Integer = 0 To toTasks.__Items.Count - 1
-            Dim llAux As Boolean = False
+        For lnCountTasks As Integer = 0 To loTasks.__Items.Count - 1
+            Dim llQueued As Boolean = False
             For Each loDocument As __document In Queue
-                If loDocument.__Pk_id = toTasks.__Items(lnCountTasks).__Fk_Document Then
-                    llAux = True
+                If loDocument.__Pk_id = loTasks.__Items(lnCountTasks).__Fk_Document Then
+                    llQueued = True
                     Exit For
                 End If
             Next
 
-            If llAux = False And Queue.Count < 3 Then
-                Dim toDocument As __documents = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_BUSINESS_OBJECTS, CLASSES_BUSINESS_OBJECTS.CLASS_DOCUMENTS, Nothing)
+            If llQueued = False And Queue.Count < 3 Then
+                Dim loDocuments As __documents = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_BUSINESS_OBJECTS, CLASSES_BUSINESS_OBJECTS.CLASS_DOCUMENTS, Nothing)
 
-                toDocument.__GetById(toTasks.__Items(lnCountTasks).__Fk_Document)
+                loDocuments.__GetById(loTasks.__Items(lnCountTasks).__Fk_Document)
 
-                If toDocument.__Items.Count > 0 Then
-                    Queue.Add(toDocument.__Items(0))
+                If loDocuments.__Items.Count > 0 Then
+                    Queue.Add(loDocuments.__Items(0))
                 Else
                     ' A task whose document no longer exists is deleted instead of queued.
-                    toTasks.__DeleteById(toTasks.__Items(lnCountTasks).__Pk_id)
+                    loTasks.__DeleteById(loTasks.__Items(lnCountTasks).__Pk_id)
                 End If
             End If
         Next
