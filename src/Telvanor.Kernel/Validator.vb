@@ -97,10 +97,10 @@ Public Class Validator
 
         For lnNumber = 1 To lnMax
 
-            Dim llAType As Boolean = False
+            Dim llHasCondition As Boolean = False
             For Each loSim In loSimples
                 If loSim.Number = lnNumber Then
-                    llAType = True
+                    llHasCondition = True
                     If loSim.Truth Then
                         lcPattern &= "1 AND "
                     Else
@@ -109,7 +109,7 @@ Public Class Validator
                 End If
             Next
 
-            If Not llAType Then
+            If Not llHasCondition Then
                 If lcPattern = "(" Then
                     ' No element before the first operator, or no elements at all, makes the
                     ' condition false.
@@ -120,10 +120,10 @@ Public Class Validator
                 End If
             End If
 
-            Dim llLType As Boolean = False
+            Dim llHasOperator As Boolean = False
             For Each loLog In loLogicals
                 If loLog.Number = lnNumber Then
-                    llLType = True
+                    llHasOperator = True
                     Select Case loLog.Operand
                         Case LogicalOperands.And
                             lcPattern &= "AND "
@@ -133,7 +133,7 @@ Public Class Validator
                 End If
             Next
 
-            If llLType Then
+            If llHasOperator Then
                 lcPattern &= "("
             End If
         Next
