@@ -12,7 +12,7 @@ Imports Telvanor.Types
 ''' first open form.
 ''' </summary>
 Public Class NotificationBox
-    Private Shared opennedForms As New List(Of Form)
+    Private Shared openedForms As New List(Of Form)
 
     ''' <summary>
     ''' Removes at most one disposed or hidden form per call and returns True if it did. Changing
@@ -36,14 +36,14 @@ Public Class NotificationBox
 
     Public Shared Sub HideAllImmediately()
         ' The loop below then disposes and drops every form that is disposed or not visible.
-        For Each loFormToRemove In opennedForms
+        For Each loFormToRemove In openedForms
             If Not loFormToRemove.IsDisposed Then
                 CType(loFormToRemove, __notificationform).__HideImmediately()
             End If
         Next
 
         Do
-        Loop While RemoveClosedNotificationBox(opennedForms)
+        Loop While RemoveClosedNotificationBox(openedForms)
     End Sub
 
     Public Shared Sub Show(tcMessage As String, toMessageboxStyle As MessageboxStyle, tcTitle As String, Optional tnExtraHeight As Integer = 0)
@@ -65,21 +65,21 @@ Public Class NotificationBox
                                                 ' For example, a working area of 1920 x 1040 and a
                                                 ' notification of 300 x 100 give Left 1620 and Top
                                                 ' 940.
-                                                Dim tRectanglePosition As Rectangle = Screen.FromPoint(Application.OpenForms(0).Location).WorkingArea
-                                                lnWidth = tRectanglePosition.Right
-                                                lnHeight = tRectanglePosition.Bottom
+                                                Dim loWorkingArea As Rectangle = Screen.FromPoint(Application.OpenForms(0).Location).WorkingArea
+                                                lnWidth = loWorkingArea.Right
+                                                lnHeight = loWorkingArea.Bottom
 
                                                 .Left = lnWidth - .Width
                                                 .Top = lnHeight - .Height
 
                                                 'Remove closed notification to calculate the right position of the new notification
-                                                Do While RemoveClosedNotificationBox(opennedForms)
+                                                Do While RemoveClosedNotificationBox(openedForms)
                                                     'Repeat until don´t remove any more
                                                 Loop
 
                                                 Dim lnTotalMultipleNotificationHeight As Integer = 0
-                                                If opennedForms.Count > 0 Then
-                                                    For Each loFormToRemove In opennedForms
+                                                If openedForms.Count > 0 Then
+                                                    For Each loFormToRemove In openedForms
                                                         If Not loFormToRemove.IsDisposed Then
                                                             lnTotalMultipleNotificationHeight += loFormToRemove.Height
                                                         End If
@@ -88,7 +88,7 @@ Public Class NotificationBox
 
                                                 If lnTotalMultipleNotificationHeight > 0 Then
                                                     Dim llRepeatedNotification As Boolean = False
-                                                    For Each loFormToRemove In opennedForms
+                                                    For Each loFormToRemove In openedForms
                                                         If Not loFormToRemove.IsDisposed Then
                                                             If loFormToRemove.Location = .Location Then
                                                                 llRepeatedNotification = True
@@ -109,7 +109,7 @@ Public Class NotificationBox
 
                                                 ' It is registered before Show so the next call
                                                 ' counts its height.
-                                                opennedForms.Add(loNotification)
+                                                openedForms.Add(loNotification)
                                                 .Show()
                                             End With
                                         End Sub)
