@@ -55,7 +55,7 @@ Public Class DocumentsTests
         For Each loForm In Application.OpenForms.Cast(Of Form).Where(Function(f) Not f.InvokeRequired).ToList()
             loForm.Dispose()
         Next
-        GetType(Progress).GetField("sgForm", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        GetType(Progress).GetField("progressForm", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
     End Sub
 
     Private Shared Function AddDocument(tcName As String, tnCategory As Integer, Optional tcGroup As String = "", Optional tcType As String = "TXT", Optional tcAccess As String = "", Optional tcSource As String = "") As Integer

@@ -8,17 +8,17 @@ Imports Telvanor.ObjectFactory
 ''' </summary>
 Public Class Progress
     'Fields
-    Private Shared sgForm As __progressform
-    Private Shared fakeform As New PictureBox
+    Private Shared progressForm As __progressform
+    Private Shared snapshotBox As New PictureBox
 
 
     Public Shared Sub Hide()
         ' Runs on the thread of OpenForms(0). It throws if no form is open or that form has no
         ' handle yet.
         Application.OpenForms(0).Invoke(Sub()
-                                            If (sgForm) IsNot Nothing Then
-                                                CType(sgForm, Form).Hide()
-                                                Application.OpenForms(0).Controls.Remove(fakeform)
+                                            If (progressForm) IsNot Nothing Then
+                                                CType(progressForm, Form).Hide()
+                                                Application.OpenForms(0).Controls.Remove(snapshotBox)
                                             End If
                                         End Sub)
     End Sub
@@ -31,16 +31,16 @@ Public Class Progress
                                             tcMessage = loTranslator.GetCaption(tcMessage, GlobalInstances.Language)
 
                                             ' The form is created once and reused by later calls.
-                                            If (sgForm Is Nothing) Then
-                                                sgForm = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_FORMS, CLASSES_FORMS.CLASS_PROGRESS_FORM, Nothing)
+                                            If (progressForm Is Nothing) Then
+                                                progressForm = ObjectFactory.ObjectFactory.CreateObject(TELVANOR_ASSEMBLY.ASSEMBLY_FORMS, CLASSES_FORMS.CLASS_PROGRESS_FORM, Nothing)
                                             End If
 
                                             If tlCenterScreen Then
-                                                CType(sgForm, Form).StartPosition = FormStartPosition.CenterScreen
+                                                CType(progressForm, Form).StartPosition = FormStartPosition.CenterScreen
                                             Else
-                                                CType(sgForm, Form).StartPosition = FormStartPosition.CenterParent
+                                                CType(progressForm, Form).StartPosition = FormStartPosition.CenterParent
                                             End If
-                                            sgForm.__Init(tcMessage)
+                                            progressForm.__Init(tcMessage)
 
                                             Dim form = Application.OpenForms(0)
                                             ' The snapshot covers the whole window, including the
@@ -58,21 +58,19 @@ Public Class Progress
                                                 ' The picture is laid over the live controls so the
                                                 ' parent looks frozen behind the progress form. Hide
                                                 ' removes it again.
-                                                fakeform.Image?.Dispose()
-                                                fakeform.Image = formBmp
-                                                fakeform.Size = form.Size
-                                                fakeform.Location = New Point(0, 0)
-                                                fakeform.SizeMode = PictureBoxSizeMode.AutoSize
+                                                snapshotBox.Image?.Dispose()
+                                                snapshotBox.Image = formBmp
+                                                snapshotBox.Size = form.Size
+                                                snapshotBox.Location = New Point(0, 0)
+                                                snapshotBox.SizeMode = PictureBoxSizeMode.AutoSize
 
-                                                form.Controls.Add(fakeform)
-                                                fakeform.BringToFront()
+                                                form.Controls.Add(snapshotBox)
+                                                snapshotBox.BringToFront()
                                             End Using
-
-                                            form = Nothing
 
                                             ' Owning the progress form by the first open form
                                             ' keeps it above that form.
-                                            CType(sgForm, Form).Show(Application.OpenForms(0))
+                                            CType(progressForm, Form).Show(Application.OpenForms(0))
                                         End Sub)
     End Sub
 
