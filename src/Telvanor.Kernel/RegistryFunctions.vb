@@ -53,12 +53,12 @@ Public Class RegistryFunctions
             If lnIndex > 0 Then
                 lcParamName = lcParamName.Substring(0, lnIndex)
                 tcAppName = lcParamName
-                ' Character 34 is a double quote, so a file path with spaces stays one argument.
-                lcParamName += " " & System.Convert.ToChar(34) & tcParamFileName & System.Convert.ToChar(34)
+                ' The file path is quoted, so a path with spaces stays one argument.
+                lcParamName += " " & ControlChars.Quote & tcParamFileName & ControlChars.Quote
                 tcShellAppName = lcParamName
             Else
                 tcAppName = lcParamName
-                tcShellAppName = lcParamName & " " & System.Convert.ToChar(34) & tcParamFileName & System.Convert.ToChar(34)
+                tcShellAppName = lcParamName & " " & ControlChars.Quote & tcParamFileName & ControlChars.Quote
             End If
 
             Return True
