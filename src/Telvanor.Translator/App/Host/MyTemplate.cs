@@ -246,26 +246,26 @@ namespace App.Host {
     HideModuleName(),
     StandardModule()
     ]
-    internal sealed class Resources2 {
+    internal sealed class Resources {
         
-        private static global::System.Resources.ResourceManager ResourceMan;
+        private static global::System.Resources.ResourceManager resourceMan;
         
-        private static global::System.Globalization.CultureInfo Resourceculture;
+        private static global::System.Globalization.CultureInfo resourceCulture;
         /// <summary>
         ///   Returns the cached ResourceManager instance used by this class.
         /// </summary>
         [EditorBrowsable(EditorBrowsableState.Advanced)]
-        internal static global::System.Resources.ResourceManager ResourceManagerProvider {
+        internal static global::System.Resources.ResourceManager ResourceManager {
             get {
                 // Built lazily with no lock: two threads may each create a manager, and the last
                 // assignment is the one kept.
-                if (object.ReferenceEquals(ResourceMan, null)) {
+                if (object.ReferenceEquals(resourceMan, null)) {
                     // The base name must match the embedded resource name, or every lookup through
                     // this manager finds nothing.
-                    global::System.Resources.ResourceManager temp = new global::System.Resources.ResourceManager("Telvanor.Translator.Resources", typeof(Resources2).Assembly);
-                    ResourceMan = temp;
+                    global::System.Resources.ResourceManager temp = new global::System.Resources.ResourceManager("Telvanor.Translator.Resources", typeof(Resources).Assembly);
+                    resourceMan = temp;
                 }
-                return ResourceMan;
+                return resourceMan;
             }
         }
         
@@ -277,10 +277,10 @@ namespace App.Host {
         internal static global::System.Globalization.CultureInfo Culture {
             // Null means lookups use the current thread's CurrentUICulture.
             get {
-                return Resourceculture;
+                return resourceCulture;
             }
             set {
-                Resourceculture = value;
+                resourceCulture = value;
             }
         }
     }
