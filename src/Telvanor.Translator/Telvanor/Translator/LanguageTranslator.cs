@@ -23,7 +23,6 @@ namespace Telvanor.Translator {
         /// <param name="tcEmail">Correo electrónico opcional enviado con la consulta</param>
         /// <returns>Texto traducido, cadena vacía o mensaje de error</returns>
         public static string Translate(string tcText, Telvanor.Types.TranslatorLanguages toSourceLanguage, Telvanor.Types.TranslatorLanguages toTargetLanguage, string tcEmail = "") {
-            string funcReturn = default;
             string lcTranslation = string.Empty;
             // A text ending in '.' yields an empty last piece, which is still sent as a request of
             // its own.
@@ -53,8 +52,7 @@ namespace Telvanor.Translator {
                             lcTranslation += NewLateBinding.LateGet(((Dictionary<string, object>)loTranslation[LocalizedText.GetTextSegment4()])[LocalizedText.GetTextSegment5()], null, LocalizedText.GetTextSegment6(), new object[] { }, null, null, null).ToString().Replace(LocalizedText.GetTextSegment7(), LocalizedText.GetTextSegment8()) + LocalizedText.GetTextSegment9();
                         }
                         else {
-                            funcReturn = string.Empty;
-                            return funcReturn;
+                            return string.Empty;
                         }
                     }
                 }
@@ -63,12 +61,10 @@ namespace Telvanor.Translator {
                 // The project error is set and then cleared, so Err sees nothing once this
                 // returns. The caller gets only the message, not the exception.
                 ProjectData.SetProjectError(ex);
-                funcReturn = ex.Message;
                 ProjectData.ClearProjectError();
-                return funcReturn;
+                return ex.Message;
             }
-            funcReturn = lcTranslation;
-            return funcReturn;
+            return lcTranslation;
         }
     }
 }
