@@ -26,9 +26,9 @@ Public Class ScreenRegionSelector
     ''' </summary>
     Private rect_current_end As Point = New Point(0, 0)
     Private area_screenshot_is_running As Boolean = False
-    Private scObj As New MagnifierForm
+    Private magnifier As New MagnifierForm
     Private gui_mode As Boolean = False
-    Private myText As String = String.Empty
+    Private recognized_text As String = String.Empty
     ''' <summary>
     ''' Selection in screen coordinates with Left &lt;= Right and Top &lt;= Bottom. Zero width
     ''' or height on mouse-up means cancel.
@@ -104,9 +104,9 @@ Public Class ScreenRegionSelector
 
             If Me.CurrentScreen IsNot Nothing Then
                 If Me.CurrentScreen.Bounds.Contains(e.Location) = True Then
-                    Me.scObj.UpdateMagnifier(Me.CurrentScreen, e.Location, Me.screenBlackForm_bmp)
+                    Me.magnifier.UpdateMagnifier(Me.CurrentScreen, e.Location, Me.screenBlackForm_bmp)
                 Else
-                    Me.scObj.Hide()
+                    Me.magnifier.Hide()
                 End If
 
             End If
@@ -119,9 +119,7 @@ Public Class ScreenRegionSelector
             ' Screens are switched only before a drag is anchored, so a selection never spans
             ' two screens; a drag anchored before the first move picks its screen here too.
             If Me.rect_current_start.X = 0 And Me.rect_current_start.Y = 0 OrElse Me.CurrentScreen Is Nothing Then
-                Dim allScreens As Screen() = Screen.AllScreens
-
-                For Each s As Screen In allScreens
+                For Each s As Screen In Screen.AllScreens
                     If s.Bounds.Contains(e.Location) Then
                         If Me.CurrentScreen Is s = False Then
                             Me.CurrentScreen = s
@@ -140,13 +138,13 @@ Public Class ScreenRegionSelector
                             ' copy so it is not in the snapshot.
                             Me.screenBlackForm_bmp?.Dispose()
                             Me.screenBlackForm_bmp = New Bitmap(screenBlackForm.Width, screenBlackForm.Height)
-                            Me.scObj.Hide()
+                            Me.magnifier.Hide()
                             Using graphics = System.Drawing.Graphics.FromImage(screenBlackForm_bmp)
                                 ' The source is the screen's origin in virtual-screen
                                 ' coordinates, and the destination is the bitmap's (0,0).
                                 graphics.CopyFromScreen(New Point(Me.CurrentScreen.Bounds.X, Me.CurrentScreen.Bounds.Y), New Point(0, 0), New Size(Me.CurrentScreen.Bounds.Width, Me.CurrentScreen.Bounds.Height))
                             End Using
-                            Me.scObj.Show()
+                            Me.magnifier.Show()
                             Me.screenBlackForm.BackgroundImage = screenBlackForm_bmp
                             Me.screenBlackForm.Invalidate()
 
@@ -217,7 +215,7 @@ Public Class ScreenRegionSelector
     Private Sub HOOK_MOUSEUP(sender As Object, e As Telvanor.Hid.EventArgs.MouseHookEventArgs) Handles _MouseHook.MouseUp
 
         If Me.area_screenshot.Right = Me.area_screenshot.Left Or Me.area_screenshot.Bottom = Me.area_screenshot.Top Then
-            Me.scObj.Hide()
+            Me.magnifier.Hide()
 
             Me.screenBlackForm.Hide()
 
@@ -228,7 +226,7 @@ Public Class ScreenRegionSelector
             Dim o As New CaptureResult
             Me.bmp_image = o.Image
             Me.translated_text = o.TranslatedText
-            Me.myText = o.RecognizedText
+            Me.recognized_text = o.RecognizedText
             RaiseEvent Cancelled()
         Else
             With Me.area_screenshot
@@ -240,7 +238,7 @@ Public Class ScreenRegionSelector
 
                 ' Both forms are hidden before the copy so neither appears in the captured
                 ' image.
-                Me.scObj.Hide()
+                Me.magnifier.Hide()
                 Me.screenBlackForm.Hide()
 
                 Dim g As Graphics = Graphics.FromImage(capturebmp)
@@ -255,11 +253,11 @@ Public Class ScreenRegionSelector
 
                     ' Provider, ApiKey and both languages are read here, so they must be set
                     ' before the mouse is released.
-                    Dim SCRObject As CaptureResult = CaptureOutput.ProcessCapture(capturebmp, Me.Provider, Me.ApiKey, Me.gui_mode, Me.SourceLanguage, Me.TargetLanguage)
+                    Dim captureResult As CaptureResult = CaptureOutput.ProcessCapture(capturebmp, Me.Provider, Me.ApiKey, Me.gui_mode, Me.SourceLanguage, Me.TargetLanguage)
 
-                    Me.bmp_image = SCRObject.Image
-                    Me.translated_text = SCRObject.TranslatedText
-                    Me.myText = SCRObject.RecognizedText
+                    Me.bmp_image = captureResult.Image
+                    Me.translated_text = captureResult.TranslatedText
+                    Me.recognized_text = captureResult.RecognizedText
 
                     .Left = 0
                     .Top = 0
@@ -283,25 +281,25 @@ Public Class ScreenRegionSelector
     ''' <summary>
     ''' Ctrl state is tracked so HandleMouseDown can let Ctrl+left-clicks through.
     ''' </summary>
-    Private Sub Hook_READERKeyboardDown(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.KeyboardHookEventArgs) Handles _KeyboardHook.KeyDown
+    Private Sub Hook_KeyboardDown(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.KeyboardHookEventArgs) Handles _KeyboardHook.KeyDown
         If e.KeyCode = Keys.LControlKey Or e.KeyCode = Keys.RControlKey Then
             Me.ctrlIsPressed = True
         End If
     End Sub
 
-    Private Sub Hook_READERKeyboardUp(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.KeyboardHookEventArgs) Handles _KeyboardHook.KeyUp
+    Private Sub Hook_KeyboardUp(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.KeyboardHookEventArgs) Handles _KeyboardHook.KeyUp
 
         ' Escape cancels on key release, with the same cleanup as an empty selection, whether
         ' or not Ctrl is held.
         If e.KeyCode = Keys.Escape Then
-            Me.scObj.Hide()
+            Me.magnifier.Hide()
             Me.screenBlackForm.Hide()
             Me._KeyboardHook.Dispose()
             Me._MouseHook.Dispose()
             Dim o As New CaptureResult
             Me.bmp_image = o.Image
             Me.translated_text = o.TranslatedText
-            Me.myText = o.RecognizedText
+            Me.recognized_text = o.RecognizedText
             RaiseEvent Cancelled()
 
         End If
@@ -334,7 +332,7 @@ Public Class ScreenRegionSelector
     ''' </summary>
     Public ReadOnly Property RecognizedText As String
         Get
-            Return Me.myText
+            Return Me.recognized_text
         End Get
     End Property
 
