@@ -10,15 +10,15 @@ Public Class WindowSelector
     Private WithEvents _KeyboardHook As Telvanor.Hid.Hooks.KeyboardHook = Nothing
     Private WithEvents _MouseHook As Telvanor.Hid.Hooks.MouseHook = Nothing
 
-    Dim rc As New CaptureOverlayForm
+    Dim outline As New CaptureOverlayForm
     Private ctrlIsPressed As Boolean = False
-    Dim CursorCRS As Boolean = False
+    Dim trackingCursor As Boolean = False
     ''' <summary>
     ''' Passed to ProcessCapture as its gui-mode argument.
     ''' </summary>
     Private area_is_fixed As Boolean = False
     Private currentFormLocation As Point = New Point(0, 0)
-    Private myText As String = String.Empty
+    Private recognized_text As String = String.Empty
     ''' <summary>
     ''' Receives a native RECT from DwmGetWindowAttribute and GetWindowRect, so Margins must
     ''' keep the RECT field order Left, Top, Right, Bottom.
@@ -39,7 +39,7 @@ Public Class WindowSelector
         Me.area_is_fixed = _guimode
         Me.currentFormLocation = New Point(0, 0)
         ' Turns on window tracking in Hook_MouseMove.
-        Me.CursorCRS = True
+        Me.trackingCursor = True
 
         Me._KeyboardHook = New Telvanor.Hid.Hooks.KeyboardHook
         Me._MouseHook = New Telvanor.Hid.Hooks.MouseHook
@@ -54,13 +54,13 @@ Public Class WindowSelector
 
     Private Sub Hook_KeyboardUp(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.KeyboardHookEventArgs) Handles _KeyboardHook.KeyUp
         If e.KeyCode = Keys.Escape Then
-            Me.rc.Hide()
+            Me.outline.Hide()
             Me._KeyboardHook.Dispose()
             Me._MouseHook.Dispose()
             Dim o As New CaptureResult
             Me.bmp_image = o.Image
             Me.translated_text = o.TranslatedText
-            Me.myText = o.RecognizedText
+            Me.recognized_text = o.RecognizedText
             RaiseEvent Cancelled()
         End If
         If e.KeyCode = Keys.LControlKey Or e.KeyCode = Keys.RControlKey Then
@@ -72,13 +72,13 @@ Public Class WindowSelector
 
     Private Sub Hook_MouseMove(ByVal sender As Object, ByVal e As Telvanor.Hid.EventArgs.MouseHookEventArgs) Handles _MouseHook.MouseMove
         Dim hWndCursor As IntPtr
-        If Me.CursorCRS = True Then
+        If Me.trackingCursor = True Then
             If (Me.currentFormLocation.X = System.Windows.Forms.Cursor.Position.X) = False Or (Me.currentFormLocation.Y = System.Windows.Forms.Cursor.Position.Y) = False Then
                 hWndCursor = NativeWindowMethods.WindowFromPoint(System.Windows.Forms.Cursor.Position)
             End If
             ' The outline form is skipped, or it would report itself as the window under the
             ' cursor.
-            If Not hWndCursor = Me.rc.Handle AndAlso hWndCursor <> IntPtr.Zero Then
+            If Not hWndCursor = Me.outline.Handle AndAlso hWndCursor <> IntPtr.Zero Then
                 ' Extended frame bounds leave out the invisible resize borders that
                 ' GetWindowRect includes. GetWindowRect is the fallback when the DWM call
                 ' returns non-zero.
@@ -91,7 +91,7 @@ Public Class WindowSelector
                 With Me.AreaRect
                     ' The outline sits 2 pixels outside the window on every side. Example:
                     ' Left 100 and Right 500 give X 98 and width 404.
-                    Me.rc.SetCoordinates(New Point(.Left - 2, .Top - 2), New Size(.Right - .Left + 4, .Bottom - .Top + 4))
+                    Me.outline.SetCoordinates(New Point(.Left - 2, .Top - 2), New Size(.Right - .Left + 4, .Bottom - .Top + 4))
                 End With
                 If System.Diagnostics.Debugger.IsAttached = True Then Console.WriteLine(Me.AreaRect.Left.ToString & " - " & Me.AreaRect.Top.ToString & " - " & Me.AreaRect.Right.ToString & " - " & Me.AreaRect.Bottom.ToString)
 
@@ -111,7 +111,7 @@ Public Class WindowSelector
                 Me.Hook_MouseMove(sender, e)
                 If Me.AreaRect.Right <= Me.AreaRect.Left Or Me.AreaRect.Bottom <= Me.AreaRect.Top Then Exit Sub
                 e.Block = True
-                Me.rc.Hide()
+                Me.outline.Hide()
 
                 With Me.AreaRect
                     ' Uses the rectangle from the last mouse move. RECT Right and Bottom are
@@ -126,11 +126,11 @@ Public Class WindowSelector
                         Me._MouseHook.Dispose()
 
                         ' Provider, ApiKey and both languages are read at click time.
-                        Dim SCRObject As CaptureResult = CaptureOutput.ProcessCapture(bmp, Me.Provider, Me.ApiKey, Me.area_is_fixed, Me.SourceLanguage, Me.TargetLanguage)
+                        Dim captureResult As CaptureResult = CaptureOutput.ProcessCapture(bmp, Me.Provider, Me.ApiKey, Me.area_is_fixed, Me.SourceLanguage, Me.TargetLanguage)
 
-                        Me.bmp_image = SCRObject.Image
-                        Me.translated_text = SCRObject.TranslatedText
-                        Me.myText = SCRObject.RecognizedText
+                        Me.bmp_image = captureResult.Image
+                        Me.translated_text = captureResult.TranslatedText
+                        Me.recognized_text = captureResult.RecognizedText
 
                         RaiseEvent Captured()
                     End Using
@@ -150,7 +150,7 @@ Public Class WindowSelector
 
     Public ReadOnly Property RecognizedText As String
         Get
-            Return Me.myText
+            Return Me.recognized_text
         End Get
     End Property
 
