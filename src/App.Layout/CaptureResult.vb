@@ -8,10 +8,10 @@ Public Class CaptureResult
     Public RecognizedText As String = String.Empty
     Public Image As Image = Nothing
     Public TranslatedText As String = String.Empty
-    Public Sub New(_img As Image, _translatedText As String, _text As String)
-        Me.Image = _img
-        Me.TranslatedText = _translatedText
-        Me.RecognizedText = _text
+    Public Sub New(toImage As Image, tcTranslatedText As String, tcText As String)
+        Me.Image = toImage
+        Me.TranslatedText = tcTranslatedText
+        Me.RecognizedText = tcText
     End Sub
 
     Public Sub New()
