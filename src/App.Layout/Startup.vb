@@ -61,10 +61,9 @@ Friend Module Startup
             splash.Refresh()
 
             'DEBUG: Unhandled error abfangen
-            Dim domain As AppDomain = AppDomain.CurrentDomain
             ' The handler is added only without a debugger, so a debugger still breaks on
             ' unhandled errors.
-            If Not Debugger.IsAttached Then AddHandler domain.UnhandledException, AddressOf UnhandledException
+            If Not Debugger.IsAttached Then AddHandler AppDomain.CurrentDomain.UnhandledException, AddressOf UnhandledException
 
             'Check, ob die Anwendung schon offen ist.
             If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Count > 1 Then
