@@ -308,10 +308,10 @@ Public Class MainForm
         ShowCapture(Me._Window)
     End Sub
 
-    Private Sub ShowCapture(loSelector As Object)
-        Me.picCapture.Image = loSelector.Image
-        Me.txtRecognized.Text = loSelector.RecognizedText
-        Me.txtTranslated.Text = loSelector.TranslatedText
+    Private Sub ShowCapture(toSelector As Object)
+        Me.picCapture.Image = toSelector.Image
+        Me.txtRecognized.Text = toSelector.RecognizedText
+        Me.txtTranslated.Text = toSelector.TranslatedText
     End Sub
 
 #End Region
