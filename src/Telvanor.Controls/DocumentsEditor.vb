@@ -44,19 +44,19 @@ Public Class DocumentsEditor
 #End Region
 
 #Region "Public Functions"
-    Public Sub Init(ByVal lnID As Integer)
-        _CategoryId = lnID
+    Public Sub Init(ByVal tnId As Integer)
+        _CategoryId = tnId
 
         SetEnabledState()
 
-        If (lnID = 0) Then
+        If (tnId = 0) Then
             Me.lblCategoryName.Text = New Translator().GetCaption(Captions.NoCategorySelected, GlobalInstances.Language)
             _FirstTime = False
             ' With no category, documents are loaded for category id 0. An unknown id loads
             ' nothing and keeps the previous grid contents.
             InitDocuments(Captions.Empty, -1, #1/1/1800#, #1/1/1800#, #1/1/1800#, #1/1/1800#, Captions.Empty, 0, 0)
         Else
-            _Category.GetById(lnID)
+            _Category.GetById(tnId)
 
             If (_Category.Count > 0) Then
                 Me.lblCategoryName.Text = _Category.Items(0).__Name
