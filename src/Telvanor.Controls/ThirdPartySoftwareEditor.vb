@@ -95,13 +95,13 @@ Public Class ThirdPartySoftwareEditor
         End If
     End Sub
     ''' <summary>
-    ''' Stops at the first failing check. When tlIsSilen is True, it returns False without showing
+    ''' Stops at the first failing check. When tlIsSilent is True, it returns False without showing
     ''' any message.
     ''' </summary>
-    Public Function IsValid(Optional tlIsSilen As Boolean = False) As Boolean
+    Public Function IsValid(Optional tlIsSilent As Boolean = False) As Boolean
 
         If String.IsNullOrEmpty(txtLibreOffice.Text) Then
-            If Not tlIsSilen Then
+            If Not tlIsSilent Then
                 MsgBox.Show("É necessario inserire un valore in libreOffice", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
 
             End If
@@ -109,7 +109,7 @@ Public Class ThirdPartySoftwareEditor
 
         End If
         If String.IsNullOrEmpty(txtImageMagick.Text) Then
-            If Not tlIsSilen Then
+            If Not tlIsSilent Then
                 MsgBox.Show("É necessario inserire un valore in ImageMagick", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
             End If
             Return False
@@ -117,14 +117,14 @@ Public Class ThirdPartySoftwareEditor
 
         ' Either way of building the path is accepted if the file exists.
         If Not IO.File.Exists(IO.Path.Combine(txtLibreOffice.Text, "program\python.exe")) And Not IO.File.Exists(txtLibreOffice.Text & "\program\python.exe") Then
-            If Not tlIsSilen Then
+            If Not tlIsSilent Then
                 MsgBox.Show("É necessario inserire un valore in libreOffice", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
 
             End If
             Return False
         End If
         If Not IO.File.Exists(IO.Path.Combine(txtImageMagick.Text, "convert.exe")) And Not IO.File.Exists(txtImageMagick.Text & "\convert.exe") Then
-            If Not tlIsSilen Then
+            If Not tlIsSilent Then
                 MsgBox.Show("É necessario inserire un valore in ImageMagick", Types.MessageboxStyle.Warning, Types.MessageboxButtonsStyle.OK, "")
             End If
             Return False

@@ -73,20 +73,20 @@ Public Class WebSettingsEditor
     End Sub
 
     ''' <summary>
-    ''' With tlIsSilen True no message box appears. Only the empty checks show a message; a bad
+    ''' With tlIsSilent True no message box appears. Only the empty checks show a message; a bad
     ''' address or non-numeric port returns False without one.
     ''' </summary>
-    Public Function IsValid(Optional tlIsSilen As Boolean = False) As Boolean
+    Public Function IsValid(Optional tlIsSilent As Boolean = False) As Boolean
         Dim response As Boolean
 
         If String.IsNullOrEmpty(txtIP.Text) Then
-            If tlIsSilen = False Then
+            If tlIsSilent = False Then
                 MsgBox.Show(Labels.IPEmptyMsg, MessageboxStyle.Information, MessageboxButtonsStyle.OK, Labels.ErrorTitle, 0)
             End If
             response = False
 
         ElseIf String.IsNullOrEmpty(txtPort.Text) Then
-            If tlIsSilen = False Then
+            If tlIsSilent = False Then
                 MsgBox.Show(Labels.PortEmpty, MessageboxStyle.Information, MessageboxButtonsStyle.OK, Labels.ErrorTitle, 0)
             End If
             response = False
