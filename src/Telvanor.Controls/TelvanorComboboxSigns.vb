@@ -112,7 +112,6 @@ Public Class TelvanorComboboxSigns
         ' same subject therefore appear with identical captions.
         Using Store As New System.Security.Cryptography.X509Certificates.X509Store(System.Security.Cryptography.X509Certificates.StoreName.My, System.Security.Cryptography.X509Certificates.StoreLocation.CurrentUser)
             Store.Open(System.Security.Cryptography.X509Certificates.OpenFlags.ReadOnly)
-            Dim Signers As New Dictionary(Of String, String)
             For Each Certificate As System.Security.Cryptography.X509Certificates.X509Certificate2 In Store.Certificates
                 Dim Signer As New TreeNode(Certificate.Subject) With {
                     .Name = Certificate.GetSerialNumberString(),
