@@ -23,7 +23,7 @@ Public Class frmLogin
     ''' OkButton sets. Cancel and the title-bar close skip the check. Setting e.Cancel keeps the
     ''' dialog open for another try.
     ''' </summary>
-    Private Sub OnClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmLogin_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         If DialogResult = DialogResult.OK Then
             Dim oUser As New Users
@@ -36,7 +36,7 @@ Public Class frmLogin
 
     End Sub
 
-    Private Sub OnLoad(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmLogin_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Select Case GlobalInstances.Language
             Case Languages.Languages.French, Languages.Languages.Italian, Languages.Languages.Spanish
                 LogoPictureBox.Image = ImageResources.Logo_EN
@@ -51,12 +51,12 @@ Public Class frmLogin
         LoginTextBox.Select()
     End Sub
 
-    Private Sub OnKeyDown(sender As Object, e As KeyEventArgs) Handles PasswordTextBox.KeyDown
+    Private Sub PasswordTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles PasswordTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.Handled = True
             ' Keeps the Enter key from reaching the text box.
             e.SuppressKeyPress = True
-            ' Going through OkButton sets its DialogResult, so the same check in OnClosing runs.
+            ' Going through OkButton sets its DialogResult, so the same check in frmLogin_Closing runs.
             OkButton.PerformClick()
         End If
     End Sub
