@@ -52,7 +52,7 @@ Public Class frmScanningWizard
 
 #Region "Private Methods"
 
-    Private Function GetCategoriesImport(Optional ByVal categoryId As Integer = 0) As List(Of String)
+    Private Function GetCategoryLanguages(Optional ByVal categoryId As Integer = 0) As List(Of String)
         Dim categories As __categories = CType(ObjectFactory.ObjectFactory.CreateObject("Telvanor.BusinessObjects", _
             "Telvanor.BusinessObjects.Categories", Nothing), __categories)
         categories.__GetByName(New Translator().GetCaption(CategoriesCaptions.DocumentsCategory, _
@@ -462,7 +462,7 @@ Public Class frmScanningWizard
     Public Sub __Init(ByVal tnCategoryId As Integer) Implements __scanningwizardform.__Init
         _CategoryId = tnCategoryId
 
-        cmbLanguages.Init(GetCategoriesImport(tnCategoryId))
+        cmbLanguages.Init(GetCategoryLanguages(tnCategoryId))
 
         _TwainScanner = New TwainScanner(Me, _SelectedSource)
 
@@ -476,7 +476,7 @@ Public Class frmScanningWizard
 
     Public Sub __InitDocumentAddingWizard(ByVal tnCategoryId As Integer, Optional ByVal tlSmallSize As Boolean = False, _
         Optional ByVal tcFileName As String = "") Implements __scanningwizardform.__InitDocumentAddingWizard
-        cmbLanguages.Init(GetCategoriesImport(tnCategoryId))
+        cmbLanguages.Init(GetCategoryLanguages(tnCategoryId))
 
         btnSave.Tag = "DocumentAddingWizard"
 
