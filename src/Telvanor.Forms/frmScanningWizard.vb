@@ -265,7 +265,7 @@ Public Class frmScanningWizard
                          Progress.ShowSavingData(False)
 
                          Dim doku As New Documents
-                         Dim _Task As Tasks
+                         Dim oTasks As Tasks
 
                          Dim fileDocument As Document
                          Dim pageDocument As Document
@@ -299,11 +299,11 @@ Public Class frmScanningWizard
                              ' Every page becomes its own Document item. All items share one
                              ' _Guid, and each is stored as "JPG" through a temp file that is
                              ' deleted once its bytes are read.
-                             For Each _bmpFile As Bitmap In _Pages
+                             For Each pageBitmap As Bitmap In _Pages
 
                                  Dim fileName As String = Path.GetTempFileName()
 
-                                 _bmpFile.Save(fileName, Imaging.ImageFormat.Jpeg)
+                                 pageBitmap.Save(fileName, Imaging.ImageFormat.Jpeg)
 
                                  pageDocument = New Document(0, lcName, _
                                                            File.ReadAllBytes(fileName), _
@@ -328,14 +328,14 @@ Public Class frmScanningWizard
 
                          ' Tasks are built only after doku.Save(), one per document item, keyed by
                          ' that item's __Pk_id.
-                         _Task = New Tasks
+                         oTasks = New Tasks
 
                          For Each documentItem As __document In doku.Items
                              Dim oTask As New BusinessObjects.Task(0, documentItem.__Pk_id)
-                             _Task.Items.Add(oTask)
+                             oTasks.Items.Add(oTask)
                          Next
 
-                         _Task.Save()
+                         oTasks.Save()
 
                          Progress.Hide()
 
