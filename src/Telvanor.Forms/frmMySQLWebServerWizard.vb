@@ -26,7 +26,7 @@ Partial Public Class frmMySQLWebServerWizard
 
     End Sub
 
-    Private Sub UpdateNextButton()
+    Private Sub UpdateSaveButton()
         If is_valid_websettings And is_valid_thirdpartysoftware Then
 
             SaveButton.Enabled = True
@@ -93,12 +93,12 @@ Partial Public Class frmMySQLWebServerWizard
 
     Private Sub SoftwareEditor2_Changed() Handles SoftwareEditor2.Changed
         is_valid_thirdpartysoftware = SoftwareEditor2.IsValid(True)
-        UpdateNextButton()
+        UpdateSaveButton()
     End Sub
 
     Private Sub WebEditor_Changed() Handles WebEditor.Changed
         is_valid_websettings = WebEditor.IsValid(True)
-        UpdateNextButton()
+        UpdateSaveButton()
     End Sub
 
     Public Function __GetLibreOffice() As String Implements __MySQLWebServerWizardForm.__GetLibreOffice
