@@ -28,7 +28,7 @@ Public Partial Class frmMySQLWebServerWizard
         Me.LoginLabel = New Krypton.Toolkit.KryptonLabel()
         Me.PasswordLabel = New Krypton.Toolkit.KryptonLabel()
         Me.PasswordBox = New Telvanor.Controls.TelvanorTextboxPassword()
-        Me.LoginBox2 = New Krypton.Toolkit.KryptonTextBox()
+        Me.LoginBox = New Krypton.Toolkit.KryptonTextBox()
         Me.ServerBox = New Krypton.Toolkit.KryptonTextBox()
         Me.CheckLayout = New System.Windows.Forms.TableLayoutPanel()
         Me.CheckButton = New Krypton.Toolkit.KryptonButton()
@@ -76,7 +76,7 @@ Public Partial Class frmMySQLWebServerWizard
         Me.FormLayout.Controls.Add(Me.LoginLabel, 0, 1)
         Me.FormLayout.Controls.Add(Me.PasswordLabel, 0, 2)
         Me.FormLayout.Controls.Add(Me.PasswordBox, 1, 2)
-        Me.FormLayout.Controls.Add(Me.LoginBox2, 1, 1)
+        Me.FormLayout.Controls.Add(Me.LoginBox, 1, 1)
         Me.FormLayout.Controls.Add(Me.ServerBox, 1, 0)
         Me.FormLayout.Controls.Add(Me.CheckLayout, 1, 3)
         Me.FormLayout.Location = New System.Drawing.Point(-1, 0)
@@ -129,13 +129,13 @@ Public Partial Class frmMySQLWebServerWizard
         Me.PasswordBox.Size = New System.Drawing.Size(325, 22)
         Me.PasswordBox.TabIndex = 2
         '
-        'LoginBox2
+        'LoginBox
         '
-        Me.LoginBox2.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.LoginBox2.Location = New System.Drawing.Point(116, 32)
-        Me.LoginBox2.Name = "txtLogin"
-        Me.LoginBox2.Size = New System.Drawing.Size(325, 23)
-        Me.LoginBox2.TabIndex = 1
+        Me.LoginBox.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LoginBox.Location = New System.Drawing.Point(116, 32)
+        Me.LoginBox.Name = "txtLogin"
+        Me.LoginBox.Size = New System.Drawing.Size(325, 23)
+        Me.LoginBox.TabIndex = 1
         '
         'ServerBox
         '
@@ -395,7 +395,7 @@ Public Partial Class frmMySQLWebServerWizard
     Friend WithEvents LoginLabel As Krypton.Toolkit.KryptonLabel
     Friend WithEvents ServerLabel As Krypton.Toolkit.KryptonLabel
     Friend WithEvents PasswordBox As Telvanor.Controls.TelvanorTextboxPassword
-    Friend WithEvents LoginBox2 As Krypton.Toolkit.KryptonTextBox
+    Friend WithEvents LoginBox As Krypton.Toolkit.KryptonTextBox
     Friend WithEvents ServerBox As Krypton.Toolkit.KryptonTextBox
     Friend WithEvents ButtonBar As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents StatusLabel As Krypton.Toolkit.KryptonWrapLabel

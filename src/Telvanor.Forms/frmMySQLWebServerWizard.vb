@@ -42,7 +42,7 @@ Partial Public Class frmMySQLWebServerWizard
         ' Timeout=20 caps the wait at 20 seconds.
         Dim builder As New MySqlConnectionStringBuilder("Persist Security Info=true;Connection Reset=false;Charset=utf8;Connect Timeout=20;Database=mysql")
         builder.Server = ServerBox.Text
-        builder.UserID = LoginBox2.Text
+        builder.UserID = LoginBox.Text
         builder.Password = PasswordBox.Text
 
         Try
@@ -118,7 +118,7 @@ Partial Public Class frmMySQLWebServerWizard
     End Function
 
     Public Function __GetLogin() As String Implements __MySQLWebServerWizardForm.__GetLogin
-        Return LoginBox2.Text
+        Return LoginBox.Text
     End Function
 
     Public Function __GetPassword() As String Implements __MySQLWebServerWizardForm.__GetPassword
