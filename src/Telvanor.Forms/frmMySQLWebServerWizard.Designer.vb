@@ -46,7 +46,7 @@ Public Partial Class frmMySQLWebServerWizard
         Me.BodyPanel = New Krypton.Toolkit.KryptonPanel()
         Me.MainPanel = New Krypton.Toolkit.KryptonPanel()
         Me.SettingsPanel = New Krypton.Toolkit.KryptonPanel()
-        Me.SoftwareEditor2 = New Telvanor.Controls.ThirdPartySoftwareEditor()
+        Me.SoftwareEditor = New Telvanor.Controls.ThirdPartySoftwareEditor()
         Me.WebEditor = New Telvanor.Controls.WebSettingsEditor()
         Me.FormLayout.SuspendLayout()
         Me.CheckLayout.SuspendLayout()
@@ -324,7 +324,7 @@ Public Partial Class frmMySQLWebServerWizard
         '
         'SettingsPanel
         '
-        Me.SettingsPanel.Controls.Add(Me.SoftwareEditor2)
+        Me.SettingsPanel.Controls.Add(Me.SoftwareEditor)
         Me.SettingsPanel.Controls.Add(Me.WebEditor)
         Me.SettingsPanel.Location = New System.Drawing.Point(125, 48)
         Me.SettingsPanel.Name = "pnlSettings"
@@ -332,16 +332,16 @@ Public Partial Class frmMySQLWebServerWizard
         Me.SettingsPanel.TabIndex = 7
         Me.SettingsPanel.Visible = False
         '
-        'SoftwareEditor2
+        'SoftwareEditor
         '
-        Me.SoftwareEditor2.BackColor = System.Drawing.Color.Transparent
-        Me.SoftwareEditor2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.SoftwareEditor2.IsDirty = False
-        Me.SoftwareEditor2.Location = New System.Drawing.Point(0, 90)
-        Me.SoftwareEditor2.MinimumSize = New System.Drawing.Size(402, 191)
-        Me.SoftwareEditor2.Name = "ThirdPartySoftwareEditor1"
-        Me.SoftwareEditor2.Size = New System.Drawing.Size(446, 271)
-        Me.SoftwareEditor2.TabIndex = 1
+        Me.SoftwareEditor.BackColor = System.Drawing.Color.Transparent
+        Me.SoftwareEditor.Dock = System.Windows.Forms.DockStyle.Top
+        Me.SoftwareEditor.IsDirty = False
+        Me.SoftwareEditor.Location = New System.Drawing.Point(0, 90)
+        Me.SoftwareEditor.MinimumSize = New System.Drawing.Size(402, 191)
+        Me.SoftwareEditor.Name = "ThirdPartySoftwareEditor1"
+        Me.SoftwareEditor.Size = New System.Drawing.Size(446, 271)
+        Me.SoftwareEditor.TabIndex = 1
         '
         'WebEditor
         '
@@ -409,7 +409,7 @@ Public Partial Class frmMySQLWebServerWizard
     Friend WithEvents BodyPanel As Krypton.Toolkit.KryptonPanel
     Friend WithEvents MainPanel As Krypton.Toolkit.KryptonPanel
     Friend WithEvents SettingsPanel As Krypton.Toolkit.KryptonPanel
-    Friend WithEvents SoftwareEditor2 As Telvanor.Controls.ThirdPartySoftwareEditor
+    Friend WithEvents SoftwareEditor As Telvanor.Controls.ThirdPartySoftwareEditor
     Friend WithEvents WebEditor As Telvanor.Controls.WebSettingsEditor
     Friend WithEvents CancelButton As Krypton.Toolkit.KryptonButton
 End Class

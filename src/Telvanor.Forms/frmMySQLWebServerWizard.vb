@@ -80,7 +80,7 @@ Partial Public Class frmMySQLWebServerWizard
         SettingsPanel.Visible = True
         ' Both flags stay False until each editor raises Changed, so Finish waits for both to
         ' report valid.
-        Me.SoftwareEditor2.Init(_Configurator)
+        Me.SoftwareEditor.Init(_Configurator)
         Me.WebEditor.Init(_Configurator)
 
     End Sub
@@ -91,8 +91,8 @@ Partial Public Class frmMySQLWebServerWizard
 
     End Sub
 
-    Private Sub SoftwareEditor2_Changed() Handles SoftwareEditor2.Changed
-        is_valid_thirdpartysoftware = SoftwareEditor2.IsValid(True)
+    Private Sub SoftwareEditor2_Changed() Handles SoftwareEditor.Changed
+        is_valid_thirdpartysoftware = SoftwareEditor.IsValid(True)
         UpdateSaveButton()
     End Sub
 
@@ -102,11 +102,11 @@ Partial Public Class frmMySQLWebServerWizard
     End Sub
 
     Public Function __GetLibreOffice() As String Implements __MySQLWebServerWizardForm.__GetLibreOffice
-        Return SoftwareEditor2.GetLibreOffice
+        Return SoftwareEditor.GetLibreOffice
     End Function
 
     Public Function __GetImageMagick() As String Implements __MySQLWebServerWizardForm.__GetImageMagick
-        Return SoftwareEditor2.GetImageMagick()
+        Return SoftwareEditor.GetImageMagick()
     End Function
 
     Public Function __GetIP() As String Implements __MySQLWebServerWizardForm.__GetIP
