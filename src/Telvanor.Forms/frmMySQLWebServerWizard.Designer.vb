@@ -35,7 +35,7 @@ Public Partial Class frmMySQLWebServerWizard
         Me.ButtonBar = New System.Windows.Forms.TableLayoutPanel()
         Me.SaveButton = New Krypton.Toolkit.KryptonButton()
         Me.CancelButton = New Krypton.Toolkit.KryptonButton()
-        Me.HelpLink2 = New Telvanor.Controls.TelvanorLinkLabel()
+        Me.HelpLink = New Telvanor.Controls.TelvanorLinkLabel()
         Me.StatusLabel = New Krypton.Toolkit.KryptonWrapLabel()
         Me.LogoPicture = New System.Windows.Forms.PictureBox()
         Me.HeadingLabel = New Krypton.Toolkit.KryptonWrapLabel()
@@ -180,7 +180,7 @@ Public Partial Class frmMySQLWebServerWizard
         Me.ButtonBar.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.ButtonBar.Controls.Add(Me.SaveButton, 2, 0)
         Me.ButtonBar.Controls.Add(Me.CancelButton, 3, 0)
-        Me.ButtonBar.Controls.Add(Me.HelpLink2, 0, 0)
+        Me.ButtonBar.Controls.Add(Me.HelpLink, 0, 0)
         Me.ButtonBar.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.ButtonBar.Location = New System.Drawing.Point(0, 298)
         Me.ButtonBar.Name = "TableLayoutPanel1"
@@ -208,15 +208,15 @@ Public Partial Class frmMySQLWebServerWizard
         Me.CancelButton.TabIndex = 1
         Me.CancelButton.Values.Text = "Отмена"
         '
-        'HelpLink2
+        'HelpLink
         '
-        Me.HelpLink2.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.HelpLink2.Location = New System.Drawing.Point(3, 3)
-        Me.HelpLink2.Name = "TelvanorLinkLabel1"
-        Me.HelpLink2.Size = New System.Drawing.Size(407, 24)
-        Me.HelpLink2.TabIndex = 2
-        Me.HelpLink2.Url = "https://github.com/pelsavio/telvanor/wiki/Installation-guide"
-        Me.HelpLink2.Values.Text = "Информация"
+        Me.HelpLink.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.HelpLink.Location = New System.Drawing.Point(3, 3)
+        Me.HelpLink.Name = "TelvanorLinkLabel1"
+        Me.HelpLink.Size = New System.Drawing.Size(407, 24)
+        Me.HelpLink.TabIndex = 2
+        Me.HelpLink.Url = "https://github.com/pelsavio/telvanor/wiki/Installation-guide"
+        Me.HelpLink.Values.Text = "Информация"
         '
         'StatusLabel
         '
@@ -405,7 +405,7 @@ Public Partial Class frmMySQLWebServerWizard
     Friend WithEvents AttentionLabel As Krypton.Toolkit.KryptonLabel
     Friend WithEvents DescriptionLabel As Krypton.Toolkit.KryptonWrapLabel
     Friend WithEvents AttentionIcon As System.Windows.Forms.PictureBox
-    Friend WithEvents HelpLink2 As Telvanor.Controls.TelvanorLinkLabel
+    Friend WithEvents HelpLink As Telvanor.Controls.TelvanorLinkLabel
     Friend WithEvents BodyPanel As Krypton.Toolkit.KryptonPanel
     Friend WithEvents MainPanel As Krypton.Toolkit.KryptonPanel
     Friend WithEvents SettingsPanel As Krypton.Toolkit.KryptonPanel
