@@ -26,14 +26,13 @@ namespace Telvanor.Translator {
             string lcTranslation = string.Empty;
             // A text ending in '.' yields an empty last piece, which is still sent as a request of
             // its own.
-            string[] lsLines = tcText.Split('.');
+            string[] lsSentences = tcText.Split('.');
             try {                
                 // One WebClient serves every piece and is disposed even when a piece fails or the
                 // method returns early.
                 using (WebClient wc = new WebClient()) {
-                    foreach (string lcWord in lsLines) {
-                        string lcDownload = HttpUtility.UrlEncode(lcWord);                        
-                        string lcFull = LocalizedText.GetTextSegment0() + lcDownload + LocalizedText.GetTextSegment1() + toSourceLanguage.ToString() + LocalizedText.GetTextSegment2() + toTargetLanguage.ToString();
+                    foreach (string lcSentence in lsSentences) {
+                        string lcFull = LocalizedText.GetTextSegment0() + HttpUtility.UrlEncode(lcSentence) + LocalizedText.GetTextSegment1() + toSourceLanguage.ToString() + LocalizedText.GetTextSegment2() + toTargetLanguage.ToString();
                         // The address is appended only when it is non-empty, so the default call
                         // sends none.
                         if (!string.IsNullOrEmpty(tcEmail)) {
