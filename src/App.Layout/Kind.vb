@@ -1,0 +1,9 @@
+Public Enum Kind
+    Alpha
+    Beta
+    Gamma
+    Delta
+    Epsilon
+    Zeta
+    Eta
+End Enum

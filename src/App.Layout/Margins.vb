@@ -1,0 +1,3 @@
+Public Structure Margins
+    Public Left, Top, Right, Bottom As Integer
+End Structure
