@@ -16,7 +16,7 @@ Public Class WindowSelector
     ''' <summary>
     ''' Passed to ProcessCapture as its gui-mode argument.
     ''' </summary>
-    Private area_is_fixed As Boolean = False
+    Private gui_mode As Boolean = False
     Private currentFormLocation As Point = New Point(0, 0)
     Private recognized_text As String = String.Empty
     ''' <summary>
@@ -36,7 +36,7 @@ Public Class WindowSelector
     'MAIN WORKER
     Public Sub Start(Optional _guimode As Boolean = False)
 
-        Me.area_is_fixed = _guimode
+        Me.gui_mode = _guimode
         Me.currentFormLocation = New Point(0, 0)
         ' Turns on window tracking in Hook_MouseMove.
         Me.trackingCursor = True
@@ -126,7 +126,7 @@ Public Class WindowSelector
                         Me._MouseHook.Dispose()
 
                         ' Provider, ApiKey and both languages are read at click time.
-                        Dim captureResult As CaptureResult = CaptureOutput.ProcessCapture(bmp, Me.Provider, Me.ApiKey, Me.area_is_fixed, Me.SourceLanguage, Me.TargetLanguage)
+                        Dim captureResult As CaptureResult = CaptureOutput.ProcessCapture(bmp, Me.Provider, Me.ApiKey, Me.gui_mode, Me.SourceLanguage, Me.TargetLanguage)
 
                         Me.bmp_image = captureResult.Image
                         Me.translated_text = captureResult.TranslatedText
