@@ -1,5 +1,5 @@
 Public Class MagnifierForm
-    Private m_Point As New Point()
+    Private m_LastCursorPoint As New Point()
     Private crosshair_bitmap As Bitmap = Nothing
 
     Private Function ResizeBitmap(ByVal source As Bitmap, ByVal new_width As Integer, ByVal new_height As Integer) As Bitmap
@@ -13,7 +13,7 @@ Public Class MagnifierForm
 
     Public Sub UpdateMagnifier(target_screen As Screen, cursor_point As Point, screen_bitmap As Bitmap)
         ' Skips the redraw when the cursor has not moved since the last completed update.
-        If m_Point = cursor_point Then
+        If m_LastCursorPoint = cursor_point Then
             Return
         End If
         Dim zoom_source As New Bitmap(26, 26)
@@ -94,7 +94,7 @@ Public Class MagnifierForm
             MyBase.Show()
         End If
         Me.BringToFront()
-        m_Point = cursor_point
+        m_LastCursorPoint = cursor_point
     End Sub
 
 End Class
