@@ -5,7 +5,6 @@ namespace App.Host {
     using System.ComponentModel.Design;
     using System.Configuration;
     using System.Diagnostics;
-    using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
     using System.Windows.Forms;
     using Microsoft.VisualBasic;
@@ -131,7 +130,7 @@ namespace App.Host {
             }
             [EditorBrowsable(EditorBrowsableState.Never)]
             public override bool Equals(object o) {
-                return base.Equals(RuntimeHelpers.GetObjectValue(o));
+                return base.Equals(o);
             }
             [EditorBrowsable(EditorBrowsableState.Never)]
             public override int GetHashCode() {
@@ -150,7 +149,7 @@ namespace App.Host {
         internal sealed class MyWebServices {
             [EditorBrowsable(EditorBrowsableState.Never), DebuggerHidden()]
             public override bool Equals(object o) {
-                return base.Equals(RuntimeHelpers.GetObjectValue(o));
+                return base.Equals(o);
             }
             [EditorBrowsable(EditorBrowsableState.Never), DebuggerHidden()]
             public override int GetHashCode() {
@@ -188,7 +187,7 @@ namespace App.Host {
             public ContextObjectProvider() {
                 this._Context = new ContextValue<T>();
             }
-            [DebuggerHidden(), SpecialName()]
+            [DebuggerHidden()]
             internal T GetInstance() {
                 // Null means "not built yet". Assigning to the context value in the same statement
                 // keeps later calls in this context on the same instance.
@@ -215,7 +214,6 @@ namespace App.Host {
         private static AppSettings defaultInstance = ((AppSettings)(SettingsBase.Synchronized(new AppSettings())));
         public AppSettings() {
         }
-        [SpecialName()]
         public static AppSettings GetDefaultInstance() {
             return defaultInstance;
         }
