@@ -5,14 +5,14 @@ Public Class DocServerSettingsEditor
     Inherits UserControl
 
     Public Property IsDirty As Boolean
-    Friend WithEvents TextBox1 As New TextBox With {.Dock = DockStyle.Top}
+    Friend WithEvents txtInputFolder As New TextBox With {.Dock = DockStyle.Top}
 
     Public Sub New()
-        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.txtInputFolder)
         Me.Controls.Add(New Label With {.Text = "Input folder", .Dock = DockStyle.Top, .AutoSize = True})
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox1.TextChanged
+    Private Sub txtInputFolder_TextChanged(sender As Object, e As System.EventArgs) Handles txtInputFolder.TextChanged
         Me.IsDirty = True
     End Sub
 End Class
